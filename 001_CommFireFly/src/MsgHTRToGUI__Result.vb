@@ -512,7 +512,7 @@ Public Class MsgHTRToGUI__ResultREAD
       _TempUnitEnm = value
     End Set
   End Property
-  Private _TempUnitEnm As TemperatureUnitManager.TypeTempUnit = TemperatureUnitManager.TypeTempUnit.C
+  Private _TempUnitEnm As TemperatureUnitManager.TypeTempUnit = TemperatureUnitManager.TypeTempUnit.Celsius
 
   <Description("")>
   <ScriptIgnore()>

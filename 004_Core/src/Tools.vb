@@ -394,7 +394,7 @@ Public NotInheritable Class Tools
             Next
 
             ' Encoding.UTF8 writes a byte-order mark at the start of the file.
-            File.WriteAllText(csvPath_, headerStr, Text.Encoding.UTF8)
+            File.WriteAllText(csvPath_, headerStr, System.Text.Encoding.UTF8)
 
             Return True
 

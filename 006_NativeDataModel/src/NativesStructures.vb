@@ -150,7 +150,7 @@ Public NotInheritable Class NativesStructures
     ''' 61 bytes per group: 30 for the name, 3 one-byte enums at 30 to 32, then two 14-byte alarm
     ''' blocks at 33 and 47 (33 + 14).
     ''' </summary>
-    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Explicit), Serializable> Public Structure Svc_group_config_t
+    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Sequential, Pack:=1), Serializable> Public Structure Svc_group_config_t
         ''' <summary>
         ''' ByValTStr uses the StructLayout default ANSI charset, so this is 30 bytes, one per
         ''' character. The marshaler keeps room for a terminating null, so at most 29 characters are
@@ -233,7 +233,7 @@ Public NotInheritable Class NativesStructures
         <Runtime.InteropServices.FieldOffset(16)> Dim c1_d As Double
         <Runtime.InteropServices.FieldOffset(24)> Dim c2_d As Double
     End Structure
-    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Explicit), Serializable> Public Structure Svc_saw_data_config_t
+    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Sequential, Pack:=1), Serializable> Public Structure Svc_saw_data_config_t
         <Runtime.InteropServices.FieldOffset(0)> Dim mode As Svc_saw_data_mode_t
         <Runtime.InteropServices.FieldOffset(1)> Dim activity As Svc_saw_data_activity_t
         <Runtime.InteropServices.FieldOffset(2)> Dim product_id As Svc_saw_data_product_id_t
@@ -301,7 +301,7 @@ Public NotInheritable Class NativesStructures
     ''' Every offset here must match the device's record byte for byte. Moving or resizing one field
     ''' means recomputing all offsets that follow it.
     ''' </summary>
-    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Explicit), Serializable> Public Structure Sys_config_database_t
+    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Sequential, Pack:=1), Serializable> Public Structure Sys_config_database_t
         <Runtime.InteropServices.FieldOffset(0)> Dim virginity_key As UInt32
         <Runtime.InteropServices.FieldOffset(4)> Dim rs485_network_address As UInt16
         <Runtime.InteropServices.FieldOffset(6)> Dim rs485_baudrate_code As Byte
@@ -334,8 +334,8 @@ Public NotInheritable Class NativesStructures
         ''' 30 ANSI bytes, ending at 2490, where analog_in_user_name starts.
         ''' </summary>
         <Runtime.InteropServices.FieldOffset(2460)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=30)> Dim tranceiver_name As String
-        <Runtime.InteropServices.FieldOffset(2490)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=570, ArraySubType:=Runtime.InteropServices.UnmanagedType.ByValTStr)> Dim analog_in_user_name() As String
-        <Runtime.InteropServices.FieldOffset(3060)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=570, ArraySubType:=Runtime.InteropServices.UnmanagedType.ByValTStr)> Dim analog_out_user_name() As String
+        <Runtime.InteropServices.FieldOffset(2490)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=570)> Dim analog_in_user_name() As Byte
+        <Runtime.InteropServices.FieldOffset(3060)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=570)> Dim analog_out_user_name() As Byte
         ''' <summary>
         ''' The current address block is 13 bytes: one mode byte plus three UInt32 values, covering
         ''' 3630 to 3642. ip_update_mask follows at 3643.
