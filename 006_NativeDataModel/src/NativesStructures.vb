@@ -29,6 +29,8 @@ Public NotInheritable Class NativesStructures
             ReDim bytTab(size - 1)
 
             Dim intPtr As IntPtr = System.Runtime.InteropServices.Marshal.AllocHGlobal(size)
+            ' The block is zeroed first: fields the marshaler leaves unwritten (empty arrays) read back as zeros.
+            System.Runtime.InteropServices.Marshal.Copy(bytTab, 0, intPtr, size)
             ' Multi-byte fields are written in the host's native byte order, which is
             ' little-endian on .NET Framework 4.8 on Windows.
             System.Runtime.InteropServices.Marshal.StructureToPtr(dbHTR_, intPtr, True)
