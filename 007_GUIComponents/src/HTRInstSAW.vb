@@ -238,7 +238,7 @@ Public Class HTRInstSAW
 
     Protected Overridable Sub ObjHTR_EvtCommissioningRequestFailed(sender As Object, e As EventArgs) Handles ObjHTR.EvtCommissioningRequestFailed
         Me.Cursor = Cursors.Default
-        MessageBox.Show(String.Format(Texts.CMP_ISAW_MSG_SAW_COMMIT_FAILED, selectedSAW.SN), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        MessageBox.Show(String.Format(Texts.CMP_ISAW_MSG_SAW_COMMIT_FAILED, String.Empty, selectedSAW.SN), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Sub
 
     Protected Overridable Sub ObjHTR_Evtf0Shifted(ByVal sender As Object, ByVal e As EventArgs) Handles ObjHTR.Evtf0Shifted
