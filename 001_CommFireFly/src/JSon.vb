@@ -145,7 +145,7 @@ Public Class JSonRS485StopBit
 
 
     Public Sub New()
-        _StopBitEnm = StopBits.One
+        _StopBitEnm = StopBits.B1
     End Sub
 
 

@@ -168,38 +168,38 @@ Public Class JSonFireFly
       Dim lstToFind As New List(Of String)
       Dim strCmd As String
       Dim iIndex As Integer
-      ' Nothing or an empty string returns Unknown without logging.
-      If String.IsNullOrEmpty(strResult_) Then Return Protocol.ResultType.Unknown
+      ' Nothing or an empty string returns NOT_RESULT without logging.
+      If String.IsNullOrEmpty(strResult_) Then Return Protocol.ResultType.NOT_RESULT
 
       Try
          lstToFind.Add(FIREFLY_DONE)
          lstToFind.Add(FIREFLY_FAIL)
          ' Only requests still in lstMsgSentWaiting contribute tags, so a reply whose request has
          ' already left that list is not recognised by its tag. An entry that cannot be converted
-         ' to MsgGUIToHTR throws here, ends in the Catch and yields Unknown.
+         ' to MsgGUIToHTR throws here, ends in the Catch and yields NOT_RESULT.
          For Each msgRequest As MsgGUIToHTR In lstMsgSentWaiting
             ' The tag is written as {"TAG with no closing quote, so this is a prefix test. A
             ' waiting SET request adds {"SET, which also matches a result beginning {"SET_SAW.
             strCmd = "{""" & msgRequest.MainTag
             lstToFind.Add(strCmd)
          Next
-         ' A negative index means no prefix matched, and the method falls through to Unknown.
+         ' A negative index means no prefix matched, and the method falls through to NOT_RESULT.
          iIndex = Core.Tools.IndexOfArrayStartWith(strResult_, lstToFind.ToArray())
          ' The thresholds depend on insertion order. DONE sits at index 0, FAIL at index 1, and
          ' request tags start at index 2, so a result that begins with the tag of a request still
-         ' waiting is reported as Failure. A fixed prefix added before the loop shifts the request
+         ' waiting is reported as DATA_RESULT. A fixed prefix added before the loop shifts the request
          ' tags, and this threshold has to move with them.
          If iIndex > 1 Then
-            Return Protocol.ResultType.Failure
+            Return Protocol.ResultType.DATA_RESULT
          ElseIf iIndex >= 0 Then
-            Return Protocol.ResultType.Success
+            Return Protocol.ResultType.SIMPLE_RESULT
          End If
       Catch ex As Exception
-         ' Any exception is logged, and the method returns Unknown instead of propagating it.
+         ' Any exception is logged, and the method returns NOT_RESULT instead of propagating it.
          ErrorManager.ProcessError(ex, "")
       End Try
 
-      Return Protocol.ResultType.Unknown
+      Return Protocol.ResultType.NOT_RESULT
    End Function
 
    ''' ******************************************************************************************

@@ -465,7 +465,7 @@ Public Class MsgHTRToGUI__ResultREAD
       Return _StopBitEnm
     End Get
   End Property
-  Private _StopBitEnm As CommGeneric.StopBits = CommGeneric.StopBits.One
+  Private _StopBitEnm As CommGeneric.StopBits = CommGeneric.StopBits.B1
 
   <Description("Get the UTC date of the HTR.")>
   <ScriptIgnore()>

@@ -190,9 +190,9 @@ Public Class Protocol
     Protected Overridable Function TryPeek(ByRef msg_ As MsgToSend, ByRef priority_ As MsgPriority) As Boolean
         Try
             'We should be secure in terms of integrity. That's the reason why we extract the values here
-            For Each priority_ In System.Enum.GetValues(GetType(MsgPriority))
-                ' The enum value is the queue index, and the first non-empty queue in enumeration
-                ' order wins. The message is only peeked, so it stays queued until
+            For Each priority_ In System.Enum.GetValues(GetType(MsgPriority)).Cast(Of MsgPriority).Reverse()
+                ' The enum value is the queue index, and the first non-empty queue from HIGH down
+                ' to LOW wins. The message is only peeked, so it stays queued until
                 ' ASNDeQueueMsgToSend removes it after a successful send.
                 If coqTabMsgToSend(priority_).TryPeek(msg_) Then Return True
             Next

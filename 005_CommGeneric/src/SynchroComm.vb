@@ -102,7 +102,7 @@ Public Class SynchroComm
     ''' </summary>
     ''' <param name="iComm_">The index of the AdvancedComm.</param>
     ''' <returns>A string which represents the AdvancedComm.</returns>
-    Public Overridable Function ToString(iComm_ As Integer) As String
+    Public Overridable Overloads Function ToString(iComm_ As Integer) As String
         ' An out-of-range index throws in the list indexer; the error is reported and an empty
         ' string is returned.
         Try
@@ -264,6 +264,13 @@ Public Class SynchroComm
         Catch ex As Exception
             ProcessError(ex)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Stop the dialog of every communicator, as StopSync does.
+    ''' </summary>
+    Public Overridable Sub StopDialog()
+        StopSync()
     End Sub
 
     Public Overridable Sub SendMessage(strMsg_ As String, Optional iComm_ As Integer = 0)

@@ -31,9 +31,9 @@ Partial Public Class Reader
     ''' Default value for the RS485 settings.
     ''' </summary>
     Public Shared ReadOnly DEFAULT_RS485_SETTINGS As TransceiverRS485Settings =
-        New TransceiverRS485Settings(BaudRate.BAUDRATE_19200,
+        New TransceiverRS485Settings(BaudRate.B19200,
                                     Parity.NONE,
-                                    StopBits.ONE)
+                                    StopBits.B1)
 
     ''' <summary>
     ''' Default value for the Ethernet settings.
