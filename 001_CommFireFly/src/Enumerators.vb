@@ -16,6 +16,8 @@ Public Enum TypePubHTR As Byte
   PUB_MEAS_ENV = 10
   PUB_GROUP_ALARM = 11
   PUB_PDD_ALARM = 12
+  PUB_INSTALL_SAW = 13
+  PUB_BATTERY_LEVEL = 14
 End Enum
 
 ''' <summary>

@@ -132,6 +132,22 @@ Public Class FireFly
 #End Region
 
 #Region "Methods"
+    ''' <summary>
+    ''' Creates the three sockets to the reader at ipAddress_, in SocketIndex order: DIALOG on
+    ''' port_, PUBS on port_ + 1 and RESET on port_ + 2, each with its own protocol.
+    ''' </summary>
+    Public Sub New(ipAddress_ As Net.IPAddress, Optional port_ As Integer = 5706)
+        MyBase.New()
+        IPAddressHTR = ipAddress_
+        For Each iSocket As SocketIndex In [Enum].GetValues(GetType(SocketIndex))
+            AddComm(New AdvancedSocket With {.Port = port_ + iSocket, .IPAddress = ipAddress_, .Protocol = New JSonFireFly})
+        Next
+        ' In BlockType order: NONE, FW_MAIN, FW_PDD, DB_TRANSFER.
+        BLOCK_SIZES_PER_SENDING_TYPE = {0, BLOCK_SIZE_FW_UPDATE_MAIN, BLOCK_SIZE_FW_UPDATE_PDD, BLOCK_SIZE_DB_TRANSFER}
+        CHKSUM_INDEXES = {0, CHKSUM_START_INDEX_MAIN, CHKSUM_START_INDEX_PDD, 0}
+        CHKSUM_TO_SEND_INDEXES = {0, CHKSUM_TO_SEND_START_INDEX_MAIN, CHKSUM_TO_SEND_START_INDEX_PDD, 0}
+    End Sub
+
     Public Overrides Function ToString() As String
         ' Returns "IP" followed directly by the address text, with no separator.
         If IPAddressHTR Is Nothing Then Return String.Empty
@@ -1472,7 +1488,7 @@ Public Class FireFly
             ' The sender is the original request, whose Result holds the reply. Any other sender
             ' or reply type ends in ProcessError, with no further request and no callback.
             respReadDB = CType(CType(sender, MsgGUIToHTR__READ).Result, MsgHTRToGUI__ResultREAD)
-            For Each data In respReadDB.Database
+            For Each data As JSonDataBlock In respReadDB.Database
                 jsnBlock = data
                 iBlock = jsnBlock.BlockID
                 ' OrElse evaluates BlockHexaString first, so the block's data is taken in before

@@ -323,12 +323,13 @@ Public Class JSonSDStatus
 
     ''' <summary>
     ''' Member names are the strings sent in Status. ERROR needs brackets because Error is a
-    ''' Visual Basic keyword. Values are 0, 1 and 2.
+    ''' Visual Basic keyword. Values are 0, 1 and 2. CRITICAL (3) is never sent: it grades the free space.
     ''' </summary>
     Public Enum SDCardStatus As Byte
         OK
         [ERROR]
         WARNING
+        CRITICAL
     End Enum
 
 

@@ -201,7 +201,7 @@ Public Class HTRInstPDD
                     Select Case ObjHTR.LastPubInstallPDD.ProgressTypeEnm
                         Case CommFireFly.PubPDDInstall.PDDInstallType.BaseLevel
                             str = String.Format(Texts.CMP_IPDD_FMT_STATUS_DONE, Texts.CMP_IPDD_BASLVL2, ObjHTR.LastPubInstallPDD.ID)
-                        Case CommFireFly.PubPDDInstall.PDDInstallType.RefLevel
+                        Case CommFireFly.PubPDDInstall.PDDInstallType.ReferenceLevel
                             str = String.Format(Texts.CMP_IPDD_FMT_STATUS_DONE, Texts.CMP_IPDD_REFLVL2, ObjHTR.LastPubInstallPDD.ID)
                     End Select
                     ' 255 goes in the byte argument that the progress branch fills from Value.
@@ -214,7 +214,7 @@ Public Class HTRInstPDD
                     Select Case ObjHTR.LastPubInstallPDD.ProgressTypeEnm
                         Case CommFireFly.PubPDDInstall.PDDInstallType.BaseLevel
                             str = String.Format(Texts.CMP_IPDD_FMT_STATUS_PROGRESS, Texts.CMP_IPDD_BASLVL2, ObjHTR.LastPubInstallPDD.ID)
-                        Case CommFireFly.PubPDDInstall.PDDInstallType.RefLevel
+                        Case CommFireFly.PubPDDInstall.PDDInstallType.ReferenceLevel
                             str = String.Format(Texts.CMP_IPDD_FMT_STATUS_PROGRESS, Texts.CMP_IPDD_REFLVL2, ObjHTR.LastPubInstallPDD.ID)
                         Case Else
                             ' In-progress publications of any other type change nothing on screen.

@@ -84,30 +84,30 @@ Partial Public Class Reader
                 ' Invalid pubs are skipped without any error.
                 If pub.Valid Then
                     Select Case pub.PubType
-                        Case TypePubHTR.PubHTRMode
+                        Case TypePubHTR.PUB_HTR_MODE
                             ProcessModeChange(pub.PUB_HTR_MODE)
-                        Case TypePubHTR.PubInstallSAWCurrent
+                        Case TypePubHTR.PUB_INSTALL_SAW_CURRENT
                             ProcessCurrentSAW(CByte(pub.PUB_INSTALL_SAW_CURRENT.ID))
-                        Case TypePubHTR.PubAlgoSensorDiagnostic
+                        Case TypePubHTR.PUB_ALGO_SENSOR_DIAGNOSTIC
                             ProcessSAWDiagnostic(pub.PUB_ALGO_SENSOR_DIAGNOSTIC, pub.DateArrival)
-                        Case TypePubHTR.Pubf0Shifted
+                        Case TypePubHTR.PUB_F0_SHIFTED
                             Me.Processf0Shifted(pub.PUB_F0_SHIFTED)
-                        Case TypePubHTR.PubInstallPDDProgress
+                        Case TypePubHTR.PUB_INSTALL_PDD_PROGRESS
                             Me.ProcessPDDInstall(pub.PUB_INSTALL_PDD_PROGRESS)
-                        Case TypePubHTR.PubAlgoDebug
+                        Case TypePubHTR.PUB_ALGO_DEBUG
                             objPhases.StorePubDebug(pub.PUB_ALGO_DEBUG)
-                        Case TypePubHTR.PubMeasSAW
+                        Case TypePubHTR.PUB_MEAS_SAW
                             Me.ProcessSAWMeasure(pub.PUB_MEAS_SAW)
-                        Case TypePubHTR.PubMeasPDD
+                        Case TypePubHTR.PUB_MEAS_PDD
                             Me.ProcessPDDMeasure(pub.PUB_MEAS_PDD)
-                        Case TypePubHTR.PubMeasEnv
+                        Case TypePubHTR.PUB_MEAS_ENV
                             Me.ProcessENVMeasure(pub.PUB_MEAS_ENV)
-                        Case TypePubHTR.PubGroupAlarm
+                        Case TypePubHTR.PUB_GROUP_ALARM
                             Me.ProcessGroupAlarm(pub.PUB_GROUP_ALARM)
-                        Case TypePubHTR.PubPDDAlarm
+                        Case TypePubHTR.PUB_PDD_ALARM
                             Me.ProcessPDDAlarm(pub.PUB_PDD_ALARM)
-                        Case TypePubHTR.PubInstallSAW
-                        Case TypePubHTR.PubBatteryLevel
+                        Case TypePubHTR.PUB_INSTALL_SAW
+                        Case TypePubHTR.PUB_BATTERY_LEVEL
                     End Select
                 End If
                 pub = Nothing
