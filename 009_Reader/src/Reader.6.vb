@@ -94,7 +94,7 @@ Partial Public Class Reader
    ''' </summary>
    Protected Sub CallbackDoneGetTempUnit(sender As Object, e As EventArgs)
       Try
-         Dim resultRead As CommFireFly.MsgHTRToGUI__ResultREAD = CommFireFly.FireFlyTools.GetResultRead(sender)
+         Dim resultRead As CommFireFly.MsgHTRToGUI__ResultREAD = Global.CommFireFly.FireFlyTools.GetResultRead(sender)
          Me.enmTempUnit = resultRead.TempUnitEnm
          ' Both fields now agree, so no unit change is pending until one is requested.
          Me.enmTempUnitToSet = Me.enmTempUnit ' Init temp unit to set

@@ -39,7 +39,7 @@ Partial Public Class Reader
     ''' Default value for the Ethernet settings.
     ''' </summary>
     Public Shared ReadOnly DEFAULT_ETHERNET_SETTINGS As TransceiverEthernetSettings =
-        New TransceiverEthernetSettings(False, IPAddress.None, IPAddress.None, IPAddress.None)
+        New TransceiverEthernetSettings(False, Net.IPAddress.None, Net.IPAddress.None, Net.IPAddress.None)
 
 
     ''' <summary>
