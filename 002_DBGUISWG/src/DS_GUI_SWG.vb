@@ -293,7 +293,8 @@ Partial Public Class DS_GUI_SWG
             ' Rows are sorted by PubID descending, so the table must have a PubID column, or the
             ' export fails and returns False.
             For Each drw As DataRow In dtt_.Select(rowFilter_, "PubID desc")
-                Dim sRow As String = Join(drw.ItemArray, ";")
+                ' An empty cell, such as the Measure of an invalid diagnostic, gives an empty field.
+                Dim sRow As String = String.Join(";", drw.ItemArray)
                 sContent = sContent & ControlChars.NewLine & sRow
             Next
 
