@@ -7,6 +7,7 @@ Imports DB_GUI_SWG.DS_GUI_SWG
 ''' test works on its own reader serial number, so the tests do not see each other's rows; the
 ''' tests that empty whole tables work on a DataSet of their own.
 ''' </summary>
+<Collection("DtsGUI")>
 Public Class DBGUISWGTests
 
     Private Shared ReadOnly Dts As DS_GUI_SWG = DSController.DtsGUI

@@ -277,9 +277,9 @@ Public Class FireFly
                                     .Focus = SAWSensorID_}}}}},
                  .CallbackDone = ptfCallbackDone_,
                  .CallbackFail = ptfCallbackFail_}
-            ' With Scan_Off only the focus is sent. Otherwise the scan mode follows it as a second
+            ' With UNKNOWN only the focus is sent. Otherwise the scan mode follows it as a second
             ' command in the same SET.
-            If enmScanMode_ <> SAWScanMode.Scan_Off Then
+            If enmScanMode_ <> SAWScanMode.UNKNOWN Then
                 msg.SetCommands.Add(New JSonHTRContainer With {
                     .HTR = New SetAlgo With {
                         .Algo = New SetAlgoInstall With {

@@ -57,6 +57,17 @@ Public Class SAWDiagnosticValues
         ''' </summary>
         UNDEFINED
 
+        ''' <summary>
+        ''' Temperature found by the MSE selection, outside the specifications: the measure is
+        ''' still valid.
+        ''' </summary>
+        MseSelectionTemperatureOutsideSpecs
+
+        ''' <summary>
+        ''' Not a result: filter value that lets every result through.
+        ''' </summary>
+        _ALL = &HFF
+
     End Enum
 
 

@@ -37,6 +37,23 @@ Public Class SAWPhases
     End Sub
 
     ''' <summary>
+    ''' Keeps one fast-algorithm output at its (resonator, phase) place, marks that phase filled,
+    ''' and widens the resonator's frequency bounds and the point count. A pub with a resonator
+    ''' or phase index out of range is reported to ErrorManager and not kept.
+    ''' </summary>
+    Public Sub StorePubDebug(ByVal pub_ As PubAlgoDebug)
+        Try
+            matPubsDebug(pub_.ResIdx, pub_.PhIdx) = pub_
+            Me(pub_.PhIdx, pub_.ResIdx) = True
+            sngTabMinFreqPerRsn(pub_.ResIdx) = Math.Min(sngTabMinFreqPerRsn(pub_.ResIdx), pub_.FreqStart)
+            sngTabMaxFreqPerRsn(pub_.ResIdx) = Math.Max(sngTabMaxFreqPerRsn(pub_.ResIdx), pub_.FreqStop)
+            intMaxNbPoints = CByte(Math.Max(intMaxNbPoints, pub_.NbPts))
+        Catch ex As Exception
+            ErrorManager.ProcessError(ex, "")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Adds one row per point index up to MaxNbPoints, and each row carries all sixteen
     ''' resonator/phase points. Returns False after reporting any exception, and rows already
     ''' added stay in the table.

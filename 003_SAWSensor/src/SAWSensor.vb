@@ -553,6 +553,17 @@ Public Class SAWSensor
 
 
     ''' <summary>
+    ''' Get the ID in byte form.
+    ''' </summary>
+    <Description("Get the ID in byte form.")> _
+    Public ReadOnly Property IDByte As Byte
+        Get
+            Return CByte(ID)
+        End Get
+    End Property
+
+
+    ''' <summary>
     ''' Get or set group ID.
     ''' </summary>
     <Description("Get or set group ID.")> _

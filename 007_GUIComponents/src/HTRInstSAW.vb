@@ -524,10 +524,10 @@ Public Class HTRInstSAW
 
         Try
             If ObjHTR Is Nothing Then Exit Try
-            If ObjHTR.CurrentScanMode = SAWScanMode.Construction Then
-                ObjHTR.CurrentScanMode = SAWScanMode.Diagnostic
+            If ObjHTR.CurrentScanMode = SAWScanMode.SetSAWPassThrough Then
+                ObjHTR.CurrentScanMode = SAWScanMode.SetSAWDiagnosticLoopNoStore
             Else
-                ObjHTR.CurrentScanMode = SAWScanMode.Construction
+                ObjHTR.CurrentScanMode = SAWScanMode.SetSAWPassThrough
                 Return True
             End If
         Catch ex As Exception
@@ -546,7 +546,7 @@ Public Class HTRInstSAW
             If ObjHTR Is Nothing Then Exit Try
             ' While in Diagnostic mode the button is disabled with the stop image. The loop-done
             ' and scanned-change events call this again to re-enable it.
-            If ObjHTR.CurrentScanMode = SAWScanMode.Construction Then
+            If ObjHTR.CurrentScanMode = SAWScanMode.SetSAWPassThrough Then
                 BtnPerfMeas.Enabled = True
                 BtnPerfMeas.Image = My.Resources.Start32
                 Cursor = Cursors.Default
@@ -599,8 +599,8 @@ Public Class HTRInstSAW
 
         Try
             ChtWorkPoint.AddStripLinesForf0(selectedSAW, rowDiag)
-            ChtWorkPoint.SelectedPhase(enuRsn.Rsn0) = SAWDiag(enuRsn.Rsn0)
-            ChtWorkPoint.SelectedPhase(enuRsn.Rsn1) = SAWDiag(enuRsn.Rsn1)
+            ChtWorkPoint.SelectedPhase(SAWTools.TemperatureResonatorIndex.Rsn0) = SAWDiag(SAWTools.TemperatureResonatorIndex.Rsn0)
+            ChtWorkPoint.SelectedPhase(SAWTools.TemperatureResonatorIndex.Rsn1) = SAWDiag(SAWTools.TemperatureResonatorIndex.Rsn1)
             ChtWorkPoint.SelectedPubID = SAWDiag.SelectedPubID
             Refresh()
         Catch ex As Exception

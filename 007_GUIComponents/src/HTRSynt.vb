@@ -193,7 +193,7 @@ Partial Public Class HTRSynt
             If ChkMeasurementMode.Checked Then
                 If MessageBox.Show(Texts.CMP_ICOM_MSG_MEASURE, My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
                     Cursor = Cursors.WaitCursor
-                    Me.HTR.CurrentAlgoMode = AlgoMode.Measurement
+                    Me.HTR.CurrentAlgoMode = AlgoMode.Measure
 
                     ChkMeasurementMode.Text = Texts.CMP_ICOM_CHKSTOPMEASUREMODE
                 Else

@@ -190,7 +190,7 @@ Public Class WorkPtsMeasHist
             If booOnlyFound Then
                 ' Only DONE diagnostics pass the result filter; clearing the flag removes that
                 ' clause.
-                enmResult = SAWSensor.SAWDiagnosticValues.SAWDiagnosticResult.DONE
+                enmResult = SAWSensor.SAWDiagnosticValues.SAWDiagnosticResult.FOUND
             Else
                 enmResult = SAWSensor.SAWDiagnosticValues.SAWDiagnosticResult._ALL
             End If
@@ -246,7 +246,7 @@ Public Class WorkPtsMeasHist
             Try
                 If BscDiags.Current IsNot Nothing Then
                     With CurrentDiag
-                        If .Result = SAWSensor.SAWDiagnosticValues.SAWDiagnosticResult.DONE Then
+                        If .Result = SAWSensor.SAWDiagnosticValues.SAWDiagnosticResult.FOUND Then
                             ' Integer division maps the phase in degrees to a base-0 index, e.g.
                             ' 135 \ 45 = 3 and 170 \ 45 = 3.
                             If iRsn_ = 0 Then Return .Rsn0PhaseSelected \ 45 Else Return .Rsn1PhaseSelected \ 45

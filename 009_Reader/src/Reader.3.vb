@@ -185,7 +185,7 @@ Partial Public Class Reader
                 ' DiagTemp is kept only for a valid measure with one of these two results. Any
                 ' other result clears it so an old temperature is not shown.
                 If algoSensorDiag_.ValidMeasure AndAlso
-                    (algoSensorDiag_.ResultEnm = SAWSensor.SAWDiagnosticValues.SAWDiagnosticResult.ScanOK OrElse
+                    (algoSensorDiag_.ResultEnm = SAWSensor.SAWDiagnosticValues.SAWDiagnosticResult.FOUND OrElse
                     algoSensorDiag_.ResultEnm = SAWSensor.SAWDiagnosticValues.SAWDiagnosticResult.MseSelectionTemperatureOutsideSpecs) Then
                     objSensor.DiagTemp = CSng(algoSensorDiag_.Measure)
                 Else
@@ -263,7 +263,7 @@ Partial Public Class Reader
                 measure_.AddToTable(Me.SNMain)
                 ' In other algorithm modes the measure is still added to the table, but MeasTemp
                 ' and the event are left untouched.
-                If Me.enmAlgoModeAppliedOnHTR = AlgoMode.Fast OrElse Me.enmAlgoModeAppliedOnHTR = AlgoMode.MSE Then
+                If Me.enmAlgoModeAppliedOnHTR = AlgoMode.Install OrElse Me.enmAlgoModeAppliedOnHTR = AlgoMode.AM_SENSOR_QUICK_VIEW Then
                     ' NaN is stored as a null MeasTemp instead of a number.
                     If Single.IsNaN(measure_.Temp) Then
                         htrSAW.SetMeasTempNull()

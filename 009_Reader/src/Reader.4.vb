@@ -399,7 +399,7 @@ Partial Public Class Reader
         If intIDSAWScannedGUI = 0 Then
 
             'Get Back to Previous Scan Mode
-            If enmSAWScanModeBeforeFocusSAW <> SAWScanMode.FOCUS Then
+            If enmSAWScanModeBeforeFocusSAW <> SAWScanMode.SetSAWPassThrough Then
                 enmSAWScanModeToSet = SAWScanMode.INSTALL
             End If
 
@@ -407,8 +407,8 @@ Partial Public Class Reader
 
             ' When the GUI is already in FOCUS, the mode argument stays UNKNOWN and only the ID
             ' changes.
-            If enmSAWScanModeGUI <> SAWScanMode.FOCUS Then
-                enmSAWScanModeToSet = SAWScanMode.FOCUS
+            If enmSAWScanModeGUI <> SAWScanMode.SetSAWPassThrough Then
+                enmSAWScanModeToSet = SAWScanMode.SetSAWPassThrough
             End If
 
         End If
@@ -428,13 +428,13 @@ Partial Public Class Reader
         If intIDSAWScannedHTR <> 0 Then
 
             'just ask the HTR to remember which SAW is forced
-            If enmSAWScanModeGUI <> SAWScanMode.FOCUS Then
+            If enmSAWScanModeGUI <> SAWScanMode.SetSAWPassThrough Then
                 enmSAWScanModeBeforeFocusSAW = SAWScanMode.INSTALL
             Else
-                enmSAWScanModeBeforeFocusSAW = SAWScanMode.FOCUS
+                enmSAWScanModeBeforeFocusSAW = SAWScanMode.SetSAWPassThrough
             End If
-            enmSAWScanModeGUI = SAWScanMode.FOCUS
-            enmSAWScanModeHTR = SAWScanMode.FOCUS
+            enmSAWScanModeGUI = SAWScanMode.SetSAWPassThrough
+            enmSAWScanModeHTR = SAWScanMode.SetSAWPassThrough
 
             ' The forced phase is read again each time a SAW becomes focused.
             Call GetPhaseForce()
