@@ -599,8 +599,8 @@ Public Class HTRInstSAW
 
         Try
             ChtWorkPoint.AddStripLinesForf0(selectedSAW, rowDiag)
-            ChtWorkPoint.SelectedPhase(SAWTools.TemperatureResonatorIndex.Rsn0) = SAWDiag(SAWTools.TemperatureResonatorIndex.Rsn0)
-            ChtWorkPoint.SelectedPhase(SAWTools.TemperatureResonatorIndex.Rsn1) = SAWDiag(SAWTools.TemperatureResonatorIndex.Rsn1)
+            ChtWorkPoint.SelectedPhase(SAWTools.TemperatureResonatorIndex.Rsn0, SAWDiag(SAWTools.TemperatureResonatorIndex.Rsn0)) = True
+            ChtWorkPoint.SelectedPhase(SAWTools.TemperatureResonatorIndex.Rsn1, SAWDiag(SAWTools.TemperatureResonatorIndex.Rsn1)) = True
             ChtWorkPoint.SelectedPubID = SAWDiag.SelectedPubID
             Refresh()
         Catch ex As Exception

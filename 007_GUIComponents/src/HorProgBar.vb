@@ -23,7 +23,7 @@ Partial Public Class HorProgBar
     ''' <summary>
     ''' Raised only when the bar moves from a partial value to full.
     ''' </summary>
-    Public Event EvtMaxReached As EventHandler Implements IProgressBar.EvtMaxReached
+    Public Event EvtMaxReached As EventHandler
     Protected Overridable Sub OnEvtMaxReached(ByVal e As EventArgs)
         RaiseEvent EvtMaxReached(Me, e)
     End Sub

@@ -62,7 +62,7 @@ Public Class PageConfigHTR
     ''' <summary>
     ''' NONE together with a zero nbBlocksUpdateFW means no firmware update is in progress.
     ''' </summary>
-    Protected enmTypeUpdateFW As FirmwareType = FirmwareType.NONE
+    Protected enmTypeUpdateFW As FireFly.BlockType = FireFly.BlockType.NONE
     Protected nbBlocksUpdateFW As Integer = 0
 
     Protected booPreserveDB As Boolean
@@ -286,36 +286,36 @@ Public Class PageConfigHTR
                 ' A status not listed here leaves the label unchanged, for example still showing
                 ' the "Checking..." placeholder.
                 Select Case .Status
-                    Case JSonSDStatus.SDCardStatus.CARD
+                    Case JSonSDStatus.SDCardStatus.OK
                         ' Get statistics and color progress bar
                         Select Case .FreeSizeStatus
-                            Case JSonSDStatus.SDCardStatus.CARD
+                            Case JSonSDStatus.SDCardStatus.OK
                                 Me.PrbSDCardSizeHTR.ProgressColor = My.Settings.HighCol
                                 Me.PrbSDCardSizeHTR.PercentValue = .PercentOccupied
-                                ' FreeSizeStatus reuses SDCardStatus, where CARD means space is
-                                ' normal. SD_FULL leaves the progress bar at its previous value
+                                ' FreeSizeStatus reuses SDCardStatus, where OK means space is
+                                ' normal. CRITICAL leaves the progress bar at its previous value
                                 ' and colour.
                                 Tools.FormatByteSize(.FreeSize, strAvailableSize)
                                 Tools.FormatByteSize(.TotalSize, strTotalSize)
                                 Me.LblSDCardStatistics.Text = String.Format(Texts.CMP_CHTR_FMT_DETAILS_SD_CARD_PRESENT, strAvailableSize, strTotalSize)
                                 Me.LblSDCardStatistics.ForeColor = My.Settings.FormForeColor
-                            Case JSonSDStatus.SDCardStatus.SD_ALMOST_FULL
+                            Case JSonSDStatus.SDCardStatus.WARNING
                                 Me.PrbSDCardSizeHTR.ProgressColor = My.Settings.WarnCol
                                 Me.PrbSDCardSizeHTR.PercentValue = .PercentOccupied
                                 Tools.FormatByteSize(.FreeSize, strAvailableSize)
                                 Tools.FormatByteSize(.TotalSize, strTotalSize)
                                 Me.LblSDCardStatistics.Text = String.Format(Texts.CMP_CHTR_FMT_DETAILS_SD_ALMOST_FULL, strAvailableSize, strTotalSize)
                                 Me.LblSDCardStatistics.ForeColor = My.Settings.WarnCol
-                            Case JSonSDStatus.SDCardStatus.SD_FULL
+                            Case JSonSDStatus.SDCardStatus.CRITICAL
                                 Me.LblSDCardStatistics.Text = Texts.CMP_CHTR_FMT_DETAILS_SD_FULL
                                 Me.LblSDCardStatistics.ForeColor = My.Settings.ErrorCol
                         End Select
 
-                    Case JSonSDStatus.SDCardStatus.SD_NOT_READY
+                    Case JSonSDStatus.SDCardStatus.[ERROR]
                         Me.LblSDCardStatistics.Text = Texts.CMP_CHTR_FMT_DETAILS_SD_NOT_READY
                         Me.LblSDCardStatistics.ForeColor = My.Settings.ErrorCol
 
-                    Case JSonSDStatus.SDCardStatus.NO_CARD
+                    Case JSonSDStatus.SDCardStatus.WARNING
                         ' Get statistics
                         Me.LblSDCardStatistics.Text = Texts.CMP_CHTR_FMT_DETAILS_SD_CARD_NOT_PRESENT
                         Me.LblSDCardStatistics.ForeColor = My.Settings.FormForeColor
@@ -506,11 +506,11 @@ Public Class PageConfigHTR
             If booMainFW = True Then
                 ' The type is recorded before the dialogs. If the user cancels, it stays set until
                 ' EndUpdateFW or CloseHTR resets it.
-                enmTypeUpdateFW = FirmwareType.MAIN
+                enmTypeUpdateFW = FireFly.BlockType.FW_MAIN
                 strFormatFW = Texts.CMP_CHTR_FW_TYPE_MAIN
                 strNameFW = DataSaveInFile.MAIN_ENCRYPTED_FIRMWARE_FILE_NAME
             Else
-                enmTypeUpdateFW = FirmwareType.PDD
+                enmTypeUpdateFW = FireFly.BlockType.FW_PDD
                 strFormatFW = Texts.CMP_CHTR_FW_TYPE_PDD
                 strNameFW = DataSaveInFile.PDD_FIRMWARE_FILE_NAME
                 ' Checked again here even though ShowPPDUpdate hides the link when there is no
@@ -725,7 +725,7 @@ Public Class PageConfigHTR
 
         Try
             Me.nbBlocksUpdateFW = 0
-            Me.enmTypeUpdateFW = FirmwareType.NONE
+            Me.enmTypeUpdateFW = FireFly.BlockType.NONE
 
             Me.Cursor = Cursors.Default
 
@@ -742,11 +742,11 @@ Public Class PageConfigHTR
         If ObjHTR Is Nothing Then Exit Sub
 
         Select Case enmTypeUpdateFW
-            Case FirmwareType.MAIN
+            Case FireFly.BlockType.FW_MAIN
                 strInfo = Texts.CMP_CHTR_MSG_UPDATE_FW_MAIN_DONE
                 If booPreserveDB = True Then strInfo &= " Database has been restored."
 
-            Case FirmwareType.PDD
+            Case FireFly.BlockType.FW_PDD
                 strInfo = Texts.CMP_CHTR_MSG_UPDATE_FW_PDD_DONE
 
             ' A done event with no update type recorded is ignored. This includes one arriving
@@ -774,10 +774,10 @@ Public Class PageConfigHTR
         ' There is no Case Else here. With no recorded type, strInfo stays empty and is still
         ' shown.
         Select Case enmTypeUpdateFW
-            Case FirmwareType.MAIN
+            Case FireFly.BlockType.FW_MAIN
                 strInfo = Texts.CMP_CHTR_MSG_UPDATE_FW_MAIN_FAIL
 
-            Case FirmwareType.PDD
+            Case FireFly.BlockType.FW_PDD
                 strInfo = Texts.CMP_CHTR_MSG_UPDATE_FW_PDD_FAIL
 
         End Select
@@ -873,10 +873,10 @@ Public Class PageConfigHTR
         Try
 
             Select Case Me.enmTypeUpdateFW
-                Case FirmwareType.MAIN
+                Case FireFly.BlockType.FW_MAIN
                     SetCommStatus(String.Format(Texts.CMP_CHTR_MSG_UPDATING_FW, Texts.CMP_CHTR_FW_TYPE_MAIN), My.Settings.WarnCol, My.Resources.Firmware16, ObjHTR.BlockSendingProgress, StatusType.INFO)
 
-                Case FirmwareType.PDD
+                Case FireFly.BlockType.FW_PDD
                     SetCommStatus(String.Format(Texts.CMP_CHTR_MSG_UPDATING_FW, Texts.CMP_CHTR_FW_TYPE_PDD), My.Settings.WarnCol, My.Resources.Firmware16, ObjHTR.BlockSendingProgress, StatusType.INFO)
 
             End Select
@@ -974,7 +974,7 @@ Public Class PageConfigHTR
 
         ' Clearing the type makes a late done notification exit in NotifyEndUpdateDone without a
         ' message.
-        enmTypeUpdateFW = FirmwareType.NONE
+        enmTypeUpdateFW = FireFly.BlockType.NONE
     End Sub
 
     Protected Friend Overrides Sub UpdateTempUnit()

@@ -130,6 +130,21 @@ Public Class SensorGroups
     End Get
   End Property
 
+  ''' <summary>Give each group panel the reader's group of the same ID.</summary>
+  Protected Sub InitHTRGroups()
+    Try
+      For Each idGroup As SAWSensorsGroup.SAWSensorsGroupID In [Enum].GetValues(GetType(SAWSensorsGroup.SAWSensorsGroupID))
+        Dim rowGroup_ As DB_GUI_SWG.DS_GUI_SWG.GROUPRow = DtsGUI.GROUP.FindByIDSN_HTR(CByte(idGroup), ObjHTR.SNMain)
+        If rowGroup_ IsNot Nothing AndAlso Me(idGroup) IsNot Nothing Then
+          Me(idGroup).SAWGroup = CType(rowGroup_.BindObject, SAWSensorsGroup)
+          Me(idGroup).SetGroupContainer(Me)
+        End If
+      Next
+    Catch ex As Exception
+      ProcessError(ex, "")
+    End Try
+  End Sub
+
 #Region "display the group count"
   ''' <summary>Display the group count.</summary>
   Protected Overridable Sub DisplayGroupCount()

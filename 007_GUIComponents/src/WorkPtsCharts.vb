@@ -194,7 +194,7 @@ Public Class WorkPtsCharts
                 ' -1 is the value the designer filters on, and ClearCharts uses it too.
                 Me.idPub = -1
             Else
-                Me.idPub = Me.DtsGUI.SAW_PHASES.get_IDLastPub(Me.ObjHTR.SNMain, idSAW)
+                Me.idPub = Me.DtsGUI.SAW_PHASES.IDLastPub(Me.ObjHTR.SNMain, idSAW)
             End If
         Catch ex As Exception
             ErrorManager.ProcessError(ex)

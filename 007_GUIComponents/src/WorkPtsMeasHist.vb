@@ -241,7 +241,7 @@ Public Class WorkPtsMeasHist
     ''' </summary>
     <Description("Get the number of the selected phase in base 0 for the spezcified resonator.")>
     <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
-    Public ReadOnly Property NumPhaseSelected(iRsn_ As Integer) As Integer
+    Public Default ReadOnly Property NumPhaseSelected(iRsn_ As Integer) As Integer
         Get
             Try
                 If BscDiags.Current IsNot Nothing Then

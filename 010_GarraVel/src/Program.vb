@@ -598,50 +598,50 @@ Public Class Program
     Private Sub RbbHTRConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RbbHTRConfig.Click
         Me.CheckIfHTRConnected()
 
-        Me.UscHtrFeatures.ShowPage(GUIComponents.MainContent.HTRPageIndex.HTRConfig)
+        Me.UscHtrFeatures.ShowPage(GUIComponents.MainContent.HTRPageIndex.CONFIG_HTR)
     End Sub
 
     Private Sub RbbSAWConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RbbSAWConfig.Click
         Me.CheckIfHTRConnected()
 
-        Me.UscHtrFeatures.ShowPage(GUIComponents.MainContent.HTRPageIndex.SAWChips)
+        Me.UscHtrFeatures.ShowPage(GUIComponents.MainContent.HTRPageIndex.CONFIG_SAW)
     End Sub
 
     Private Sub RbbPDDConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RbbPDDConfig.Click
         Me.CheckIfHTRConnected()
 
-        Me.UscHtrFeatures.ShowPage(GUIComponents.MainContent.HTRPageIndex.PDD)
+        Me.UscHtrFeatures.ShowPage(GUIComponents.MainContent.HTRPageIndex.CONFIG_PDD)
     End Sub
 
 
     Private Sub RbbSAWInstallation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RbbSAWInstallation.Click
         Me.CheckIfHTRConnected()
 
-        Me.UscHtrFeatures.ShowPage(GUIComponents.MainContent.HTRPageIndex.SAWInstallation)
+        Me.UscHtrFeatures.ShowPage(GUIComponents.MainContent.HTRPageIndex.INSTALL_SAW)
     End Sub
 
     Private Sub RbbPDDInstallation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RbbPDDInstallation.Click
         Me.CheckIfHTRConnected()
 
-        Me.UscHtrFeatures.ShowPage(GUIComponents.MainContent.HTRPageIndex.PDDCompensation)
+        Me.UscHtrFeatures.ShowPage(GUIComponents.MainContent.HTRPageIndex.INSTALL_PDD)
     End Sub
 
     Private Sub RbbCommitReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RbbSYNInstallation.Click
         Me.CheckIfHTRConnected()
 
-        Me.UscHtrFeatures.ShowPage(GUIComponents.MainContent.HTRPageIndex.Synthesis)
+        Me.UscHtrFeatures.ShowPage(GUIComponents.MainContent.HTRPageIndex.INSTALL_SYN)
     End Sub
 
     Private Sub RbbQuickViewSAW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RbbQuickViewSAW.Click
         Me.CheckIfHTRConnected()
 
-        Me.UscHtrFeatures.ShowPage(GUIComponents.MainContent.HTRPageIndex.QuickViewSAW)
+        Me.UscHtrFeatures.ShowPage(GUIComponents.MainContent.HTRPageIndex.MEAS_SAW)
     End Sub
 
     Private Sub RbbQuickViewPDD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RbbQuickViewPDD.Click
         Me.CheckIfHTRConnected()
 
-        Me.UscHtrFeatures.ShowPage(GUIComponents.MainContent.HTRPageIndex.QuickViewPDD)
+        Me.UscHtrFeatures.ShowPage(GUIComponents.MainContent.HTRPageIndex.MEAS_PDD)
     End Sub
 
     Private Sub RbtHome_ActiveChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RbtHome.ActiveChanged
