@@ -108,7 +108,6 @@ Partial Class PageConfigSAW
         '
         Me.BscAvailable.DataMember = "SAW_SENSOR"
         Me.BscAvailable.DataSource = Me.DtsGUI
-        Me.BscAvailable.Sort = "ProductID asc"
         '
         'BscSawType
         '
@@ -251,6 +250,7 @@ Partial Class PageConfigSAW
         CType(Me.DtsGUI, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.DgvAvailableSAW, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BscAvailable, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.BscAvailable.Sort = "ProductID asc"
         CType(Me.BscSawType, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()

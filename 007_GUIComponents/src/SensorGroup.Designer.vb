@@ -427,7 +427,6 @@ Partial Class SensorGroup
         Me.BscGroupParams.DataMember = "GROUP_PARAM"
         Me.BscGroupParams.DataSource = Me.DtsGUI
         Me.BscGroupParams.Filter = "ID = -1"
-        Me.BscGroupParams.Sort = "GPT_ID asc"
         '
         'ChkGroupPanel
         '
@@ -798,6 +797,7 @@ Partial Class SensorGroup
         CType(Me.DgvParams, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BscGPT, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BscGroupParams, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.BscGroupParams.Sort = "GPT_ID asc"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

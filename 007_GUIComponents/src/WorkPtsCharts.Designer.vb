@@ -622,7 +622,6 @@ Partial Class WorkPtsCharts
         Me.BscCharts.DataMember = "SAW_PHASES"
         Me.BscCharts.DataSource = Me.DtsGUI
         Me.BscCharts.Filter = "PubID = -1"
-        Me.BscCharts.Sort = "ValueIndex asc"
         '
         'ChtSAWSpectrumRsn2
         '
@@ -784,6 +783,7 @@ Partial Class WorkPtsCharts
         Me.PnlRsn1.PerformLayout()
         CType(Me.ChtSAWSpectrumRsn1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BscCharts, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.BscCharts.Sort = "ValueIndex asc"
         CType(Me.ChtSAWSpectrumRsn2, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 

@@ -63,7 +63,6 @@ Partial Class WorkPtsMeasHist
         Me.BscDiags.DataMember = "SAW_DIAGNOSTIC"
         Me.BscDiags.DataSource = Me.DtsGUI
         Me.BscDiags.Filter = "PubID=-1"
-        Me.BscDiags.Sort = "PubID asc"
         '
         'DgvDiags
         '
@@ -278,6 +277,7 @@ Partial Class WorkPtsMeasHist
         Me.Size = New System.Drawing.Size(1280, 64)
         CType(Me.DtsGUI, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BscDiags, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.BscDiags.Sort = "PubID asc"
         CType(Me.DgvDiags, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
