@@ -407,6 +407,9 @@ Public Class MsgHTRToGUI__ResultREAD
   End Property
   Private _BatteryLevel As Double = 0
 
+  <Description("Get or set the reader's name.")>
+  Public Property Name As String
+
   <Description("Get or set the algo mode in enumerated form.")>
   <ScriptIgnore()>
   Public Property AlgoMode() As AlgoMode

@@ -342,13 +342,13 @@ Public Class PageConfigHTR
 
             Select Case ObjHTR.BatteryStatus
 
-                Case BatteryVoltageLevel.YELLOW_ALERT
+                Case BatteryVoltageLevel.CRITICAL
                     Me.LblBatteryStatistics.ForeColor = My.Settings.ErrorCol
                     Me.PrbBatteryHealth.ProgressColor = My.Settings.ErrorCol
                     Me.LblBatteryStatistics.Image = My.Resources.BatteryEmpty32
                     strLevel = Texts.CMP_CHTR_STS_BATTERY_LEVEL_CRITICAL
 
-                Case BatteryVoltageLevel.RED_ALERT
+                Case BatteryVoltageLevel.WARNING
                     Me.LblBatteryStatistics.ForeColor = My.Settings.WarnCol
                     Me.PrbBatteryHealth.ProgressColor = My.Settings.WarnCol
                     Me.LblBatteryStatistics.Image = My.Resources.BatteryLow32

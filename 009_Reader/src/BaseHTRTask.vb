@@ -65,15 +65,15 @@ Public Class BaseHTRTask
 	''' Raised whatever the Done state, so a finished task still reports a disconnect.
 	''' </summary>
 	Protected Overridable Sub ObjFF_EvtDisconnected(ByVal advComm_ As CommGeneric.AdvancedComm, ByVal e As CommGeneric.CommEvtArgs) Handles ObjFF.EvtDisconnected
-		OnEvtHTRTaskResult(HTRTaskResult.HTR_DISCONNECTED)
+		OnEvtHTRTaskResult(HTRTaskResult.DISCONNECTED)
 	End Sub
 	Public Overridable Sub TimerTick() Implements Core.ISync.TimerTick
-		' Nothing here sets booDone, so once Age passes DelayMax, MAX_DELAY_EXPIRED is raised on
+		' Nothing here sets booDone, so once Age passes DelayMax, TIMEOUT is raised on
 		' every tick until Done turns true.
 		Try
 			'Check if the maximum time expired
 			'Yes, change task, alert user
-			If Not Done AndAlso Age > DelayMax Then OnEvtHTRTaskResult(HTRTaskResult.MAX_DELAY_EXPIRED)
+			If Not Done AndAlso Age > DelayMax Then OnEvtHTRTaskResult(HTRTaskResult.TIMEOUT)
 
 		Catch ex As Exception
 			Core.ErrorManager.ProcessError(ex)

@@ -8,7 +8,7 @@ Imports DB_GUI_SWG.DS_GUI_SWG
 Imports SAWSensor
 
 Partial Public Class Reader
-   Implements ITransceiver
+   Implements ITransceiver, IEthernetSettings
 
 
 #Region "Temperature Unit"
@@ -299,7 +299,7 @@ Partial Public Class Reader
    ''' Get or set the IP Address, in string form.
    ''' </summary>
    <Description("Get or set the IP Address, in string form.")>
-   Public Property IPAddress() As String
+   Public Property IPAddress() As String Implements IEthernetSettings.IPAddress
       Get
          Try
             Return Me.dtrHTR.IPAddress
@@ -334,7 +334,7 @@ Partial Public Class Reader
    ''' Get or set the IP Gateway, in string form.
    ''' </summary>
    <Description("Get or set the IP Gateway, in string form.")>
-   Public Property IPGateway() As String
+   Public Property IPGateway() As String Implements IEthernetSettings.IPGateway
       Get
          Try
             Return Me.dtrHTR.IPGateway
@@ -366,7 +366,7 @@ Partial Public Class Reader
    ''' Get or set the Network Mask address, in string form.
    ''' </summary>
    <Description("Get or set the Network Mask address, in string form.")>
-   Public Property IPNetworkMask() As String
+   Public Property IPNetworkMask() As String Implements IEthernetSettings.IPNetworkMask
       Get
          Try
             Return Me.dtrHTR.IPNetworkMask

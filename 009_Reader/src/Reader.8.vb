@@ -12,6 +12,9 @@ Partial Public Class Reader
     Implements SAWSensor.ITransceiver
 
 #Region "Fields"
+    Protected _FFVersion As String
+    Protected _MBVersion As String
+    Protected _BoardEquipment As String()
 #End Region
 
 #Region "Properties"
@@ -116,6 +119,11 @@ Public Class SensorDiagnosticEvtArgs
     Public Property SAWSensorID As Byte
     Public Property IsComplete As Boolean
     Public Property SAWDiagnostic As SAWDiagnosticValues
+End Class
+
+Public Class HTRTaskResultEvtArgs
+    Inherits EventArgs
+    Public Property Result As HTRTaskResult
 End Class
 
 Public Class StatusBoolEvtArgs
@@ -401,6 +409,14 @@ Public Enum HTRTaskResult As Byte
     [TIMEOUT]
     [DISCONNECTED]
     [SPECIFIC_FAIL]
+End Enum
+
+''' <summary>
+''' Phase for a shifted calibration that a reader publishes after a commit at a working point;
+''' None means the commit went through.
+''' </summary>
+Public Enum enuPhaseForShiftedCalib As Byte
+    None = 0
 End Enum
 
 Public Enum MagnitudeOffset As UInt16

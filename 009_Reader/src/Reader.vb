@@ -314,7 +314,7 @@ Partial Public Class Reader
     ''' <summary>
     ''' local temp value to set.
     ''' </summary>
-    Protected sngLocalTempToSet As Single
+    Protected sngLocalTempToSet As Single = Single.NaN
 
     ''' <summary>
     ''' Temperature unit used by the Reader.
@@ -339,7 +339,7 @@ Partial Public Class Reader
     ''' <summary>
     ''' TX power to set
     ''' </summary>
-    Protected sngPowerTXToSet As Single
+    Protected sngPowerTXToSet As Single = Single.NaN
 
     ''' <summary>
     ''' Serial settings
@@ -369,7 +369,7 @@ Partial Public Class Reader
     ''' <summary>
     ''' SD Card parameters.
     ''' </summary>
-    Protected objSDCard As SDCardParams
+    Protected objSDCard As New SDCardParams
 
     ''' <summary>
     ''' PDD Config loaded

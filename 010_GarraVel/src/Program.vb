@@ -154,9 +154,9 @@ Public Class Program
             Me.RbpMeasurements.Enabled = Not Me.ObjHTR.IsMeasuring
             Me.RbbSYNInstallation.Enabled = True
             ' PDD pages need both an active PDD state and a reader that is not measuring.
-            Me.RbbPDDConfig.Enabled = Me.ObjHTR.PDDStatusEnm = PDDState.Active AndAlso Not Me.ObjHTR.IsMeasuring
-            Me.RbbPDDInstallation.Enabled = Me.ObjHTR.PDDStatusEnm = PDDState.Active AndAlso Not Me.ObjHTR.IsMeasuring
-            Me.RbbQuickViewPDD.Enabled = Me.ObjHTR.PDDStatusEnm = PDDState.Active AndAlso Not Me.ObjHTR.IsMeasuring
+            Me.RbbPDDConfig.Enabled = Me.ObjHTR.PDDStatusEnm = PDDState.Alive AndAlso Not Me.ObjHTR.IsMeasuring
+            Me.RbbPDDInstallation.Enabled = Me.ObjHTR.PDDStatusEnm = PDDState.Alive AndAlso Not Me.ObjHTR.IsMeasuring
+            Me.RbbQuickViewPDD.Enabled = Me.ObjHTR.PDDStatusEnm = PDDState.Alive AndAlso Not Me.ObjHTR.IsMeasuring
 
         Catch ex As Exception
             ErrorManager.ProcessError(ex, "")
