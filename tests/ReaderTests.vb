@@ -14,63 +14,29 @@ Imports SAWSensor
 ''' </summary>
 <Collection("DtsGUI")>
 Public Class ReaderTests
-    Implements IClassFixture(Of StandInProcess)
+    Implements IClassFixture(Of StandIn7)
 
-    ''' <summary>
-    ''' The reader stand-in (stubs/ReaderStandIn), run as a child process on its own loopback
-    ''' address 127.0.9.7 (the reader's DIALOG port 5706 is fixed) with its own discovery port.
-    ''' </summary>
-    Public Class StandInProcess
-        Implements IDisposable
+    ''' <summary>The stand-in of these tests, on 127.0.9.7.</summary>
+    Public Class StandIn7
+        Inherits StandInProcess
 
         Public Const ADDRESS As String = "127.0.9.7"
         Public Const SERIAL As String = "1000009713"
         Public Const NAME As String = "Bay 7"
-        Public ReadOnly DiscoveryPort As Integer = New Random().Next(20000, 30000)
-        Private ReadOnly prc As Process
 
         Public Sub New()
-            ' The test project copies the stand-in next to the tests.
-            Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ReaderStandIn.exe")
-            prc = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" --address {1} --discovery-port {2} --serial {3} --name ""{4}"" --period 100 --delay 5",
-                                                                             exe, ADDRESS, DiscoveryPort, SERIAL, NAME)) With {
-                                    .UseShellExecute = False, .RedirectStandardOutput = True})
-            ' The stand-in writes its first line once its sockets listen; what it writes next is
-            ' read and dropped, so that its output never blocks it.
-            Dim first As String = prc.StandardOutput.ReadLine()
-            If first Is Nothing OrElse Not first.Contains("discovery UDP") Then
-                Dispose()
-                Throw New InvalidOperationException("the reader stand-in did not start: " & first)
-            End If
-            Call New Thread(Sub()
-                                Do Until prc.StandardOutput.ReadLine() Is Nothing
-                                Loop
-                            End Sub) With {.IsBackground = True}.Start()
+            MyBase.New(ADDRESS, SERIAL, NAME)
         End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            If Not prc.HasExited Then prc.Kill()
-            prc.WaitForExit(5000)
-            prc.Dispose()
-        End Sub
-
     End Class
 
-    Private ReadOnly StandIn As StandInProcess
+    Private ReadOnly StandIn As StandIn7
 
-    Public Sub New(standIn_ As StandInProcess)
+    Public Sub New(standIn_ As StandIn7)
         StandIn = standIn_
     End Sub
 
-    ''' <summary>Steps the timers until cond_ holds; False after seconds_.</summary>
     Private Shared Function Until(cond_ As Func(Of Boolean), Optional seconds_ As Integer = 15) As Boolean
-        Dim sw As Stopwatch = Stopwatch.StartNew()
-        Do Until cond_()
-            If sw.Elapsed.TotalSeconds > seconds_ Then Return False
-            SyncManager.TimerTickLoop()
-            Thread.Sleep(10)
-        Loop
-        Return True
+        Return StandInProcess.Until(cond_, seconds_)
     End Function
 
     ''' <summary>
@@ -79,7 +45,7 @@ Public Class ReaderTests
     ''' </summary>
     Private Shared Function KnownReader() As HTR02
         DSController.DtsGUI.PurgeAllHTRData()
-        Dim htr As New HTR02 With {.SNMain10Chars = StandInProcess.SERIAL, .SNMain = 0, .IPAddress = StandInProcess.ADDRESS,
+        Dim htr As New HTR02 With {.SNMain10Chars = StandIn7.SERIAL, .SNMain = 0, .IPAddress = StandIn7.ADDRESS,
                                    .SocketClientConnectState = "DISCONNECTED"}
         htr.AddToTable()
         Return htr
@@ -145,11 +111,11 @@ Public Class ReaderTests
         Assert.Equal(1, countWhenFound)
         Assert.Equal(CByte(100), pgb.PercentValue)
         Assert.Equal(pgb.Values.OrderBy(Function(v) v), pgb.Values)
-        Dim row = DSController.DtsGUI.HTR.Single(Function(r) r.SNMain10Chars = StandInProcess.SERIAL)
+        Dim row = DSController.DtsGUI.HTR.Single(Function(r) r.SNMain10Chars = StandIn7.SERIAL)
         Dim htr As HTR02 = CType(row.BindObject, HTR02)
         Assert.Equal(9713, htr.SNMain)
-        Assert.Equal(StandInProcess.ADDRESS, htr.IPAddress)
-        Assert.Equal(StandInProcess.NAME, htr.TransceiverName)
+        Assert.Equal(StandIn7.ADDRESS, htr.IPAddress)
+        Assert.Equal(StandIn7.NAME, htr.TransceiverName)
         Assert.Equal("HTR02-6AWS", htr.ProductString)
         Assert.Equal("001", htr.ModbusAddressString)
         Assert.Equal(PDDState.Alive, htr.PDDStatusEnm)
@@ -198,7 +164,7 @@ Public Class ReaderTests
             Dim before As FireFly() = SyncManager.lstSync.OfType(Of FireFly).ToArray()
             Assert.True(htr.ConnectToEthernetSocket())
             Assert.Empty(SyncManager.lstSync.OfType(Of FireFly).Except(before))
-            Dim taken As New HTR02 With {.IPAddress = StandInProcess.ADDRESS, .SocketClientConnectState = "CONNECTED"}
+            Dim taken As New HTR02 With {.IPAddress = StandIn7.ADDRESS, .SocketClientConnectState = "CONNECTED"}
             Assert.False(taken.ConnectToEthernetSocket())
             Assert.Empty(SyncManager.lstSync.OfType(Of FireFly).Except(before))
         Finally
