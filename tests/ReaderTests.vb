@@ -20,9 +20,9 @@ Public Class ReaderTests
     Public Class StandIn7
         Inherits StandInProcess
 
-        Public Const ADDRESS As String = "127.0.9.7"
-        Public Const SERIAL As String = "1000009713"
-        Public Const NAME As String = "Bay 7"
+        Public Shadows Const ADDRESS As String = "127.0.9.7"
+        Public Shadows Const SERIAL As String = "1000009713"
+        Public Shadows Const NAME As String = "Bay 7"
 
         Public Sub New()
             MyBase.New(ADDRESS, SERIAL, NAME)
