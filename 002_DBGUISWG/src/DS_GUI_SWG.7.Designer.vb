@@ -146,8 +146,8 @@ Partial Public Class DS_GUI_SWG
             MyBase.Columns.Add(Me.columnResultName)
             Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnPubID}, true))
             Me.columnPubID.AutoIncrement = true
-            Me.columnPubID.AutoIncrementSeed = -1
-            Me.columnPubID.AutoIncrementStep = -1
+            Me.columnPubID.AutoIncrementSeed = 1
+            Me.columnPubID.AutoIncrementStep = 1
             Me.columnPubID.AllowDBNull = false
             Me.columnPubID.Unique = true
             Me.columnResult.DefaultValue = CType(7,Byte)

@@ -155,6 +155,7 @@ Partial Class HTRInstPDD
         Me.BtnProbeAnt1.TabIndex = 64
         Me.BtnProbeAnt1.Text = "PROBE ANTENNA 1 NOT CALIBRATED"
         Me.BtnProbeAnt1.TextAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.BtnProbeAnt1.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.BtnProbeAnt1.UseVisualStyleBackColor = False
         '
         'BscAnt1
@@ -188,6 +189,7 @@ Partial Class HTRInstPDD
         Me.BtnProbeAnt2.TabIndex = 66
         Me.BtnProbeAnt2.Text = "PROBE ANTENNA 2 NOT CALIBRATED"
         Me.BtnProbeAnt2.TextAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.BtnProbeAnt2.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.BtnProbeAnt2.UseVisualStyleBackColor = False
         '
         'BscAnt2
@@ -221,6 +223,7 @@ Partial Class HTRInstPDD
         Me.BtnProbeAnt3.TabIndex = 68
         Me.BtnProbeAnt3.Text = "PROBE ANTENNA 3 NOT CALIBRATED"
         Me.BtnProbeAnt3.TextAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.BtnProbeAnt3.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.BtnProbeAnt3.UseVisualStyleBackColor = False
         '
         'BscAnt3
@@ -233,7 +236,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt1LFBRefLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt1LFBRefLvl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt1LFBRefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1LFB, "RefLevel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N2"))
+        Me.TxtProbeAnt1LFBRefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1LFB, "RefLevel", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N2"))
         Me.TxtProbeAnt1LFBRefLvl.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt1LFBRefLvl.Location = New System.Drawing.Point(400, 151)
         Me.TxtProbeAnt1LFBRefLvl.Margin = New System.Windows.Forms.Padding(0)
@@ -267,7 +270,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt1MFBRefLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt1MFBRefLvl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt1MFBRefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1MFB, "RefLevel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N2"))
+        Me.TxtProbeAnt1MFBRefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1MFB, "RefLevel", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N2"))
         Me.TxtProbeAnt1MFBRefLvl.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt1MFBRefLvl.Location = New System.Drawing.Point(600, 151)
         Me.TxtProbeAnt1MFBRefLvl.Margin = New System.Windows.Forms.Padding(0)
@@ -313,7 +316,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt1HFBRefLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt1HFBRefLvl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt1HFBRefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1HFB, "RefLevel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N2"))
+        Me.TxtProbeAnt1HFBRefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1HFB, "RefLevel", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N2"))
         Me.TxtProbeAnt1HFBRefLvl.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt1HFBRefLvl.Location = New System.Drawing.Point(800, 151)
         Me.TxtProbeAnt1HFBRefLvl.Margin = New System.Windows.Forms.Padding(0)
@@ -383,7 +386,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt1HFBBaseLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt1HFBBaseLvl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt1HFBBaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1HFB, "BaseLevel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N2"))
+        Me.TxtProbeAnt1HFBBaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1HFB, "BaseLevel", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N2"))
         Me.TxtProbeAnt1HFBBaseLvl.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt1HFBBaseLvl.Location = New System.Drawing.Point(800, 121)
         Me.TxtProbeAnt1HFBBaseLvl.Margin = New System.Windows.Forms.Padding(0)
@@ -399,7 +402,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt1HFBOffset.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt1HFBOffset.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt1HFBOffset.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1HFB, "Offset", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N0"))
+        Me.TxtProbeAnt1HFBOffset.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1HFB, "Offset", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N0"))
         Me.TxtProbeAnt1HFBOffset.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt1HFBOffset.Location = New System.Drawing.Point(800, 100)
         Me.TxtProbeAnt1HFBOffset.Margin = New System.Windows.Forms.Padding(0)
@@ -415,7 +418,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt1MFBBaseLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt1MFBBaseLvl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt1MFBBaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1MFB, "BaseLevel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N2"))
+        Me.TxtProbeAnt1MFBBaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1MFB, "BaseLevel", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N2"))
         Me.TxtProbeAnt1MFBBaseLvl.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt1MFBBaseLvl.Location = New System.Drawing.Point(600, 121)
         Me.TxtProbeAnt1MFBBaseLvl.Margin = New System.Windows.Forms.Padding(0)
@@ -431,7 +434,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt1HFBRFFreq.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt1HFBRFFreq.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt1HFBRFFreq.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1HFB, "Frequency", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N0"))
+        Me.TxtProbeAnt1HFBRFFreq.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1HFB, "Frequency", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N0"))
         Me.TxtProbeAnt1HFBRFFreq.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt1HFBRFFreq.Location = New System.Drawing.Point(800, 79)
         Me.TxtProbeAnt1HFBRFFreq.Margin = New System.Windows.Forms.Padding(0)
@@ -447,7 +450,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt1MFBOffset.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt1MFBOffset.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt1MFBOffset.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1MFB, "Offset", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N0"))
+        Me.TxtProbeAnt1MFBOffset.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1MFB, "Offset", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N0"))
         Me.TxtProbeAnt1MFBOffset.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt1MFBOffset.Location = New System.Drawing.Point(600, 100)
         Me.TxtProbeAnt1MFBOffset.Margin = New System.Windows.Forms.Padding(0)
@@ -463,7 +466,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt1MFBRFFreq.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt1MFBRFFreq.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt1MFBRFFreq.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1MFB, "Frequency", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N0"))
+        Me.TxtProbeAnt1MFBRFFreq.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1MFB, "Frequency", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N0"))
         Me.TxtProbeAnt1MFBRFFreq.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt1MFBRFFreq.Location = New System.Drawing.Point(600, 79)
         Me.TxtProbeAnt1MFBRFFreq.Margin = New System.Windows.Forms.Padding(0)
@@ -479,7 +482,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt1LFBBaseLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt1LFBBaseLvl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt1LFBBaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1LFB, "BaseLevel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N2"))
+        Me.TxtProbeAnt1LFBBaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1LFB, "BaseLevel", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N2"))
         Me.TxtProbeAnt1LFBBaseLvl.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt1LFBBaseLvl.Location = New System.Drawing.Point(400, 121)
         Me.TxtProbeAnt1LFBBaseLvl.Margin = New System.Windows.Forms.Padding(0)
@@ -495,7 +498,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt1LFBOffset.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt1LFBOffset.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt1LFBOffset.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1LFB, "Offset", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N0"))
+        Me.TxtProbeAnt1LFBOffset.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1LFB, "Offset", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N0"))
         Me.TxtProbeAnt1LFBOffset.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt1LFBOffset.Location = New System.Drawing.Point(400, 100)
         Me.TxtProbeAnt1LFBOffset.Margin = New System.Windows.Forms.Padding(0)
@@ -511,7 +514,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt1LFBRFFreq.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt1LFBRFFreq.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt1LFBRFFreq.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1LFB, "Frequency", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N0"))
+        Me.TxtProbeAnt1LFBRFFreq.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt1LFB, "Frequency", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N0"))
         Me.TxtProbeAnt1LFBRFFreq.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt1LFBRFFreq.Location = New System.Drawing.Point(400, 79)
         Me.TxtProbeAnt1LFBRFFreq.Margin = New System.Windows.Forms.Padding(0)
@@ -641,7 +644,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt2HFBBaseLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt2HFBBaseLvl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt2HFBBaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2HFB, "BaseLevel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N2"))
+        Me.TxtProbeAnt2HFBBaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2HFB, "BaseLevel", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N2"))
         Me.TxtProbeAnt2HFBBaseLvl.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt2HFBBaseLvl.Location = New System.Drawing.Point(800, 301)
         Me.TxtProbeAnt2HFBBaseLvl.Margin = New System.Windows.Forms.Padding(0)
@@ -663,7 +666,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt2HFBOffset.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt2HFBOffset.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt2HFBOffset.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2HFB, "Offset", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N0"))
+        Me.TxtProbeAnt2HFBOffset.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2HFB, "Offset", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N0"))
         Me.TxtProbeAnt2HFBOffset.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt2HFBOffset.Location = New System.Drawing.Point(800, 280)
         Me.TxtProbeAnt2HFBOffset.Margin = New System.Windows.Forms.Padding(0)
@@ -679,7 +682,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt2MFBBaseLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt2MFBBaseLvl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt2MFBBaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2MFB, "BaseLevel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N2"))
+        Me.TxtProbeAnt2MFBBaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2MFB, "BaseLevel", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N2"))
         Me.TxtProbeAnt2MFBBaseLvl.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt2MFBBaseLvl.Location = New System.Drawing.Point(600, 301)
         Me.TxtProbeAnt2MFBBaseLvl.Margin = New System.Windows.Forms.Padding(0)
@@ -701,7 +704,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt2HFBRFFreq.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt2HFBRFFreq.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt2HFBRFFreq.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2HFB, "Frequency", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N0"))
+        Me.TxtProbeAnt2HFBRFFreq.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2HFB, "Frequency", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N0"))
         Me.TxtProbeAnt2HFBRFFreq.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt2HFBRFFreq.Location = New System.Drawing.Point(800, 259)
         Me.TxtProbeAnt2HFBRFFreq.Margin = New System.Windows.Forms.Padding(0)
@@ -717,7 +720,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt2MFBOffset.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt2MFBOffset.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt2MFBOffset.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2MFB, "Offset", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N0"))
+        Me.TxtProbeAnt2MFBOffset.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2MFB, "Offset", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N0"))
         Me.TxtProbeAnt2MFBOffset.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt2MFBOffset.Location = New System.Drawing.Point(600, 280)
         Me.TxtProbeAnt2MFBOffset.Margin = New System.Windows.Forms.Padding(0)
@@ -733,7 +736,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt2MFBRFFreq.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt2MFBRFFreq.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt2MFBRFFreq.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2MFB, "Frequency", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N0"))
+        Me.TxtProbeAnt2MFBRFFreq.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2MFB, "Frequency", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N0"))
         Me.TxtProbeAnt2MFBRFFreq.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt2MFBRFFreq.Location = New System.Drawing.Point(600, 259)
         Me.TxtProbeAnt2MFBRFFreq.Margin = New System.Windows.Forms.Padding(0)
@@ -749,7 +752,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt2LFBBaseLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt2LFBBaseLvl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt2LFBBaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2LFB, "BaseLevel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N2"))
+        Me.TxtProbeAnt2LFBBaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2LFB, "BaseLevel", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N2"))
         Me.TxtProbeAnt2LFBBaseLvl.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt2LFBBaseLvl.Location = New System.Drawing.Point(400, 301)
         Me.TxtProbeAnt2LFBBaseLvl.Margin = New System.Windows.Forms.Padding(0)
@@ -771,7 +774,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt2LFBOffset.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt2LFBOffset.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt2LFBOffset.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2LFB, "Offset", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N0"))
+        Me.TxtProbeAnt2LFBOffset.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2LFB, "Offset", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N0"))
         Me.TxtProbeAnt2LFBOffset.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt2LFBOffset.Location = New System.Drawing.Point(400, 280)
         Me.TxtProbeAnt2LFBOffset.Margin = New System.Windows.Forms.Padding(0)
@@ -787,7 +790,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt2LFBRFFreq.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt2LFBRFFreq.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt2LFBRFFreq.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2LFB, "Frequency", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N0"))
+        Me.TxtProbeAnt2LFBRFFreq.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2LFB, "Frequency", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N0"))
         Me.TxtProbeAnt2LFBRFFreq.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt2LFBRFFreq.Location = New System.Drawing.Point(400, 259)
         Me.TxtProbeAnt2LFBRFFreq.Margin = New System.Windows.Forms.Padding(0)
@@ -815,7 +818,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt2HFBRefLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt2HFBRefLvl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt2HFBRefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2HFB, "RefLevel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N2"))
+        Me.TxtProbeAnt2HFBRefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2HFB, "RefLevel", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N2"))
         Me.TxtProbeAnt2HFBRefLvl.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt2HFBRefLvl.Location = New System.Drawing.Point(800, 331)
         Me.TxtProbeAnt2HFBRefLvl.Margin = New System.Windows.Forms.Padding(0)
@@ -831,7 +834,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt2MFBRefLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt2MFBRefLvl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt2MFBRefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2MFB, "RefLevel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N2"))
+        Me.TxtProbeAnt2MFBRefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2MFB, "RefLevel", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N2"))
         Me.TxtProbeAnt2MFBRefLvl.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt2MFBRefLvl.Location = New System.Drawing.Point(600, 331)
         Me.TxtProbeAnt2MFBRefLvl.Margin = New System.Windows.Forms.Padding(0)
@@ -871,7 +874,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt2LFBRefLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt2LFBRefLvl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt2LFBRefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2LFB, "RefLevel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N2"))
+        Me.TxtProbeAnt2LFBRefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt2LFB, "RefLevel", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N2"))
         Me.TxtProbeAnt2LFBRefLvl.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt2LFBRefLvl.Location = New System.Drawing.Point(400, 331)
         Me.TxtProbeAnt2LFBRefLvl.Margin = New System.Windows.Forms.Padding(0)
@@ -974,7 +977,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt3HFBBaseLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt3HFBBaseLvl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt3HFBBaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3HFB, "BaseLevel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N2"))
+        Me.TxtProbeAnt3HFBBaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3HFB, "BaseLevel", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N2"))
         Me.TxtProbeAnt3HFBBaseLvl.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt3HFBBaseLvl.Location = New System.Drawing.Point(800, 481)
         Me.TxtProbeAnt3HFBBaseLvl.Margin = New System.Windows.Forms.Padding(0)
@@ -996,7 +999,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt3HFBOffset.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt3HFBOffset.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt3HFBOffset.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3HFB, "Offset", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N0"))
+        Me.TxtProbeAnt3HFBOffset.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3HFB, "Offset", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N0"))
         Me.TxtProbeAnt3HFBOffset.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt3HFBOffset.Location = New System.Drawing.Point(800, 460)
         Me.TxtProbeAnt3HFBOffset.Margin = New System.Windows.Forms.Padding(0)
@@ -1012,7 +1015,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt3MFBBaseLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt3MFBBaseLvl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt3MFBBaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3MFB, "BaseLevel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N2"))
+        Me.TxtProbeAnt3MFBBaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3MFB, "BaseLevel", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N2"))
         Me.TxtProbeAnt3MFBBaseLvl.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt3MFBBaseLvl.Location = New System.Drawing.Point(600, 481)
         Me.TxtProbeAnt3MFBBaseLvl.Margin = New System.Windows.Forms.Padding(0)
@@ -1034,7 +1037,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt3HFBRFFreq.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt3HFBRFFreq.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt3HFBRFFreq.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3HFB, "Frequency", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N0"))
+        Me.TxtProbeAnt3HFBRFFreq.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3HFB, "Frequency", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N0"))
         Me.TxtProbeAnt3HFBRFFreq.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt3HFBRFFreq.Location = New System.Drawing.Point(800, 439)
         Me.TxtProbeAnt3HFBRFFreq.Margin = New System.Windows.Forms.Padding(0)
@@ -1050,7 +1053,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt3MFBOffset.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt3MFBOffset.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt3MFBOffset.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3MFB, "Offset", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N0"))
+        Me.TxtProbeAnt3MFBOffset.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3MFB, "Offset", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N0"))
         Me.TxtProbeAnt3MFBOffset.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt3MFBOffset.Location = New System.Drawing.Point(600, 460)
         Me.TxtProbeAnt3MFBOffset.Margin = New System.Windows.Forms.Padding(0)
@@ -1066,7 +1069,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt3MFBRFFreq.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt3MFBRFFreq.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt3MFBRFFreq.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3MFB, "Frequency", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N0"))
+        Me.TxtProbeAnt3MFBRFFreq.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3MFB, "Frequency", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N0"))
         Me.TxtProbeAnt3MFBRFFreq.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt3MFBRFFreq.Location = New System.Drawing.Point(600, 439)
         Me.TxtProbeAnt3MFBRFFreq.Margin = New System.Windows.Forms.Padding(0)
@@ -1082,7 +1085,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt3LFBBaseLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt3LFBBaseLvl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt3LFBBaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3LFB, "BaseLevel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N2"))
+        Me.TxtProbeAnt3LFBBaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3LFB, "BaseLevel", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N2"))
         Me.TxtProbeAnt3LFBBaseLvl.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt3LFBBaseLvl.Location = New System.Drawing.Point(400, 481)
         Me.TxtProbeAnt3LFBBaseLvl.Margin = New System.Windows.Forms.Padding(0)
@@ -1104,7 +1107,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt3LFBOffset.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt3LFBOffset.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt3LFBOffset.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3LFB, "Offset", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N0"))
+        Me.TxtProbeAnt3LFBOffset.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3LFB, "Offset", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N0"))
         Me.TxtProbeAnt3LFBOffset.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt3LFBOffset.Location = New System.Drawing.Point(400, 460)
         Me.TxtProbeAnt3LFBOffset.Margin = New System.Windows.Forms.Padding(0)
@@ -1120,7 +1123,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt3LFBRFFreq.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt3LFBRFFreq.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt3LFBRFFreq.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3LFB, "Frequency", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N0"))
+        Me.TxtProbeAnt3LFBRFFreq.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3LFB, "Frequency", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N0"))
         Me.TxtProbeAnt3LFBRFFreq.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt3LFBRFFreq.Location = New System.Drawing.Point(400, 439)
         Me.TxtProbeAnt3LFBRFFreq.Margin = New System.Windows.Forms.Padding(0)
@@ -1148,7 +1151,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt3HFBRefLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt3HFBRefLvl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt3HFBRefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3HFB, "RefLevel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N2"))
+        Me.TxtProbeAnt3HFBRefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3HFB, "RefLevel", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N2"))
         Me.TxtProbeAnt3HFBRefLvl.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt3HFBRefLvl.Location = New System.Drawing.Point(800, 511)
         Me.TxtProbeAnt3HFBRefLvl.Margin = New System.Windows.Forms.Padding(0)
@@ -1164,7 +1167,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt3MFBRefLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt3MFBRefLvl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt3MFBRefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3MFB, "RefLevel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N2"))
+        Me.TxtProbeAnt3MFBRefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3MFB, "RefLevel", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N2"))
         Me.TxtProbeAnt3MFBRefLvl.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt3MFBRefLvl.Location = New System.Drawing.Point(600, 511)
         Me.TxtProbeAnt3MFBRefLvl.Margin = New System.Windows.Forms.Padding(0)
@@ -1204,7 +1207,7 @@ Partial Class HTRInstPDD
         '
         Me.TxtProbeAnt3LFBRefLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.TxtProbeAnt3LFBRefLvl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtProbeAnt3LFBRefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3LFB, "RefLevel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Nothing, "N2"))
+        Me.TxtProbeAnt3LFBRefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscInstallAnt3LFB, "RefLevel", True, System.Windows.Forms.DataSourceUpdateMode.Never, Nothing, "N2"))
         Me.TxtProbeAnt3LFBRefLvl.ForeColor = System.Drawing.Color.White
         Me.TxtProbeAnt3LFBRefLvl.Location = New System.Drawing.Point(400, 511)
         Me.TxtProbeAnt3LFBRefLvl.Margin = New System.Windows.Forms.Padding(0)

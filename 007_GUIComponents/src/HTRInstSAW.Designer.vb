@@ -152,7 +152,7 @@ Partial Class HTRInstSAW
         'PcbStatusLed
         '
         Me.PcbStatusLed.BackColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
-        Me.PcbStatusLed.DataBindings.Add(New System.Windows.Forms.Binding("Image", Me.BscSAW, "DiagImage", True))
+        Me.PcbStatusLed.DataBindings.Add(New System.Windows.Forms.Binding("Image", Me.BscSAW, "DiagImage", True, System.Windows.Forms.DataSourceUpdateMode.OnValidation, New System.Drawing.Bitmap(1, 1)))
         Me.PcbStatusLed.Location = New System.Drawing.Point(960, 95)
         Me.PcbStatusLed.Margin = New System.Windows.Forms.Padding(0)
         Me.PcbStatusLed.Name = "PcbStatusLed"
@@ -193,7 +193,7 @@ Partial Class HTRInstSAW
         '
         Me.LblRecWorkPointVal.AutoSize = True
         Me.LblRecWorkPointVal.BackColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
-        Me.LblRecWorkPointVal.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscSAW, "PhaseCode", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.LblRecWorkPointVal.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscSAW, "PhaseCode", True, System.Windows.Forms.DataSourceUpdateMode.Never))
         Me.LblRecWorkPointVal.Font = New System.Drawing.Font("Century Gothic", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblRecWorkPointVal.Location = New System.Drawing.Point(984, 95)
         Me.LblRecWorkPointVal.Margin = New System.Windows.Forms.Padding(0)

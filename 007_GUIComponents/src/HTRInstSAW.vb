@@ -187,6 +187,9 @@ Public Class HTRInstSAW
 
     Protected Overridable Sub ObjHTR_EvtSensorDiagnostic(sender_ As Reader.Reader, e_ As SensorDiagnosticEvtArgs) Handles ObjHTR.EvtSensorDiagnostic
         UpdateStatusTimeLastReception()
+        ' The recommended working point is bound to the shown sensor's row; Mono's binding does
+        ' not push a change of that row, so the value is read again on each diagnostic.
+        LblRecWorkPointVal.DataBindings(0).ReadValue()
         ' The chart refreshes only for a diagnostic of the selected sensor, only while its tab is
         ' shown, and only when the history is not frozen.
         If selectedSAW IsNot Nothing AndAlso selectedSAW.ID = e_.SAWSensorID AndAlso _

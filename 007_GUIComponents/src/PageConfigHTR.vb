@@ -436,7 +436,6 @@ Public Class PageConfigHTR
                     Else
                         ' The user refused, so the radio buttons are put back to the device's
                         ' current unit instead of sending SetTempUnit.
-                        booTempUnitChangeCancelled = True
                         Invoke(New TempUnitDisplayer(AddressOf DisplayTempUnit))
                     End If
                 End If

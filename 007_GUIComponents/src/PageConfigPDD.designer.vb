@@ -187,6 +187,7 @@ Partial Class PageConfigPDD
         Me.ChbProbeAnt1.TabIndex = 10
         Me.ChbProbeAnt1.Text = "PROBE ANTENNA 1A && 1B OFF"
         Me.ChbProbeAnt1.TextAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.ChbProbeAnt1.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.ChbProbeAnt1.UseVisualStyleBackColor = False
         '
         'BscAnt1
@@ -240,6 +241,7 @@ Partial Class PageConfigPDD
         Me.ChbProbeAnt2.TabIndex = 12
         Me.ChbProbeAnt2.Text = "PROBE ANTENNA 2A && 2B OFF"
         Me.ChbProbeAnt2.TextAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.ChbProbeAnt2.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.ChbProbeAnt2.UseVisualStyleBackColor = False
         '
         'BscAnt2
@@ -269,6 +271,7 @@ Partial Class PageConfigPDD
         Me.ChbProbeAnt3.TabIndex = 14
         Me.ChbProbeAnt3.Text = "PROBE ANTENNA 3A && 3B OFF"
         Me.ChbProbeAnt3.TextAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.ChbProbeAnt3.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.ChbProbeAnt3.UseVisualStyleBackColor = False
         '
         'BscAnt3

@@ -47,6 +47,7 @@ Partial Class PageConfigSAW
         '
         Me.DgvAvailableSAW.AllowDrop = True
         Me.DgvAvailableSAW.AllowUserToAddRows = False
+        Me.DgvAvailableSAW.AllowUserToDeleteRows = False
         Me.DgvAvailableSAW.AllowUserToResizeColumns = False
         Me.DgvAvailableSAW.AllowUserToResizeRows = False
         Me.DgvAvailableSAW.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _

@@ -384,14 +384,23 @@ Public Class PageConfigSAW
         Try
             ' Remove the row from the available SAWs list if accepted
             If PreDeleteAvailableSAW(DgvAvailableSAW.CurrentRow) = True Then
-                ' UserDeletingRow is raised only when the user deletes with the keyboard, not for
-                ' this programmatic removal, so PreDeleteAvailableSAW is called explicitly first.
-                ' Removing the bound grid row also removes the underlying SAW_SENSOR row.
-                DgvAvailableSAW.Rows.Remove(DgvAvailableSAW.CurrentRow)
+                ' PreDeleteAvailableSAW is called explicitly first, as no UserDeletingRow is raised
+                ' here. The SAW_SENSOR row itself is deleted, which takes its grid row away (Mono's
+                ' Rows.Remove on a bound grid leaves the data row in place).
+                SAWSensorRow(DgvAvailableSAW.CurrentRow).Delete()
                 PostDeleteAvailableSAW()
             End If
         Catch
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The Delete key deletes the selected sensor as the DELETE SENSOR link does. The grid deletes
+    ''' no row itself (AllowUserToDeleteRows is off): Mono's grid raises no UserDeletingRow for that
+    ''' key, so it would drop the row without the confirmation and leave the sensor's file.
+    ''' </summary>
+    Private Sub DgvAvailableSAW_KeyDown(sender As Object, e As KeyEventArgs) Handles DgvAvailableSAW.KeyDown
+        If e.KeyCode = Keys.Delete Then LklDeleteSensor_LinkClicked(sender, Nothing)
     End Sub
 
     ''' <summary>
@@ -481,8 +490,9 @@ Public Class PageConfigSAW
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     Private Sub DgvAvailableSAW_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles DgvAvailableSAW.UserDeletingRow
-        ' This runs when the user deletes with the keyboard. The row is kept if the user declines
-        ' the confirmation or the file cannot be deleted.
+        ' This runs only if the grid deletes rows itself (AllowUserToDeleteRows, off: the Delete
+        ' key goes through DgvAvailableSAW_KeyDown). The row is kept if the user declines the
+        ' confirmation or the file cannot be deleted.
         Try
             ' Remove the row from the available SAWs list if accepted
             e.Cancel = Not PreDeleteAvailableSAW(e.Row)

@@ -143,6 +143,7 @@ Partial Class SensorGroup
         '
         Me.DgvSAW.AllowDrop = True
         Me.DgvSAW.AllowUserToAddRows = False
+        Me.DgvSAW.AllowUserToDeleteRows = False
         Me.DgvSAW.AllowUserToResizeColumns = False
         Me.DgvSAW.AllowUserToResizeRows = False
         Me.DgvSAW.AutoGenerateColumns = False

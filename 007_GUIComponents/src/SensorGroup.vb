@@ -171,6 +171,18 @@ Public Class SensorGroup
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The Delete key hands each selected sensor to DgvSAW_UserDeletingRow. The grid deletes no
+    ''' row itself (AllowUserToDeleteRows is off): Mono's grid raises no UserDeletingRow for that
+    ''' key and would delete the sensor's place from HTR_SAW.
+    ''' </summary>
+    Private Sub DgvSAW_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles DgvSAW.KeyDown
+        If e.KeyCode <> Keys.Delete Then Exit Sub
+        For Each row As DataGridViewRow In DgvSAW.SelectedRows
+            DgvSAW_UserDeletingRow(sender, New DataGridViewRowCancelEventArgs(row))
+        Next
+    End Sub
+
     'Handle droping of sensors on DGV_SAW
     Private Sub DgvSAW_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles DgvSAW.DragDrop
         Try

@@ -270,6 +270,16 @@ Public Class WorkPtsCharts
             ' constructor throw, so Nothing is returned.
             Dim image As Bitmap = New Bitmap(rectTabMeas.Width, rectTabMeas.Height, Imaging.PixelFormat.Format32bppArgb)
             Me.DrawToBitmap(image, rectTabMeas)
+            ' Mono's DrawToBitmap leaves out the child controls, so each visible one is drawn in
+            ' place, the ones behind first.
+            Dim drawChildren As Action(Of Control) = Nothing
+            drawChildren = Sub(parent_ As Control)
+                               For Each ctl As Control In parent_.Controls.Cast(Of Control).Reverse().Where(Function(c) c.Visible)
+                                   ctl.DrawToBitmap(image, New Rectangle(Me.PointToClient(ctl.PointToScreen(Point.Empty)), ctl.Size))
+                                   drawChildren(ctl)
+                               Next
+                           End Sub
+            drawChildren(Me)
             Return image
         Catch ex As Exception
             ErrorManager.ProcessError(ex)

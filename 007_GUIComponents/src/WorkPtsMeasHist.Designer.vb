@@ -277,7 +277,7 @@ Partial Class WorkPtsMeasHist
         Me.Size = New System.Drawing.Size(1280, 64)
         CType(Me.DtsGUI, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BscDiags, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.BscDiags.Sort = "PubID asc"
+        Me.BscDiags.Sort = "PubID desc"
         CType(Me.DgvDiags, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 

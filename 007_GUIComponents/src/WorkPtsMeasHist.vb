@@ -63,8 +63,8 @@ Public Class WorkPtsMeasHist
                 ' All clauses must match at once; this replaces the designer's "PubID=-1", which
                 ' keeps the grid empty until the first update.
                 BscDiags.Filter = Join(lst.ToArray, " AND ")
-                ' Reselects after filtering so idPub matches the new first row, the lowest PubID
-                ' given the ascending sort.
+                ' Reselects after filtering so idPub matches the new first row, the newest one
+                ' given the descending sort.
                 Select1stPub()
                 Return True
             Else

@@ -663,8 +663,8 @@ Partial Public Class Reader
     Protected Sub TransmiPDDFilter()
         If CommFirefly Is Nothing Then Exit Sub
         CommFirefly.SetPDDFilter(Me.booPDDFilterEnabledGUI,
-                                 Nothing,
-                                 Nothing)
+                                 AddressOf CallbackDoneSetPDDFilter,
+                                 AddressOf CallbackFailSetPDDFilter)
     End Sub
 
     Protected Sub CallbackDoneSetPDDFilter(ByVal sender As Object,

@@ -409,7 +409,7 @@ Partial Public Class Reader
     ''' <summary>
     ''' Saw phases
     ''' </summary>
-    Protected objPhases As SAWPhases
+    Protected objPhases As New SAWPhases
 
     ''' <summary>
     ''' Number of response received from the board

@@ -86,7 +86,7 @@ Partial Class Program
         Me.LblQuit.Location = New System.Drawing.Point(1236, 2)
         Me.LblQuit.Margin = New System.Windows.Forms.Padding(0)
         Me.LblQuit.Name = "LblQuit"
-        Me.LblQuit.Size = New System.Drawing.Size(44, 17)
+        Me.LblQuit.Size = New System.Drawing.Size(44, 18)
         Me.LblQuit.TabIndex = 110
         Me.LblQuit.Text = "X"
         Me.LblQuit.TextAlign = System.Drawing.ContentAlignment.MiddleCenter

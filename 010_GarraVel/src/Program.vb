@@ -172,6 +172,8 @@ Public Class Program
         Try
             ' init grid and INI File return lists
             Me.InitTexts()
+            ' InitTexts shows the empty address: the chosen card's address is shown again.
+            Me.RbcNetworkCards_DropDownItemClicked(Me.RbcNetworkCards, New RibbonItemEventArgs(Me.RbcNetworkCards.SelectedItem))
             'reinit here other texts of other dialog and user controls
             Me.UscHtrFeatures.ReinitTexts()
         Catch ex As Exception
@@ -475,7 +477,8 @@ Public Class Program
                 strText = Core.Tools.Plurial("reader", nbHTR) + " found."
                 img = My.Resources.Transceiver16
             End If
-            Me.SetCommStatus(strText, Me.ForeColor, img)
+            ' While scanning the progress bar stays shown with the scan's progress.
+            Me.SetCommStatus(strText, Me.ForeColor, img, If(Me.booDiscovering, CByte(Me.TspMain.Value), CByte(&HFF)))
         Catch ex As Exception
             ErrorManager.ProcessError(ex, "")
         End Try

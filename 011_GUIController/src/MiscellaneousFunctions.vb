@@ -10,11 +10,14 @@ Public NotInheritable Class MiscellaneousFunctions
     ''' <summary>
     ''' Prepares the DataSet of the program: its reference tables (alarm types, reader types,
     ''' antenna pairs, diagnostic results, phases, PDD channels) are filled, or refilled, before
-    ''' the main form reads them.
+    ''' the main form reads them, and the SAW sensor files imported earlier are loaded into
+    ''' SAW_SENSOR, the available sensors of the SAW configuration page.
     ''' </summary>
     Public Shared Sub InitDataSet()
         Try
             DSController.DtsGUI.AutoFill()
+            SAWSensor.SAWTools.LoadSawSensorsFromDirectory(DataSaveInFile.SAW_SENSOR_DATA_DIRECTORY, Nothing)
+            DSController.DtsGUI.SAW_SENSOR.AcceptChanges()
         Catch ex As Exception
             ErrorManager.ProcessError(ex, "")
         End Try

@@ -71,10 +71,17 @@ Usage: mono ReaderStandIn.exe [options]      (each option as --name value or --n
   --product N         product id, decimal or &H hex                   (default &H2262)
   --fw A.B.C          main firmware version                           (default 3.1.0)
   --fw-pdd A.B.C      PDD board firmware version                      (default 1.2.0)
+  --no-pdd            a reader without a PDD board: the scan says STATUS None and
+                      every PDD request fails
+  --pdd-silent L      comma-separated PDD probes (1-3) whose antenna gives no signal: they
+                      publish no measure, and their base/reference level procedures run to
+                      their end without finding a level
   --mode NAME         mode after start and after each reset           (default Idle)
   --measure-modes L   comma-separated modes that publish measures
                       (default Measure,Measurement,Fast,MSE,OperationnalMode,sensia,PDD,
                        AM_SENSOR_QUICK_VIEW,Synthetizer,AlgoPDD; compared without case)
+  --refuse-modes L    comma-separated modes the reader cannot enter: SET Mode
+                      answers FAIL (default none; compared without case)
   --period MS         time between two publication rounds             (default 1000)
   --delay MS          time between an ACK and its DONE/FAIL or data   (default 20)
   --verbose           also log every publication sent
@@ -99,9 +106,12 @@ data blocks, and the data must begin with the new version's three ASCII digits (
     Public Mode As String = "Idle"
     Public MeasureModes As String() = {"Measure", "Measurement", "Fast", "MSE", "OperationnalMode", "sensia", "PDD",
                                        "AM_SENSOR_QUICK_VIEW", "Synthetizer", "AlgoPDD"}
+    Public RefuseModes As String() = {}
     Public PeriodMs As Integer = 1000
     Public DelayMs As Integer = 20
     Public Verbose As Boolean
+    Public NoPdd As Boolean
+    Public PddSilent As Integer() = {}
     Public Help As Boolean
 
     ''' <summary>
@@ -119,9 +129,10 @@ data blocks, and the data must begin with the new version's three ASCII digits (
             Select Case strName
                 Case "--help", "-h", "-?" : Help = True : i += 1 : Continue While
                 Case "--verbose", "-v" : Verbose = True : i += 1 : Continue While
+                Case "--no-pdd" : NoPdd = True : i += 1 : Continue While
             End Select
             If Not {"--serial", "--name", "--address", "--dialog-port", "--pubs-port", "--reset-port", "--discovery-port", "--product",
-                    "--fw", "--fw-pdd", "--mode", "--measure-modes", "--period", "--delay"}.Contains(strName) Then Return "unknown option " & strName
+                    "--fw", "--fw-pdd", "--mode", "--measure-modes", "--refuse-modes", "--period", "--delay", "--pdd-silent"}.Contains(strName) Then Return "unknown option " & strName
             If strValue Is Nothing Then
                 If i + 1 >= args.Length Then Return "missing value for " & strName
                 strValue = args(i + 1)
@@ -159,6 +170,14 @@ data blocks, and the data must begin with the new version's three ASCII digits (
                     If strName = "--fw" Then FWVersion = strValue Else FWVersionPDD = strValue
                 Case "--mode" : Mode = strValue
                 Case "--measure-modes" : MeasureModes = strValue.Split({","c}, StringSplitOptions.RemoveEmptyEntries)
+                Case "--pdd-silent"
+                    Dim lst As New List(Of Integer)
+                    For Each strID In strValue.Split({","c}, StringSplitOptions.RemoveEmptyEntries)
+                        If Not Integer.TryParse(strID, n) OrElse n < 1 OrElse n > StandInReader.NB_PROBES Then Return "--pdd-silent needs probe numbers from 1 to 3"
+                        lst.Add(n)
+                    Next
+                    PddSilent = lst.ToArray()
+                Case "--refuse-modes" : RefuseModes = strValue.Split({","c}, StringSplitOptions.RemoveEmptyEntries)
             End Select
         End While
         If PubsPort < 0 Then PubsPort = DialogPort + 1

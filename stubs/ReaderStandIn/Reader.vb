@@ -53,7 +53,7 @@ Public Class StandInReader
     Private Shared ReadOnly GROUP_TYPES As String() = {"MAIN_BUS", "CIRCUIT_BREAKER_UP", "CIRCUIT_BREAKER_DOWN",
                                                        "CABLE_COMPARTMENT_UPPER_LANDING", "CABLE_COMPARTMENT_LOWER_LANDING", "CUSTOM"}
     ''' <summary> Scan modes in which no SAW is scanned (compared without case).
-    Private Shared ReadOnly NO_SCAN As String() = {"", "Scan_Off", "SetSAWPassThrough", "UNKNOWN"}
+    Private Shared ReadOnly NO_SCAN As String() = {"", "Scan_Off", "UNKNOWN"}
     Private Shared ReadOnly INV As CultureInfo = CultureInfo.InvariantCulture
 
     Private ReadOnly Opt As Options
@@ -68,7 +68,8 @@ Public Class StandInReader
     Private strName As String
     ' Clock: the reader's time is UTC plus what the last SET UTCDateTime moved it by.
     Private tsClock As TimeSpan = TimeSpan.Zero
-    ' Nothing until the client sets a unit; READ then echoes the client's own spelling (§7).
+    ' Nothing until the client sets a unit; READ then echoes the client's own spelling (§7), and
+    ' the scan reports Celsius.
     Private strTempUnit As String = Nothing
     Private strMode As String
     Private strScanMode As String = ""
@@ -301,6 +302,7 @@ Public Class StandInReader
     ''' Returns the data object of a READ, True (DONE), False (FAIL), or Nothing (ACK alone).
     ''' </summary>
     Private Function Dispatch(p As Peer, tag As String, value As Object, lstAfter As List(Of Action)) As Object
+        If Opt.NoPdd AndAlso tag.Contains("PDD") Then Return False
         Select Case tag
             Case "READ" : Return Read(p, Item(AsDict(value), "HTR"))
             Case "SET" : Return DoSet(value, lstAfter)
@@ -339,6 +341,7 @@ Public Class StandInReader
         Dim path As String = Walk(htr, leaf)
         Dim id As Integer = -1
         Int(Item(AsDict(leaf), "ID"), 0, 65535, id)
+        If Opt.NoPdd AndAlso (path.StartsWith("PDD/") OrElse path.EndsWith("PDD")) Then Return False
         Select Case path
             Case "Group" : Return Pick("Group", dicGroups, id, ID_ALL_CFG)
             Case "SAW/Sensor" : Return Pick("SAW", dicSaws, id, ID_ALL_CFG)
@@ -400,8 +403,7 @@ Public Class StandInReader
 
     Private Function ShiftPhase(sawID As Integer) As Integer
         If dicShift.ContainsKey(sawID) Then Return dicShift(sawID)
-        If sawID < 1 OrElse sawID > NB_SAW Then Return 8
-        Return NaturalPhase(sawID, 0)
+        Return 8 ' no working point committed on this SAW
     End Function
 
     ''' <summary>
@@ -434,9 +436,10 @@ Public Class StandInReader
         Dim n As Integer
         Dim isBool As Boolean = TypeOf leaf Is Boolean
         Dim b As Boolean = isBool AndAlso CBool(leaf)
+        If Opt.NoPdd AndAlso path.StartsWith("PDD/") Then Return False
         Select Case path
             Case "Mode"
-                If String.IsNullOrEmpty(s) Then Return False
+                If String.IsNullOrEmpty(s) OrElse Opt.RefuseModes.Any(Function(m) String.Equals(m, s, StringComparison.OrdinalIgnoreCase)) Then Return False
                 lstApply.Add(Sub()
                                  ' Leaving a mode ends its SAW scan. The mode is confirmed by a publication.
                                  If s <> strMode Then strScanMode = ""
@@ -468,8 +471,16 @@ Public Class StandInReader
             Case "Algo/Install/PhaseForShiftedCalib"
                 If Not Int(leaf, 0, 8, n) Then Return False
                 lstApply.Add(Sub()
-                                 dicShift(intFocus) = n
-                                 lstAfter.Add(Sub() Net.Publish(Json.Write(Obj("PUB_F0_SHIFTED", Obj("PhaseForShiftedCalib", n))), True))
+                                 ' The focused SAW is committed at phase n only where its diagnostic
+                                 ' finds a resonance; PUB_F0_SHIFTED then carries 0 (the client's
+                                 ' None: nothing left to shift), else 8 (a phase not allowed).
+                                 Dim ok As Boolean = intFocus > 0 AndAlso n < 8 AndAlso PhaseFound(intFocus, 0, n)
+                                 If ok Then
+                                     dicCommSaw(intFocus) = Obj("ID", intFocus, "PhaseCode", n, "ForcedPhaseCode", If(n = NaturalPhase(intFocus, 0), 0, 1))
+                                     dicShift(intFocus) = n
+                                     lngCommissionedAt = UnixNow()
+                                 End If
+                                 lstAfter.Add(Sub() Net.Publish(Json.Write(Obj("PUB_F0_SHIFTED", Obj("PhaseForShiftedCalib", If(ok, 0, 8)))), True))
                              End Sub)
             Case "PDD/MainsFreq"
                 If Not Num(leaf, d) OrElse d <= 0 OrElse d > 1000 Then Return False
@@ -619,7 +630,8 @@ Public Class StandInReader
 
     ''' <summary>
     ''' SET_COMMISSIONING_PDD: after the DONE, each probe's base or reference level procedure
-    ''' runs, publishing its progress from 0 to 100; the levels are stored just before 100.
+    ''' runs, publishing its progress from 0 to 100; the levels are stored just before 100, but
+    ''' for a silent probe (--pdd-silent), which leaves its commissioning as it was.
     ''' </summary>
     Private Function CommissionProbes(value As Object, lstAfter As List(Of Action)) As Boolean
         Dim items As Object() = TryCast(value, Object())
@@ -646,7 +658,7 @@ Public Class StandInReader
         For Each job In lstJobs
             For v As Integer = 0 To 100 Step 10
                 Thread.Sleep(Math.Max(20, Opt.PeriodMs \ 10))
-                If v = 100 Then
+                If v = 100 AndAlso Not Opt.PddSilent.Contains(job.Item1) Then
                     SyncLock Gate
                         Calibrate(job.Item1, job.Item2, SecondsOf(Clock()))
                     End SyncLock
@@ -769,7 +781,7 @@ Public Class StandInReader
             Dim eth As EthernetSettings = EthernetNow(local)
             Dim d As Dictionary(Of String, Object) = Obj(
                 "IPAddress", eth.IPAddress, "IPNetworkMask", eth.IPNetworkMask, "IPGateway", eth.IPGateway,
-                "SNMain10Chars", strSN, "SNMain", 0, "SNPDD10Chars", strSNPDD, "SNPDD", 0, "STATUS", "Alive",
+                "SNMain10Chars", strSN, "SNMain", 0, "SNPDD10Chars", strSNPDD, "SNPDD", 0, "STATUS", If(Opt.NoPdd, "None", "Alive"),
                 "Product", Opt.Product, "BoardID", Opt.Product, "BoardEquipment", {"SAW", "PDD"},
                 "FWVersion", strFW, "FWVersionPDD", strFWPDD, "FFVersion", "4", "MBVersion", "1",
                 "TransceiverName", strName, "ModbusNetworkAddress", objRs.Address,
@@ -777,7 +789,7 @@ Public Class StandInReader
                 "HTRMode", strMode, "SocketClientConnectState", If(Net.DialogConnected, "CONNECTED", "DISCONNECTED"),
                 "FireflyDialogPort", Opt.DialogPort, "SAWCommissioned", blnCommissioned,
                 "SDCardStatus", strSdStatus, "SDCardTotal", intSdTotal, "SDCardFree", intSdFree)
-            If strTempUnit IsNot Nothing Then d("TempUnit") = strTempUnit
+            d("TempUnit") = If(strTempUnit, "Celsius")
             Return Json.Write(d)
         End SyncLock
     End Function
@@ -838,6 +850,13 @@ Public Class StandInReader
         Return (id * 3 + resonator) Mod 8
     End Function
 
+    ''' <summary> The diagnostic finds a resonance at the selected phase and its two neighbours, when the SAW answers.
+    Private Function PhaseFound(id As Integer, resonator As Integer, ph As Integer) As Boolean
+        Dim sel As Integer = NaturalPhase(id, resonator)
+        Return IsConfigured(dicSaws(id)) AndAlso Resonators(dicSaws(id)) IsNot Nothing AndAlso dblTxPower >= -25 AndAlso
+               Math.Min((ph - sel + 8) Mod 8, (sel - ph + 8) Mod 8) <= 1
+    End Function
+
     ''' <summary> One round of measures: each configured SAW, each configured probe's three channels, the environment.
     Private Function Measures(dte As DateTime) As List(Of Dictionary(Of String, Object))
         Dim lst As New List(Of Dictionary(Of String, Object))
@@ -851,7 +870,7 @@ Public Class StandInReader
                                             "Rssi", rssi.ToString(INV))))
         Next
         For Each kv In dicProbes
-            If Not IsConfigured(kv.Value) OrElse Equals(Item(kv.Value, "Enabled"), False) Then Continue For
+            If Opt.NoPdd OrElse Opt.PddSilent.Contains(kv.Key) OrElse Not IsConfigured(kv.Value) OrElse Equals(Item(kv.Value, "Enabled"), False) Then Continue For
             Dim cal As PddCalibration = dicCommPdd(kv.Key)
             For c As Integer = 0 To 2
                 Dim level As Double = PddLevel(kv.Key, c, secs)
@@ -868,14 +887,16 @@ Public Class StandInReader
     End Function
 
     ''' <summary>
-    ''' One step of the SAW scan (install, focus, diagnostic loop): the next SAW (or the focused
-    ''' one in FOCUS), PUB_INSTALL_SAW_CURRENT when it changes, 2 × 8 PUB_ALGO_DEBUG, then its
-    ''' PUB_ALGO_SENSOR_DIAGNOSTIC. Frequencies follow each resonator's f0, CTF1 and CTF2.
+    ''' One step of the SAW scan (install, focus, diagnostic loop): the next SAW (the focused one
+    ''' while a SAW is focused), PUB_INSTALL_SAW_CURRENT when it changes, 2 × 8 PUB_ALGO_DEBUG, then its
+    ''' PUB_ALGO_SENSOR_DIAGNOSTIC. Frequencies, in Hz like the f0 they are drawn against, follow
+    ''' each resonator's f0, CTF1 and CTF2; each phase's temperature strays 3 °C per phase step
+    ''' from the selected phase's.
     ''' </summary>
     Private Function ScanStep(dte As DateTime) As List(Of Dictionary(Of String, Object))
         Dim lst As New List(Of Dictionary(Of String, Object))
         Dim ids As List(Of Integer)
-        If String.Equals(strScanMode, "FOCUS", StringComparison.OrdinalIgnoreCase) AndAlso intFocus > 0 Then
+        If intFocus > 0 Then
             ids = New List(Of Integer) From {intFocus}
         Else
             ids = dicSaws.Where(Function(kv) IsConfigured(kv.Value)).Select(Function(kv) kv.Key).ToList()
@@ -899,7 +920,7 @@ Public Class StandInReader
             Dim nbFound As Integer = 0
             For ph As Integer = 0 To 7
                 Dim dist As Integer = Math.Min((ph - sel + 8) Mod 8, (sel - ph + 8) Mod 8)
-                Dim found As Boolean = strResult = "FOUND" AndAlso dist <= 1
+                Dim found As Boolean = PhaseFound(id, r, ph)
                 If found Then nbFound += 1
                 Dim peak As Double = If(found, 1200 - 150 * dist, 120)
                 Dim spectrum(15) As Integer
@@ -908,11 +929,11 @@ Public Class StandInReader
                     spectrum(k) = CInt(peak / (1 + x * x))
                 Next
                 lst.Add(Obj("PUB_ALGO_DEBUG", Obj("ResIdx", r, "PhIdx", ph, "NbPts", 16, "Result", If(found, "FOUND", "NOT_FOUND"),
-                                                  "FreqStart", Math.Round((f - 200000.0) / 1000000.0, 4), "FreqStop", Math.Round((f + 200000.0) / 1000000.0, 4),
-                                                  "FreqStep", Math.Round(400000.0 / 15 / 1000000.0, 5), "Offset", 0, "PowerTX", CInt(Math.Round(dblTxPower)),
+                                                  "FreqStart", Math.Round(f - 200000.0), "FreqStop", Math.Round(f + 200000.0),
+                                                  "FreqStep", Math.Round(400000.0 / 15, 1), "Offset", 0, "PowerTX", CInt(Math.Round(dblTxPower)),
                                                   "MagDbmDiff", Math.Round(10 * Math.Log10(peak / 120), 2), "Mag", CInt(peak),
-                                                  "Freq", Math.Round(f / 1000000.0, 4), "MMFR", Math.Round(peak / 1500, 3), "SpectrumMag", spectrum,
-                                                  "Temp", ToUnit(t), "PathLoss", loss)))
+                                                  "Freq", Math.Round(f), "MMFR", Math.Round(peak / 1500, 3), "SpectrumMag", spectrum,
+                                                  "Temp", ToUnit(t + 3 * (((ph - sel + 12) Mod 8) - 4)), "PathLoss", loss)))
             Next
             lstRes.Add(Obj("PhaseSelected", sel * 45, "NbPhasesDetected", nbFound, "FrequencyStDev", Math.Round(800 + 50 * (id Mod 5) + 100 * r, 1),
                            "MMFRMean", Math.Round(0.8 - 0.02 * r, 3), "PowerTx", Math.Round(dblTxPower, 1), "F0", Math.Round(f)))
