@@ -306,9 +306,8 @@ Partial Public Class DS_GUI_SWG
                 End If
                 ' SetModified is only allowed on an Unchanged row. Added and Modified rows keep
                 ' their state, and this marks a row as changed before the proposed value is
-                ' stored. A row in an edit (a bound control's) is left to its EndEdit, which
-                ' marks it changed: SetModified would replace the edit's proposed record.
-                If False AndAlso row.RowState = DataRowState.Unchanged AndAlso Not row.HasVersion(DataRowVersion.Proposed) Then
+                ' stored.
+                If row.RowState = DataRowState.Unchanged Then
                     row.SetModified()
                 End If
             Catch ex As Exception

@@ -216,13 +216,14 @@ Public Class PageConfigPDD : Inherits PageConfigBase
     End Sub
 
     Private Sub BtnCancel_Click(sender As Object, e As EventArgs) Handles BtnCancel.Click
-        ' A switched probe is an edit of its row still pending in its binding source: it is
-        ' cancelled there, which shows the row's value again (Mono's RejectChanges cancels it
-        ' without telling the switch).
-        BscAnt1.CancelEdit()
-        BscAnt2.CancelEdit()
-        BscAnt3.CancelEdit()
         If ObjHTR IsNot Nothing Then ObjHTR.RestorePDD()
+        ' Under Mono, RejectChanges tells no binding of the values it puts back: the probe
+        ' switches read their rows again, and the same values they write back on reading are
+        ' rejected in turn.
+        BscAnt1.ResetBindings(False)
+        BscAnt2.ResetBindings(False)
+        BscAnt3.ResetBindings(False)
+        DSController.DtsGUI.RestoreConfigPDD()
     End Sub
 
 

@@ -456,7 +456,7 @@ Partial Class SensorGroup
         '
         Me.TxtGroupName.BackColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.TxtGroupName.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.TxtGroupName.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscGroup, "Name", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.TxtGroupName.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscGroup, "Name", True, System.Windows.Forms.DataSourceUpdateMode.OnValidation))
         Me.TxtGroupName.Font = New System.Drawing.Font("Century Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtGroupName.ForeColor = System.Drawing.Color.White
         Me.TxtGroupName.Location = New System.Drawing.Point(28, 15)

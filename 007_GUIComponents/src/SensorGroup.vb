@@ -289,6 +289,14 @@ Public Class SensorGroup
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A click on the relay box is committed at once, as the handler above does: Mono's grid
+    ''' raises no CurrentCellDirtyStateChanged.
+    ''' </summary>
+    Private Sub DgvParams_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DgvParams.CellContentClick
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = ColParamEnabled.Index Then DgvParams.CommitEdit(DataGridViewDataErrorContexts.Commit)
+    End Sub
+
     Private Sub DgvParams_CurrentCellChanged(sender As Object, e As EventArgs) Handles DgvParams.CurrentCellChanged
         Try
             ' Ending the edit on both the grid and the binding source pushes each change into the

@@ -315,6 +315,10 @@ Partial Public Class Reader
             intIndexSAWSaving = 0
 
             '/save GROUP changes
+            ' A group whose alarm thresholds (its GROUP_PARAM rows) changed is a changed group too.
+            For Each rowGroup As DS_GUI_SWG.GROUPRow In Me.dtrHTR.AllGroups
+                If rowGroup.RowState = DataRowState.Unchanged AndAlso DSController.DtsGUI.GROUP_PARAM.Select(rowGroup.GpaFilter).Any(Function(p) p.RowState = DataRowState.Modified) Then rowGroup.SetModified()
+            Next
             tbl = DSController.DtsGUI.GROUP.GetChanges(DataRowState.Modified)
             ' Only modified group rows are sent; added or deleted group rows are not.
             If tbl Is Nothing OrElse tbl.Rows.Count = 0 Then
