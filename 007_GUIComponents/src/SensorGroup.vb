@@ -68,6 +68,9 @@ Public Class SensorGroup
             ' CboAntPair can find its value in the list when the group row becomes current.
             LoadAntennaPairs()
             BscGroup.Filter = objSAWGroup.Tuple.MyFilter
+            ' The bound controls read the group row again: under Mono they keep showing what was
+            ' typed before a Restore (RejectChanges) when the filter stays the same.
+            BscGroup.ResetBindings(False)
             Me.HTR = objSAWGroup.HTR
             DgvSAW.Refresh()
         Catch ex As Exception
