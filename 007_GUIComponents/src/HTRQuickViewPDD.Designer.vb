@@ -139,7 +139,7 @@ Partial Class HTRQuickViewPDD
         '
         Me.DmtAnt2LFBRatio.BackColor = System.Drawing.Color.Transparent
         Me.DmtAnt2LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2LFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt2LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2LFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "---", "N1"))
+        Me.DmtAnt2LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2LFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtAnt2LFBRatio.DecimalPlaces = 1
         Me.DmtAnt2LFBRatio.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt2LFBRatio.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -171,7 +171,7 @@ Partial Class HTRQuickViewPDD
         '
         Me.DmtAnt2MFBRatio.BackColor = System.Drawing.Color.Transparent
         Me.DmtAnt2MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2MFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt2MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2MFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "---", "N1"))
+        Me.DmtAnt2MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2MFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtAnt2MFBRatio.DecimalPlaces = 1
         Me.DmtAnt2MFBRatio.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt2MFBRatio.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -203,7 +203,7 @@ Partial Class HTRQuickViewPDD
         '
         Me.DmtAnt2HFBRatio.BackColor = System.Drawing.Color.Transparent
         Me.DmtAnt2HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2HFB, "Calibrated", True))
-        Me.DmtAnt2HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2HFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "---", "N1"))
+        Me.DmtAnt2HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2HFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtAnt2HFBRatio.DecimalPlaces = 1
         Me.DmtAnt2HFBRatio.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt2HFBRatio.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -235,7 +235,7 @@ Partial Class HTRQuickViewPDD
         '
         Me.DmtAnt2LFBEPPC.BackColor = System.Drawing.Color.Transparent
         Me.DmtAnt2LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2LFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt2LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2LFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "---", "N1"))
+        Me.DmtAnt2LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2LFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtAnt2LFBEPPC.DecimalPlaces = 1
         Me.DmtAnt2LFBEPPC.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt2LFBEPPC.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -261,7 +261,7 @@ Partial Class HTRQuickViewPDD
         '
         Me.DmtAnt2MFBEPPC.BackColor = System.Drawing.Color.Transparent
         Me.DmtAnt2MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2MFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt2MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2MFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "---", "N1"))
+        Me.DmtAnt2MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2MFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtAnt2MFBEPPC.DecimalPlaces = 1
         Me.DmtAnt2MFBEPPC.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt2MFBEPPC.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -287,7 +287,7 @@ Partial Class HTRQuickViewPDD
         '
         Me.DmtAnt2HFBEPPC.BackColor = System.Drawing.Color.Transparent
         Me.DmtAnt2HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2HFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt2HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2HFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "---", "N1"))
+        Me.DmtAnt2HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2HFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtAnt2HFBEPPC.DecimalPlaces = 1
         Me.DmtAnt2HFBEPPC.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt2HFBEPPC.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -313,7 +313,7 @@ Partial Class HTRQuickViewPDD
         '
         Me.DmtAnt3LFBRatio.BackColor = System.Drawing.Color.Transparent
         Me.DmtAnt3LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3LFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt3LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3LFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "---", "N1"))
+        Me.DmtAnt3LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3LFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtAnt3LFBRatio.DecimalPlaces = 1
         Me.DmtAnt3LFBRatio.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt3LFBRatio.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -339,7 +339,7 @@ Partial Class HTRQuickViewPDD
         '
         Me.DmtAnt3MFBRatio.BackColor = System.Drawing.Color.Transparent
         Me.DmtAnt3MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3MFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt3MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3MFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "---", "N1"))
+        Me.DmtAnt3MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3MFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtAnt3MFBRatio.DecimalPlaces = 1
         Me.DmtAnt3MFBRatio.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt3MFBRatio.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -365,7 +365,7 @@ Partial Class HTRQuickViewPDD
         '
         Me.DmtAnt3HFBRatio.BackColor = System.Drawing.Color.Transparent
         Me.DmtAnt3HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3HFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt3HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3HFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "---", "N1"))
+        Me.DmtAnt3HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3HFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtAnt3HFBRatio.DecimalPlaces = 1
         Me.DmtAnt3HFBRatio.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt3HFBRatio.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -391,7 +391,7 @@ Partial Class HTRQuickViewPDD
         '
         Me.DmtAnt3LFBEPPC.BackColor = System.Drawing.Color.Transparent
         Me.DmtAnt3LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3LFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt3LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3LFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "---", "N1"))
+        Me.DmtAnt3LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3LFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtAnt3LFBEPPC.DecimalPlaces = 1
         Me.DmtAnt3LFBEPPC.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt3LFBEPPC.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -417,7 +417,7 @@ Partial Class HTRQuickViewPDD
         '
         Me.DmtAnt3MFBEPPC.BackColor = System.Drawing.Color.Transparent
         Me.DmtAnt3MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3MFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt3MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3MFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "---", "N1"))
+        Me.DmtAnt3MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3MFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtAnt3MFBEPPC.DecimalPlaces = 1
         Me.DmtAnt3MFBEPPC.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt3MFBEPPC.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -443,7 +443,7 @@ Partial Class HTRQuickViewPDD
         '
         Me.DmtAnt3HFBEPPC.BackColor = System.Drawing.Color.Transparent
         Me.DmtAnt3HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3HFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt3HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3HFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "---", "N1"))
+        Me.DmtAnt3HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3HFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtAnt3HFBEPPC.DecimalPlaces = 1
         Me.DmtAnt3HFBEPPC.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt3HFBEPPC.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -826,7 +826,7 @@ Partial Class HTRQuickViewPDD
         '
         Me.DmtAnt1HFBEPPC.BackColor = System.Drawing.Color.Transparent
         Me.DmtAnt1HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1HFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt1HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1HFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "---", "N1"))
+        Me.DmtAnt1HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1HFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtAnt1HFBEPPC.DecimalPlaces = 1
         Me.DmtAnt1HFBEPPC.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt1HFBEPPC.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -852,7 +852,7 @@ Partial Class HTRQuickViewPDD
         '
         Me.DmtAnt1HFBRatio.BackColor = System.Drawing.Color.Transparent
         Me.DmtAnt1HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1HFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt1HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1HFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "---", "N1"))
+        Me.DmtAnt1HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1HFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtAnt1HFBRatio.DecimalPlaces = 1
         Me.DmtAnt1HFBRatio.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt1HFBRatio.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -878,7 +878,7 @@ Partial Class HTRQuickViewPDD
         '
         Me.DmtAnt1MFBEPPC.BackColor = System.Drawing.Color.Transparent
         Me.DmtAnt1MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1MFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt1MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1MFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "---", "N1"))
+        Me.DmtAnt1MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1MFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtAnt1MFBEPPC.DecimalPlaces = 1
         Me.DmtAnt1MFBEPPC.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt1MFBEPPC.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -904,7 +904,7 @@ Partial Class HTRQuickViewPDD
         '
         Me.DmtAnt1MFBRatio.BackColor = System.Drawing.Color.Transparent
         Me.DmtAnt1MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1MFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt1MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1MFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "---", "N1"))
+        Me.DmtAnt1MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1MFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtAnt1MFBRatio.DecimalPlaces = 1
         Me.DmtAnt1MFBRatio.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt1MFBRatio.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -930,7 +930,7 @@ Partial Class HTRQuickViewPDD
         '
         Me.DmtAnt1LFBEPPC.BackColor = System.Drawing.Color.Transparent
         Me.DmtAnt1LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1LFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt1LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1LFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "---", "N1"))
+        Me.DmtAnt1LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1LFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtAnt1LFBEPPC.DecimalPlaces = 1
         Me.DmtAnt1LFBEPPC.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt1LFBEPPC.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -956,7 +956,7 @@ Partial Class HTRQuickViewPDD
         '
         Me.DmtAnt1LFBRatio.BackColor = System.Drawing.Color.Transparent
         Me.DmtAnt1LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1LFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt1LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1LFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "---", "N1"))
+        Me.DmtAnt1LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1LFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtAnt1LFBRatio.DecimalPlaces = 1
         Me.DmtAnt1LFBRatio.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt1LFBRatio.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

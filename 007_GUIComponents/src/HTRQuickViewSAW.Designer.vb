@@ -133,7 +133,7 @@ Partial Public Class HTRQuickViewSAW
         Me.DmtSensor1.BackColor = System.Drawing.Color.Transparent
         Me.DmtSensor1.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW1, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.DmtSensor1.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW1, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor1.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW1, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "Double.NaN", "N1"))
+        Me.DmtSensor1.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW1, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtSensor1.DecimalPlaces = 1
         Me.DmtSensor1.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor1.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -165,7 +165,7 @@ Partial Public Class HTRQuickViewSAW
         Me.DmtSensor2.BackColor = System.Drawing.Color.Transparent
         Me.DmtSensor2.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW2, "Configured", True))
         Me.DmtSensor2.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW2, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor2.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW2, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "Double.NaN", "N1"))
+        Me.DmtSensor2.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW2, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtSensor2.DecimalPlaces = 1
         Me.DmtSensor2.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor2.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -197,7 +197,7 @@ Partial Public Class HTRQuickViewSAW
         Me.DmtSensor3.BackColor = System.Drawing.Color.Transparent
         Me.DmtSensor3.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW3, "Configured", True))
         Me.DmtSensor3.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW3, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor3.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW3, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "Double.NaN", "N1"))
+        Me.DmtSensor3.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW3, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtSensor3.DecimalPlaces = 1
         Me.DmtSensor3.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor3.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -229,7 +229,7 @@ Partial Public Class HTRQuickViewSAW
         Me.DmtSensor4.BackColor = System.Drawing.Color.Transparent
         Me.DmtSensor4.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW4, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.DmtSensor4.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW4, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor4.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW4, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "Double.NaN", "N1"))
+        Me.DmtSensor4.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW4, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtSensor4.DecimalPlaces = 1
         Me.DmtSensor4.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor4.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -261,7 +261,7 @@ Partial Public Class HTRQuickViewSAW
         Me.DmtSensor5.BackColor = System.Drawing.Color.Transparent
         Me.DmtSensor5.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW5, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.DmtSensor5.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW5, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor5.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW5, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "Double.NaN", "N1"))
+        Me.DmtSensor5.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW5, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtSensor5.DecimalPlaces = 1
         Me.DmtSensor5.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor5.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -293,7 +293,7 @@ Partial Public Class HTRQuickViewSAW
         Me.DmtSensor6.BackColor = System.Drawing.Color.Transparent
         Me.DmtSensor6.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW6, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.DmtSensor6.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW6, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor6.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW6, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "Double.NaN", "N1"))
+        Me.DmtSensor6.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW6, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtSensor6.DecimalPlaces = 1
         Me.DmtSensor6.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor6.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -325,7 +325,7 @@ Partial Public Class HTRQuickViewSAW
         Me.DmtSensor7.BackColor = System.Drawing.Color.Transparent
         Me.DmtSensor7.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW7, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.DmtSensor7.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW7, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor7.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW7, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "Double.NaN", "N1"))
+        Me.DmtSensor7.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW7, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtSensor7.DecimalPlaces = 1
         Me.DmtSensor7.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor7.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -357,7 +357,7 @@ Partial Public Class HTRQuickViewSAW
         Me.DmtSensor8.BackColor = System.Drawing.Color.Transparent
         Me.DmtSensor8.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW8, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.DmtSensor8.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW8, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor8.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW8, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "Double.NaN", "N1"))
+        Me.DmtSensor8.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW8, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtSensor8.DecimalPlaces = 1
         Me.DmtSensor8.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor8.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -389,7 +389,7 @@ Partial Public Class HTRQuickViewSAW
         Me.DmtSensor9.BackColor = System.Drawing.Color.Transparent
         Me.DmtSensor9.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW9, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.DmtSensor9.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW9, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor9.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW9, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "Double.NaN", "N1"))
+        Me.DmtSensor9.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW9, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtSensor9.DecimalPlaces = 1
         Me.DmtSensor9.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor9.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -421,7 +421,7 @@ Partial Public Class HTRQuickViewSAW
         Me.DmtSensor10.BackColor = System.Drawing.Color.Transparent
         Me.DmtSensor10.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW10, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.DmtSensor10.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW10, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor10.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW10, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "Double.NaN", "N1"))
+        Me.DmtSensor10.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW10, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtSensor10.DecimalPlaces = 1
         Me.DmtSensor10.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor10.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -453,7 +453,7 @@ Partial Public Class HTRQuickViewSAW
         Me.DmtSensor11.BackColor = System.Drawing.Color.Transparent
         Me.DmtSensor11.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW11, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.DmtSensor11.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW11, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor11.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW11, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "Double.NaN", "N1"))
+        Me.DmtSensor11.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW11, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtSensor11.DecimalPlaces = 1
         Me.DmtSensor11.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor11.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -485,7 +485,7 @@ Partial Public Class HTRQuickViewSAW
         Me.DmtSensor12.BackColor = System.Drawing.Color.Transparent
         Me.DmtSensor12.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW12, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.DmtSensor12.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW12, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor12.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW12, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "Double.NaN", "N1"))
+        Me.DmtSensor12.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW12, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtSensor12.DecimalPlaces = 1
         Me.DmtSensor12.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor12.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -517,7 +517,7 @@ Partial Public Class HTRQuickViewSAW
         Me.DmtSensor13.BackColor = System.Drawing.Color.Transparent
         Me.DmtSensor13.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW13, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.DmtSensor13.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW13, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor13.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW13, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "Double.NaN", "N1"))
+        Me.DmtSensor13.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW13, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtSensor13.DecimalPlaces = 1
         Me.DmtSensor13.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor13.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -549,7 +549,7 @@ Partial Public Class HTRQuickViewSAW
         Me.DmtSensor14.BackColor = System.Drawing.Color.Transparent
         Me.DmtSensor14.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW14, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.DmtSensor14.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW14, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor14.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW14, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "Double.NaN", "N1"))
+        Me.DmtSensor14.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW14, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtSensor14.DecimalPlaces = 1
         Me.DmtSensor14.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor14.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -581,7 +581,7 @@ Partial Public Class HTRQuickViewSAW
         Me.DmtSensor15.BackColor = System.Drawing.Color.Transparent
         Me.DmtSensor15.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW15, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.DmtSensor15.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW15, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor15.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW15, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "Double.NaN", "N1"))
+        Me.DmtSensor15.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW15, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtSensor15.DecimalPlaces = 1
         Me.DmtSensor15.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor15.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -613,7 +613,7 @@ Partial Public Class HTRQuickViewSAW
         Me.DmtSensor16.BackColor = System.Drawing.Color.Transparent
         Me.DmtSensor16.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW16, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.DmtSensor16.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW16, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor16.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW16, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "Double.NaN", "N1"))
+        Me.DmtSensor16.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW16, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtSensor16.DecimalPlaces = 1
         Me.DmtSensor16.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor16.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -645,7 +645,7 @@ Partial Public Class HTRQuickViewSAW
         Me.DmtSensor17.BackColor = System.Drawing.Color.Transparent
         Me.DmtSensor17.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW17, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.DmtSensor17.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW17, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor17.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW17, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "Double.NaN", "N1"))
+        Me.DmtSensor17.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW17, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtSensor17.DecimalPlaces = 1
         Me.DmtSensor17.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor17.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -677,7 +677,7 @@ Partial Public Class HTRQuickViewSAW
         Me.DmtSensor18.BackColor = System.Drawing.Color.Transparent
         Me.DmtSensor18.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW18, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.DmtSensor18.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW18, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor18.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW18, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, "Double.NaN", "N1"))
+        Me.DmtSensor18.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW18, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
         Me.DmtSensor18.DecimalPlaces = 1
         Me.DmtSensor18.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor18.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

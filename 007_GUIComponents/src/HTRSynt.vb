@@ -162,7 +162,7 @@ Partial Public Class HTRSynt
 
             Dim DgvCommit As DataGridView
             ' A table with no rows is passed as Nothing instead of its grid.
-            If DtsGUI.SAW_SENSOR.Rows.Count > 0 Then DgvCommit = DgvSAW Else DgvCommit = Nothing
+            If DtsGUI.HTR_SAW.Rows.Count > 0 Then DgvCommit = DgvSAW Else DgvCommit = Nothing
             Dim DgvInstall As DataGridView
             If DtsGUI.PDD_INSTALL.Rows.Count > 0 Then DgvInstall = DgvPDD Else DgvInstall = Nothing
             If DataSaveInFile.EditCommitReport(DgvCommit, DgvInstall, strPDFFile, ObjHTR) Then

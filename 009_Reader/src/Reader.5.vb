@@ -680,8 +680,8 @@ Partial Public Class Reader
 
     Public Sub BeginLoadPDDInstall()
         Try
-            ' The install table is purged before the request. If the request fails,
-            ' CallbackFailGetPDDInstall raises no event and the table stays empty.
+            ' The install table is purged before the request. If the request fails (no PDD
+            ' board), the table stays empty and EvtPDDInstallLoaded is raised all the same.
             DSController.DtsGUI.PurgeInstallPDD()
 
             CommFirefly.GetPDDCommissioning(AddressOf CallbackDoneGetPDDInstall,
@@ -726,6 +726,8 @@ Partial Public Class Reader
     Protected Sub CallbackFailGetPDDInstall(ByVal sender As Object,
                                            ByVal e As EventArgs)
         'fired by command request
+        ' As for the PDD configuration, the pages' load chains go on with an empty table.
+        OnEvtPDDInstallLoaded(e)
     End Sub
 
     ''' <summary>
