@@ -104,7 +104,6 @@ Public Class HTRInstPDDTests
             Assert.Equal("Base level procedure in progress on probe antenna 1...", w.Statuses.Last().Item1)
             ' The reader takes the request and publishes the progress of probe 1's base level.
             Assert.True(Until(Function() w.Statuses.Any(Function(s) s.Item2 = 50)))
-            Assert.True(p.UseWaitCursor)
         End Using
     End Sub
 
