@@ -42,33 +42,6 @@ Public Class HomeTests
         End Sub
     End Class
 
-    ''' <summary>
-    ''' Answers the message boxes that open, in turn with the answers given (OK once they run out),
-    ''' and keeps their texts.
-    ''' </summary>
-    Private Class MessageBoxes
-        Implements IDisposable
-
-        Public ReadOnly Texts As New List(Of String)
-        Private ReadOnly queAnswers As Queue(Of DialogResult)
-        Private WithEvents tmr As New Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
-
-        Public Sub New(ParamArray answers_ As DialogResult())
-            queAnswers = New Queue(Of DialogResult)(answers_)
-        End Sub
-
-        Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
-            For Each frm As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList()
-                Texts.Add(CStr(frm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)))
-                frm.DialogResult = If(queAnswers.Count > 0, queAnswers.Dequeue(), DialogResult.OK)
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            tmr.Dispose()
-        End Sub
-    End Class
-
     Private ReadOnly Bays As StandIns
 
     Public Sub New(bays_ As StandIns)
@@ -231,9 +204,9 @@ Public Class HomeTests
                 Scan(frm)
                 ' No card is chosen, as on a computer without an Ethernet card.
                 OnlineSystem.OnlineSystemObject.EthernetGatewayObject = Nothing
-                Using boxes As New MessageBoxes()
+                Using boxes As New PageConfigHTRTests.UserAtScreen()
                     frm.RbbScanTransceivers.PerformClick()
-                    Assert.Equal({Texts.SCT_PROG_MSG_NO_GATEWAY}, boxes.Texts)
+                    Assert.Equal({Texts.SCT_PROG_MSG_NO_GATEWAY}, boxes.Boxes)
                 End Using
                 Assert.Equal(Texts.SCT_PROG_LBL_BEGIN_SCAN, frm.RbbScanTransceivers.Text)
                 Assert.Equal(2, Grid(frm).Rows.Count)
@@ -262,9 +235,9 @@ Public Class HomeTests
                 Using other As New TcpClient(Bays.Idle.Address, 5706)
                     Assert.True(Pump(Function() LinkStates().Contains("CONNECTED"), 5))
                     Scan(frm)
-                    Using boxes As New MessageBoxes()
+                    Using boxes As New PageConfigHTRTests.UserAtScreen()
                         DoubleClick(frm, "Bay 12")
-                        Assert.Equal({Texts.MSG_HTR_SOCKET_NOT_AVAILABLE}, boxes.Texts)
+                        Assert.Equal({Texts.MSG_HTR_SOCKET_NOT_AVAILABLE}, boxes.Boxes)
                     End Using
                     Assert.True(frm.UscHtrFeatures.DiscPageActive)
                     Assert.Null(frm.UscHtrFeatures.UscConfigHTR.HTR)
@@ -322,14 +295,14 @@ Public Class HomeTests
                 group.Name = "Bay 12 busbar"
 
                 ' No: the page stays, with the edit.
-                Using boxes As New MessageBoxes(DialogResult.No)
+                Using boxes As New PageConfigHTRTests.UserAtScreen(DialogResult.No)
                     frm.RbbHTRConfig.PerformClick()
-                    Assert.Equal({Texts.CMP_CSAW_MSG_CONFIG_NOT_SAVED}, boxes.Texts)
+                    Assert.Equal({Texts.CMP_CSAW_MSG_CONFIG_NOT_SAVED}, boxes.Boxes)
                 End Using
                 Assert.IsType(Of PageConfigSAW)(frm.UscHtrFeatures.ActivePage)
                 Assert.Equal("Bay 12 busbar", group.Name)
                 ' Yes: the edit is dropped and the page left.
-                Using boxes As New MessageBoxes(DialogResult.Yes)
+                Using boxes As New PageConfigHTRTests.UserAtScreen(DialogResult.Yes)
                     frm.RbbHTRConfig.PerformClick()
                 End Using
                 Assert.IsType(Of PageConfigHTR)(frm.UscHtrFeatures.ActivePage)

@@ -71,6 +71,10 @@ Public Class PageConfigHTRTests
         Private ReadOnly queAnswers As New Queue(Of Object)
         Private WithEvents tmr As New Timer With {.Interval = 50, .Enabled = True}
 
+        Public Sub New(ParamArray answers_ As Object())
+            Answers(answers_)
+        End Sub
+
         Public Sub Answers(ParamArray answers_ As Object())
             Array.ForEach(answers_, AddressOf queAnswers.Enqueue)
         End Sub

@@ -30,32 +30,9 @@ Public Class PageConfigPDDTests
         End Sub
     End Class
 
-    ''' <summary>
-    ''' The user at the screen: answers each message box as it opens with the answers given in
-    ''' turn (OK when none is left), and keeps the text of each box.
-    ''' </summary>
-    Private Class UserAtScreen
-        Implements IDisposable
-
-        Public ReadOnly Boxes As New List(Of String)
-        Public ReadOnly Answers As New Queue(Of DialogResult)
-        Private WithEvents tmr As New Timer With {.Interval = 50, .Enabled = True}
-
-        Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
-            For Each frm As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList()
-                Boxes.Add(CStr(frm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)))
-                frm.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            tmr.Dispose()
-        End Sub
-    End Class
-
     Private ReadOnly StandIn As StandIns
     Private ReadOnly frm As New GarraVel.Program()
-    Private ReadOnly user As New UserAtScreen
+    Private ReadOnly user As New PageConfigHTRTests.UserAtScreen
     Private ReadOnly lstSyncs As Object() = SyncManager.lstSync.ToArray()
     Private htr As HTR02
     Private intLoaded As Integer
@@ -261,12 +238,12 @@ Public Class PageConfigPDDTests
         ' Leaving with edits asks: No stays on the page with them, Yes leaves without them.
         Click(Page.ChbProbeAnt2)
         TypeIn(Page.DgvAnt2Alarms, 0, 1, "7")
-        user.Answers.Enqueue(DialogResult.No)
+        user.Answers(DialogResult.No)
         frm.RbbHTRConfig.PerformClick()
         Assert.Equal({GUIController.Texts.CMP_CPDD_MSG_CONFIG_NOT_SAVED}, user.Boxes)
         Assert.True(Page.Visible)
         Assert.True(Page.ChbProbeAnt2.Checked)
-        user.Answers.Enqueue(DialogResult.Yes)
+        user.Answers(DialogResult.Yes)
         frm.RbbHTRConfig.PerformClick()
         Assert.Equal(2, user.Boxes.Count)
         Assert.True(frm.UscHtrFeatures.UscConfigHTR.Visible)

@@ -84,6 +84,8 @@ Public Class ReceptionEvtArgs
     Default Public Overloads ReadOnly Property NbPubsPerType(ByVal index_ As Integer) As Integer
         Get
             Try
+                ' A reception that holds no publication has no list: it counts 0 of each type.
+                If index_ >= Me.lstTabPubReceived.Count Then Return 0
                 Return Me.lstTabPubReceived(index_).Count
             Catch ex As Exception
                 ErrorManager.ProcessError(ex, "")
