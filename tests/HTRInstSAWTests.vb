@@ -179,14 +179,14 @@ Public Class HTRInstSAWTests
         Dim status As New List(Of String)
         AddHandler page.EvtStatusChange, Sub(s, e) status.Add(e.Text)
         page.NudLocTemp.Value = 22
-        Assert.True(Until(Function() htr.LocalTemp = 22 AndAlso page.NudLocTempSensor.Value = 22))
+        Assert.True(Until(Function() htr.LocalTemp = 22 AndAlso page.NudLocTempSensor.Value = 22, 30))
 
         ' At a limit the value is still sent, with a warning.
         page.NudLocTempSensor.Value = 150
-        Assert.True(Until(Function() htr.LocalTemp = 150 AndAlso page.NudLocTemp.Value = 150))
+        Assert.True(Until(Function() htr.LocalTemp = 150 AndAlso page.NudLocTemp.Value = 150, 30))
         Assert.Contains(Texts.CMP_ISAW_STS_CANT_INCREASE_TMP, status)
         page.NudLocTemp.Value = 21
-        Assert.True(Until(Function() htr.LocalTemp = 21))
+        Assert.True(Until(Function() htr.LocalTemp = 21, 30))
     End Sub
 
     <Fact>
