@@ -212,6 +212,33 @@ Public Class MeasurementTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub I3_AfterTheSAWQuickViewAMessageBoxLeavesTheWindowUsable()
+        Using w As New Window("127.0.9.188", "1000001881")
+            Assert.True(Until(Function() w.Open(Of HTRQuickViewSAW)(w.RbbQuickViewSAW).Activated))
+            Dim p As HTRSynt = w.Open(Of HTRSynt)(w.RbbSYNInstallation)
+            Assert.True(Until(Function() p.DgvSAW.Rows.Count = 6))
+            w.User.Answers(DialogResult.No)
+            Click(p.ChkMeasurementMode)
+            Assert.Equal({Texts.CMP_ICOM_MSG_MEASURE}, w.User.Boxes)
+            Assert.True(w.Enabled AndAlso w.UscHtrFeatures.Enabled AndAlso p.ChkMeasurementMode.Enabled)
+            ' The box took nothing from the sensors: the synthesis still lists the six configured ones.
+            Assert.Equal(6, p.DgvSAW.Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub I4_AfterTheSAWQuickViewAndHomeAReopenedReaderListsItsSAWSensors()
+        Using w As New Window("127.0.9.189", "1000001891")
+            Assert.True(Until(Function() w.Open(Of HTRQuickViewSAW)(w.RbbQuickViewSAW).Activated))
+            w.Pick()
+            Dim p As PageConfigSAW = w.Open(Of PageConfigSAW)(w.RbbSAWConfig)
+            Assert.True(Until(Function() p.Activated AndAlso p.UscSAWGroups.Enabled))
+            Dim g As SensorGroup = CType(p.UscSAWGroups.Controls(SensorGroups.SAW_GROUP_PREFIX & 2), SensorGroup)
+            Assert.Equal({"SAW 4", "SAW 5", "SAW 6"}, g.DgvSAW.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(g.ColSAWName.Index).Value)))
+        End Using
+    End Sub
+
     ''' <summary>
     ''' READER › COMMISSIONING › PDD: the base then the reference level of probe 1, so that the
     ''' quick view shows its antenna pair.

@@ -137,7 +137,7 @@ Partial Class HTRInstPDD
         Me.BtnProbeAnt1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.BtnProbeAnt1.Cursor = System.Windows.Forms.Cursors.Default
         Me.BtnProbeAnt1.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscAnt1, "ProbeLabel", True))
-        Me.BtnProbeAnt1.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1, "Enabled", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.BtnProbeAnt1.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1, "Enabled", True, System.Windows.Forms.DataSourceUpdateMode.Never))
         Me.BtnProbeAnt1.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(100, Byte), Integer), CType(CType(100, Byte), Integer), CType(CType(100, Byte), Integer))
         Me.BtnProbeAnt1.FlatAppearance.CheckedBackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.BtnProbeAnt1.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
@@ -171,7 +171,7 @@ Partial Class HTRInstPDD
         Me.BtnProbeAnt2.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.BtnProbeAnt2.Cursor = System.Windows.Forms.Cursors.Default
         Me.BtnProbeAnt2.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscAnt2, "ProbeLabel", True))
-        Me.BtnProbeAnt2.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2, "Enabled", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.BtnProbeAnt2.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2, "Enabled", True, System.Windows.Forms.DataSourceUpdateMode.Never))
         Me.BtnProbeAnt2.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Me.BscAnt2, "Calibrated", True))
         Me.BtnProbeAnt2.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(100, Byte), Integer), CType(CType(100, Byte), Integer), CType(CType(100, Byte), Integer))
         Me.BtnProbeAnt2.FlatAppearance.CheckedBackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
@@ -205,7 +205,7 @@ Partial Class HTRInstPDD
         Me.BtnProbeAnt3.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.BtnProbeAnt3.Cursor = System.Windows.Forms.Cursors.Default
         Me.BtnProbeAnt3.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscAnt3, "ProbeLabel", True))
-        Me.BtnProbeAnt3.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3, "Enabled", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.BtnProbeAnt3.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3, "Enabled", True, System.Windows.Forms.DataSourceUpdateMode.Never))
         Me.BtnProbeAnt3.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Me.BscAnt3, "Calibrated", True))
         Me.BtnProbeAnt3.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(100, Byte), Integer), CType(CType(100, Byte), Integer), CType(CType(100, Byte), Integer))
         Me.BtnProbeAnt3.FlatAppearance.CheckedBackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
@@ -531,7 +531,7 @@ Partial Class HTRInstPDD
         Me.LklProbeAnt1BaseLvl.ActiveLinkColor = System.Drawing.SystemColors.Highlight
         Me.LklProbeAnt1BaseLvl.AutoSize = True
         Me.LklProbeAnt1BaseLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
-        Me.LklProbeAnt1BaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1, "Enabled", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.LklProbeAnt1BaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1, "Enabled", True, System.Windows.Forms.DataSourceUpdateMode.Never))
         Me.LklProbeAnt1BaseLvl.DisabledLinkColor = System.Drawing.SystemColors.Highlight
         Me.LklProbeAnt1BaseLvl.ForeColor = System.Drawing.SystemColors.Highlight
         Me.LklProbeAnt1BaseLvl.LinkBehavior = System.Windows.Forms.LinkBehavior.NeverUnderline
@@ -550,7 +550,7 @@ Partial Class HTRInstPDD
         Me.LklProbeAnt1RefLvl.ActiveLinkColor = System.Drawing.SystemColors.Highlight
         Me.LklProbeAnt1RefLvl.AutoSize = True
         Me.LklProbeAnt1RefLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
-        Me.LklProbeAnt1RefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1, "BtnRefEnabled", True))
+        Me.LklProbeAnt1RefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1, "BtnRefEnabled", True, System.Windows.Forms.DataSourceUpdateMode.Never))
         Me.LklProbeAnt1RefLvl.DisabledLinkColor = System.Drawing.SystemColors.Highlight
         Me.LklProbeAnt1RefLvl.Enabled = False
         Me.LklProbeAnt1RefLvl.ForeColor = System.Drawing.SystemColors.Highlight
@@ -570,7 +570,7 @@ Partial Class HTRInstPDD
         Me.LklProbeAnt2RefLvl.ActiveLinkColor = System.Drawing.SystemColors.Highlight
         Me.LklProbeAnt2RefLvl.AutoSize = True
         Me.LklProbeAnt2RefLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
-        Me.LklProbeAnt2RefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2, "BtnRefEnabled", True))
+        Me.LklProbeAnt2RefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2, "BtnRefEnabled", True, System.Windows.Forms.DataSourceUpdateMode.Never))
         Me.LklProbeAnt2RefLvl.DisabledLinkColor = System.Drawing.SystemColors.Highlight
         Me.LklProbeAnt2RefLvl.Enabled = False
         Me.LklProbeAnt2RefLvl.ForeColor = System.Drawing.SystemColors.Highlight
@@ -590,7 +590,7 @@ Partial Class HTRInstPDD
         Me.LklProbeAnt2BaseLvl.ActiveLinkColor = System.Drawing.SystemColors.Highlight
         Me.LklProbeAnt2BaseLvl.AutoSize = True
         Me.LklProbeAnt2BaseLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
-        Me.LklProbeAnt2BaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2, "Enabled", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.LklProbeAnt2BaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2, "Enabled", True, System.Windows.Forms.DataSourceUpdateMode.Never))
         Me.LklProbeAnt2BaseLvl.DisabledLinkColor = System.Drawing.SystemColors.Highlight
         Me.LklProbeAnt2BaseLvl.ForeColor = System.Drawing.SystemColors.Highlight
         Me.LklProbeAnt2BaseLvl.LinkBehavior = System.Windows.Forms.LinkBehavior.NeverUnderline
@@ -903,7 +903,7 @@ Partial Class HTRInstPDD
         Me.LklProbeAnt3RefLvl.ActiveLinkColor = System.Drawing.SystemColors.Highlight
         Me.LklProbeAnt3RefLvl.AutoSize = True
         Me.LklProbeAnt3RefLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
-        Me.LklProbeAnt3RefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3, "BtnRefEnabled", True))
+        Me.LklProbeAnt3RefLvl.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3, "BtnRefEnabled", True, System.Windows.Forms.DataSourceUpdateMode.Never))
         Me.LklProbeAnt3RefLvl.DisabledLinkColor = System.Drawing.SystemColors.Highlight
         Me.LklProbeAnt3RefLvl.Enabled = False
         Me.LklProbeAnt3RefLvl.ForeColor = System.Drawing.SystemColors.Highlight
@@ -923,7 +923,7 @@ Partial Class HTRInstPDD
         Me.LklProbeAnt3BaseLvl.ActiveLinkColor = System.Drawing.SystemColors.Highlight
         Me.LklProbeAnt3BaseLvl.AutoSize = True
         Me.LklProbeAnt3BaseLvl.BackColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
-        Me.LklProbeAnt3BaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3, "Enabled", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.LklProbeAnt3BaseLvl.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3, "Enabled", True, System.Windows.Forms.DataSourceUpdateMode.Never))
         Me.LklProbeAnt3BaseLvl.DisabledLinkColor = System.Drawing.SystemColors.Highlight
         Me.LklProbeAnt3BaseLvl.ForeColor = System.Drawing.SystemColors.Highlight
         Me.LklProbeAnt3BaseLvl.LinkBehavior = System.Windows.Forms.LinkBehavior.NeverUnderline

@@ -138,8 +138,8 @@ Partial Class HTRQuickViewPDD
         'DmtAnt2LFBRatio
         '
         Me.DmtAnt2LFBRatio.BackColor = System.Drawing.Color.Transparent
-        Me.DmtAnt2LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2LFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt2LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2LFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtAnt2LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2LFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtAnt2LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2LFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtAnt2LFBRatio.DecimalPlaces = 1
         Me.DmtAnt2LFBRatio.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt2LFBRatio.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -170,8 +170,8 @@ Partial Class HTRQuickViewPDD
         'DmtAnt2MFBRatio
         '
         Me.DmtAnt2MFBRatio.BackColor = System.Drawing.Color.Transparent
-        Me.DmtAnt2MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2MFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt2MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2MFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtAnt2MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2MFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtAnt2MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2MFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtAnt2MFBRatio.DecimalPlaces = 1
         Me.DmtAnt2MFBRatio.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt2MFBRatio.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -202,8 +202,8 @@ Partial Class HTRQuickViewPDD
         'DmtAnt2HFBRatio
         '
         Me.DmtAnt2HFBRatio.BackColor = System.Drawing.Color.Transparent
-        Me.DmtAnt2HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2HFB, "Calibrated", True))
-        Me.DmtAnt2HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2HFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtAnt2HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2HFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtAnt2HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2HFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtAnt2HFBRatio.DecimalPlaces = 1
         Me.DmtAnt2HFBRatio.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt2HFBRatio.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -234,8 +234,8 @@ Partial Class HTRQuickViewPDD
         'DmtAnt2LFBEPPC
         '
         Me.DmtAnt2LFBEPPC.BackColor = System.Drawing.Color.Transparent
-        Me.DmtAnt2LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2LFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt2LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2LFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtAnt2LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2LFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtAnt2LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2LFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtAnt2LFBEPPC.DecimalPlaces = 1
         Me.DmtAnt2LFBEPPC.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt2LFBEPPC.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -260,8 +260,8 @@ Partial Class HTRQuickViewPDD
         'DmtAnt2MFBEPPC
         '
         Me.DmtAnt2MFBEPPC.BackColor = System.Drawing.Color.Transparent
-        Me.DmtAnt2MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2MFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt2MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2MFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtAnt2MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2MFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtAnt2MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2MFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtAnt2MFBEPPC.DecimalPlaces = 1
         Me.DmtAnt2MFBEPPC.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt2MFBEPPC.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -286,8 +286,8 @@ Partial Class HTRQuickViewPDD
         'DmtAnt2HFBEPPC
         '
         Me.DmtAnt2HFBEPPC.BackColor = System.Drawing.Color.Transparent
-        Me.DmtAnt2HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2HFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt2HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2HFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtAnt2HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt2HFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtAnt2HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt2HFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtAnt2HFBEPPC.DecimalPlaces = 1
         Me.DmtAnt2HFBEPPC.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt2HFBEPPC.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -312,8 +312,8 @@ Partial Class HTRQuickViewPDD
         'DmtAnt3LFBRatio
         '
         Me.DmtAnt3LFBRatio.BackColor = System.Drawing.Color.Transparent
-        Me.DmtAnt3LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3LFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt3LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3LFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtAnt3LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3LFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtAnt3LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3LFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtAnt3LFBRatio.DecimalPlaces = 1
         Me.DmtAnt3LFBRatio.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt3LFBRatio.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -338,8 +338,8 @@ Partial Class HTRQuickViewPDD
         'DmtAnt3MFBRatio
         '
         Me.DmtAnt3MFBRatio.BackColor = System.Drawing.Color.Transparent
-        Me.DmtAnt3MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3MFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt3MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3MFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtAnt3MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3MFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtAnt3MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3MFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtAnt3MFBRatio.DecimalPlaces = 1
         Me.DmtAnt3MFBRatio.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt3MFBRatio.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -364,8 +364,8 @@ Partial Class HTRQuickViewPDD
         'DmtAnt3HFBRatio
         '
         Me.DmtAnt3HFBRatio.BackColor = System.Drawing.Color.Transparent
-        Me.DmtAnt3HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3HFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt3HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3HFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtAnt3HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3HFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtAnt3HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3HFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtAnt3HFBRatio.DecimalPlaces = 1
         Me.DmtAnt3HFBRatio.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt3HFBRatio.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -390,8 +390,8 @@ Partial Class HTRQuickViewPDD
         'DmtAnt3LFBEPPC
         '
         Me.DmtAnt3LFBEPPC.BackColor = System.Drawing.Color.Transparent
-        Me.DmtAnt3LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3LFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt3LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3LFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtAnt3LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3LFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtAnt3LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3LFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtAnt3LFBEPPC.DecimalPlaces = 1
         Me.DmtAnt3LFBEPPC.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt3LFBEPPC.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -416,8 +416,8 @@ Partial Class HTRQuickViewPDD
         'DmtAnt3MFBEPPC
         '
         Me.DmtAnt3MFBEPPC.BackColor = System.Drawing.Color.Transparent
-        Me.DmtAnt3MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3MFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt3MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3MFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtAnt3MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3MFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtAnt3MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3MFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtAnt3MFBEPPC.DecimalPlaces = 1
         Me.DmtAnt3MFBEPPC.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt3MFBEPPC.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -442,8 +442,8 @@ Partial Class HTRQuickViewPDD
         'DmtAnt3HFBEPPC
         '
         Me.DmtAnt3HFBEPPC.BackColor = System.Drawing.Color.Transparent
-        Me.DmtAnt3HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3HFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt3HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3HFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtAnt3HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt3HFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtAnt3HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt3HFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtAnt3HFBEPPC.DecimalPlaces = 1
         Me.DmtAnt3HFBEPPC.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt3HFBEPPC.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -825,8 +825,8 @@ Partial Class HTRQuickViewPDD
         'DmtAnt1HFBEPPC
         '
         Me.DmtAnt1HFBEPPC.BackColor = System.Drawing.Color.Transparent
-        Me.DmtAnt1HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1HFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt1HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1HFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtAnt1HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1HFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtAnt1HFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1HFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtAnt1HFBEPPC.DecimalPlaces = 1
         Me.DmtAnt1HFBEPPC.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt1HFBEPPC.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -851,8 +851,8 @@ Partial Class HTRQuickViewPDD
         'DmtAnt1HFBRatio
         '
         Me.DmtAnt1HFBRatio.BackColor = System.Drawing.Color.Transparent
-        Me.DmtAnt1HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1HFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt1HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1HFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtAnt1HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1HFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtAnt1HFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1HFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtAnt1HFBRatio.DecimalPlaces = 1
         Me.DmtAnt1HFBRatio.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt1HFBRatio.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -877,8 +877,8 @@ Partial Class HTRQuickViewPDD
         'DmtAnt1MFBEPPC
         '
         Me.DmtAnt1MFBEPPC.BackColor = System.Drawing.Color.Transparent
-        Me.DmtAnt1MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1MFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt1MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1MFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtAnt1MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1MFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtAnt1MFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1MFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtAnt1MFBEPPC.DecimalPlaces = 1
         Me.DmtAnt1MFBEPPC.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt1MFBEPPC.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -903,8 +903,8 @@ Partial Class HTRQuickViewPDD
         'DmtAnt1MFBRatio
         '
         Me.DmtAnt1MFBRatio.BackColor = System.Drawing.Color.Transparent
-        Me.DmtAnt1MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1MFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt1MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1MFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtAnt1MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1MFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtAnt1MFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1MFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtAnt1MFBRatio.DecimalPlaces = 1
         Me.DmtAnt1MFBRatio.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt1MFBRatio.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -929,8 +929,8 @@ Partial Class HTRQuickViewPDD
         'DmtAnt1LFBEPPC
         '
         Me.DmtAnt1LFBEPPC.BackColor = System.Drawing.Color.Transparent
-        Me.DmtAnt1LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1LFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt1LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1LFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtAnt1LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1LFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtAnt1LFBEPPC.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1LFB, "EPPC", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtAnt1LFBEPPC.DecimalPlaces = 1
         Me.DmtAnt1LFBEPPC.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt1LFBEPPC.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -955,8 +955,8 @@ Partial Class HTRQuickViewPDD
         'DmtAnt1LFBRatio
         '
         Me.DmtAnt1LFBRatio.BackColor = System.Drawing.Color.Transparent
-        Me.DmtAnt1LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1LFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtAnt1LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1LFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtAnt1LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1LFB, "Calibrated", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtAnt1LFBRatio.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscAnt1LFB, "RSSI", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtAnt1LFBRatio.DecimalPlaces = 1
         Me.DmtAnt1LFBRatio.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtAnt1LFBRatio.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

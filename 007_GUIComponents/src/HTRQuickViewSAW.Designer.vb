@@ -131,9 +131,9 @@ Partial Public Class HTRQuickViewSAW
         'DmtSensor1
         '
         Me.DmtSensor1.BackColor = System.Drawing.Color.Transparent
-        Me.DmtSensor1.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW1, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor1.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW1, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor1.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW1, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtSensor1.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW1, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor1.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW1, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor1.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW1, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtSensor1.DecimalPlaces = 1
         Me.DmtSensor1.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor1.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -163,9 +163,9 @@ Partial Public Class HTRQuickViewSAW
         'DmtSensor2
         '
         Me.DmtSensor2.BackColor = System.Drawing.Color.Transparent
-        Me.DmtSensor2.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW2, "Configured", True))
-        Me.DmtSensor2.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW2, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor2.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW2, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtSensor2.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW2, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor2.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW2, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor2.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW2, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtSensor2.DecimalPlaces = 1
         Me.DmtSensor2.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor2.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -195,9 +195,9 @@ Partial Public Class HTRQuickViewSAW
         'DmtSensor3
         '
         Me.DmtSensor3.BackColor = System.Drawing.Color.Transparent
-        Me.DmtSensor3.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW3, "Configured", True))
-        Me.DmtSensor3.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW3, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor3.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW3, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtSensor3.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW3, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor3.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW3, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor3.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW3, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtSensor3.DecimalPlaces = 1
         Me.DmtSensor3.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor3.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -227,9 +227,9 @@ Partial Public Class HTRQuickViewSAW
         'DmtSensor4
         '
         Me.DmtSensor4.BackColor = System.Drawing.Color.Transparent
-        Me.DmtSensor4.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW4, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor4.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW4, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor4.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW4, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtSensor4.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW4, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor4.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW4, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor4.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW4, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtSensor4.DecimalPlaces = 1
         Me.DmtSensor4.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor4.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -259,9 +259,9 @@ Partial Public Class HTRQuickViewSAW
         'DmtSensor5
         '
         Me.DmtSensor5.BackColor = System.Drawing.Color.Transparent
-        Me.DmtSensor5.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW5, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor5.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW5, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor5.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW5, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtSensor5.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW5, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor5.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW5, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor5.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW5, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtSensor5.DecimalPlaces = 1
         Me.DmtSensor5.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor5.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -291,9 +291,9 @@ Partial Public Class HTRQuickViewSAW
         'DmtSensor6
         '
         Me.DmtSensor6.BackColor = System.Drawing.Color.Transparent
-        Me.DmtSensor6.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW6, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor6.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW6, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor6.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW6, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtSensor6.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW6, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor6.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW6, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor6.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW6, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtSensor6.DecimalPlaces = 1
         Me.DmtSensor6.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor6.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -323,9 +323,9 @@ Partial Public Class HTRQuickViewSAW
         'DmtSensor7
         '
         Me.DmtSensor7.BackColor = System.Drawing.Color.Transparent
-        Me.DmtSensor7.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW7, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor7.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW7, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor7.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW7, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtSensor7.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW7, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor7.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW7, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor7.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW7, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtSensor7.DecimalPlaces = 1
         Me.DmtSensor7.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor7.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -355,9 +355,9 @@ Partial Public Class HTRQuickViewSAW
         'DmtSensor8
         '
         Me.DmtSensor8.BackColor = System.Drawing.Color.Transparent
-        Me.DmtSensor8.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW8, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor8.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW8, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor8.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW8, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtSensor8.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW8, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor8.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW8, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor8.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW8, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtSensor8.DecimalPlaces = 1
         Me.DmtSensor8.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor8.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -387,9 +387,9 @@ Partial Public Class HTRQuickViewSAW
         'DmtSensor9
         '
         Me.DmtSensor9.BackColor = System.Drawing.Color.Transparent
-        Me.DmtSensor9.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW9, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor9.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW9, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor9.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW9, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtSensor9.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW9, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor9.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW9, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor9.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW9, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtSensor9.DecimalPlaces = 1
         Me.DmtSensor9.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor9.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -419,9 +419,9 @@ Partial Public Class HTRQuickViewSAW
         'DmtSensor10
         '
         Me.DmtSensor10.BackColor = System.Drawing.Color.Transparent
-        Me.DmtSensor10.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW10, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor10.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW10, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor10.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW10, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtSensor10.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW10, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor10.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW10, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor10.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW10, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtSensor10.DecimalPlaces = 1
         Me.DmtSensor10.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor10.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -451,9 +451,9 @@ Partial Public Class HTRQuickViewSAW
         'DmtSensor11
         '
         Me.DmtSensor11.BackColor = System.Drawing.Color.Transparent
-        Me.DmtSensor11.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW11, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor11.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW11, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor11.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW11, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtSensor11.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW11, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor11.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW11, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor11.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW11, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtSensor11.DecimalPlaces = 1
         Me.DmtSensor11.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor11.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -483,9 +483,9 @@ Partial Public Class HTRQuickViewSAW
         'DmtSensor12
         '
         Me.DmtSensor12.BackColor = System.Drawing.Color.Transparent
-        Me.DmtSensor12.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW12, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor12.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW12, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor12.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW12, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtSensor12.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW12, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor12.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW12, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor12.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW12, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtSensor12.DecimalPlaces = 1
         Me.DmtSensor12.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor12.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -515,9 +515,9 @@ Partial Public Class HTRQuickViewSAW
         'DmtSensor13
         '
         Me.DmtSensor13.BackColor = System.Drawing.Color.Transparent
-        Me.DmtSensor13.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW13, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor13.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW13, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor13.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW13, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtSensor13.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW13, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor13.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW13, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor13.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW13, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtSensor13.DecimalPlaces = 1
         Me.DmtSensor13.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor13.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -547,9 +547,9 @@ Partial Public Class HTRQuickViewSAW
         'DmtSensor14
         '
         Me.DmtSensor14.BackColor = System.Drawing.Color.Transparent
-        Me.DmtSensor14.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW14, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor14.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW14, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor14.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW14, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtSensor14.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW14, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor14.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW14, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor14.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW14, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtSensor14.DecimalPlaces = 1
         Me.DmtSensor14.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor14.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -579,9 +579,9 @@ Partial Public Class HTRQuickViewSAW
         'DmtSensor15
         '
         Me.DmtSensor15.BackColor = System.Drawing.Color.Transparent
-        Me.DmtSensor15.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW15, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor15.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW15, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor15.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW15, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtSensor15.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW15, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor15.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW15, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor15.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW15, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtSensor15.DecimalPlaces = 1
         Me.DmtSensor15.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor15.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -611,9 +611,9 @@ Partial Public Class HTRQuickViewSAW
         'DmtSensor16
         '
         Me.DmtSensor16.BackColor = System.Drawing.Color.Transparent
-        Me.DmtSensor16.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW16, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor16.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW16, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor16.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW16, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtSensor16.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW16, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor16.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW16, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor16.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW16, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtSensor16.DecimalPlaces = 1
         Me.DmtSensor16.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor16.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -643,9 +643,9 @@ Partial Public Class HTRQuickViewSAW
         'DmtSensor17
         '
         Me.DmtSensor17.BackColor = System.Drawing.Color.Transparent
-        Me.DmtSensor17.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW17, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor17.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW17, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor17.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW17, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtSensor17.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW17, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor17.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW17, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor17.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW17, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtSensor17.DecimalPlaces = 1
         Me.DmtSensor17.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor17.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -675,9 +675,9 @@ Partial Public Class HTRQuickViewSAW
         'DmtSensor18
         '
         Me.DmtSensor18.BackColor = System.Drawing.Color.Transparent
-        Me.DmtSensor18.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW18, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor18.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW18, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.DmtSensor18.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW18, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged, Double.NaN, "N1"))
+        Me.DmtSensor18.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscSAW18, "Configured", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor18.DataBindings.Add(New System.Windows.Forms.Binding("ParameterName", Me.BscSAW18, "SAWName", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.DmtSensor18.DataBindings.Add(New System.Windows.Forms.Binding("Value", Me.BscSAW18, "MeasTemp", True, System.Windows.Forms.DataSourceUpdateMode.Never, Double.NaN, "N1"))
         Me.DmtSensor18.DecimalPlaces = 1
         Me.DmtSensor18.FillColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DmtSensor18.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
