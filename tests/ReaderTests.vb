@@ -173,6 +173,28 @@ Public Class ReaderTests
     End Sub
 
     <Fact>
+    Public Sub AnOpenRaisesConnectedOnceAndReadsThePDDConfigurationOnce()
+        Dim htr As HTR02 = KnownReader()
+        Dim connected, pddLoaded As Integer
+        ' As the PDD pages do: the PDD configuration is read on each connected event.
+        AddHandler htr.EvtConnected, Sub(s, e)
+                                         connected += 1
+                                         htr.BeginLoadPDDConfig()
+                                     End Sub
+        AddHandler htr.EvtPDDConfigLoaded, Sub(s, e) pddLoaded += 1
+        Dim before As FireFly() = SyncManager.lstSync.OfType(Of FireFly).ToArray()
+        Assert.True(htr.ConnectToEthernetSocket())
+        Links(htr) = SyncManager.lstSync.OfType(Of FireFly).Except(before).Single()
+        Try
+            Assert.True(Until(Function() htr.SAWLoaded AndAlso pddLoaded > 0))
+            Until(Function() False, 2)
+            Assert.Equal({1, 1}, {connected, pddLoaded})
+        Finally
+            CloseReader(htr)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PublicationsConfirmTheModeAndBringEnvironmentMeasures()
         Dim htr As HTR02 = OpenReader()
         Try

@@ -214,7 +214,8 @@ Public MustInherit Class AdvancedComm
         Dim thr As System.Threading.Thread = System.Threading.Thread.CurrentThread
         Do While Not booClosureRequested AndAlso thr Is thrComm
             Try
-                If Not ASNConnect() Then
+                ' A new connection is not tested again before TimerTick has notified it.
+                If enmConnectionStatus <> CommConnectionStatus.NOTIFY_CONNECTION AndAlso Not ASNConnect() Then
                     ' Each failed attempt after a notified loss is notified too, so SynchroComm
                     ' counts the attempts until it gives the link up.
                     If enmConnectionStatus = CommConnectionStatus.CONNECTING Then enmConnectionStatus = CommConnectionStatus.NOTIFY_DISCONNECTION
@@ -289,7 +290,7 @@ Public MustInherit Class AdvancedComm
     ''' </summary>
     Public ReadOnly Property IsConnected As Boolean
         Get
-            Return enmConnectionStatus = CommConnectionStatus.CONNECTED OrElse enmConnectionStatus = CommConnectionStatus.NOTIFY_CONNECTION
+            Return enmConnectionStatus = CommConnectionStatus.CONNECTED
         End Get
     End Property
 
