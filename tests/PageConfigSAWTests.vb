@@ -394,6 +394,33 @@ Public Class PageConfigSAWTests
         End Using
     End Sub
 
+    ''' <summary>D9: a second SAVE with nothing changed (the reader still in DIAG) gives the groups back; a later edit is sent.</summary>
+    <Fact>
+    Public Sub ASecondSaveWithNothingChangedLeavesTheGroupsEnabled()
+        Using standIn_ As New StandInProcess("127.0.9.115", "1000011415", "SAW save twice")
+            Using op As New OpenedPage(standIn_)
+                Dim saved As Integer
+                AddHandler op.Htr.EvtSAWsSaved, Sub(s, e) saved += 1
+                Dim save As Action = Sub()
+                                         Dim n As Integer = saved + 1
+                                         op.Page.BtnSave_Click(op.Page.BtnSave, EventArgs.Empty)
+                                         Assert.True(StandInProcess.Until(Function() saved = n))
+                                         Assert.True(op.Page.UscSAWGroups.Enabled)
+                                     End Sub
+                TypeInBox(op.Group(1).TxtGroupName, "Main bus A")
+                op.Page.DgvAvailableSAW.Focus()
+                save()
+                save()
+                TypeInBox(op.Group(1).TxtGroupName, "Main bus B")
+                op.Page.DgvAvailableSAW.Focus()
+                save()
+            End Using
+            Using op As New OpenedPage(standIn_)
+                Assert.Equal("Main bus B", op.Group(1).TxtGroupName.Text)
+            End Using
+        End Using
+    End Sub
+
     ''' <summary>
     ''' D10: CANCEL brings back the configuration read from the reader; leaving the page with edits
     ''' asks first: No stays on the page with the edits, Yes leaves it and drops them.

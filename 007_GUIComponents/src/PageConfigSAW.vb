@@ -82,8 +82,8 @@ Public Class PageConfigSAW
             DtsGUI.PurgeInstallSAW()
             ' The groups stay disabled and the wait cursor stays on until ObjHTR_EvtSAWsSaved
             ' resets both.
-            UscSAWGroups.HTR.BeginSaveSAWConfig()
             UscSAWGroups.Disable()
+            UscSAWGroups.HTR.BeginSaveSAWConfig()
         Catch ex As Exception
             ErrorManager.ProcessError(ex)
         End Try
