@@ -204,6 +204,9 @@ Public Class PageConfigPDDTests
     Public Sub E6_SaveSendsEveryProbeToTheReader()
         OpenPDDPage()
         Click(Page.ChbProbeAnt3)
+        ' The relay box ("R.") of its Ratio alarm ticked.
+        Page.DgvAnt3Alarms.CurrentCell = Page.DgvAnt3Alarms(0, 0)
+        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Page.DgvAnt3Alarms, {New DataGridViewCellEventArgs(0, 0)})
         TypeIn(Page.DgvAnt3Alarms, 0, 1, "6")
         TypeIn(Page.DgvAnt3Alarms, 1, 3, "-5")
         Page.BtnSave.PerformClick()
@@ -216,6 +219,7 @@ Public Class PageConfigPDDTests
         Assert.Equal({"6.0", "10.0", "0", "15.0", "25.0", "0"}, Cells(Page.DgvAnt3Alarms))
         Dim probe3 As DS_GUI_SWG.PDD_PROBERow = DSController.DtsGUI.PDD_PROBE.Single(Function(r) r.ID = 3)
         Assert.False(DSController.DtsGUI.GROUP_PARAM.FindByID(probe3.AlarmEPPC).Enabled)
+        Assert.Equal({True, False}, {CBool(Page.DgvAnt3Alarms(0, 0).Value), CBool(Page.DgvAnt3Alarms(0, 1).Value)})
         Assert.Empty(user.Boxes)
         ' The stand-in keeps its configuration: probe 3 goes off again for the other tests.
         Click(Page.ChbProbeAnt3)

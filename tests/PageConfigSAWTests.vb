@@ -370,6 +370,9 @@ Public Class PageConfigSAWTests
                 g1.DgvSAW.CurrentCell = g1.DgvSAW.Rows(0).Cells(g1.ColSAWName.Index)
                 op.Drop("T1414V", op.Group(3), -1)
                 Dim g2 As SensorGroup = op.Group(2)
+                ' The relay box of group 2's first alarm ticked.
+                g2.DgvParams.CurrentCell = g2.DgvParams.Rows(0).Cells(g2.ColParamEnabled.Index)
+                Raise(g2.DgvParams, "OnCellContentClick", New DataGridViewCellEventArgs(g2.ColParamEnabled.Index, 0))
                 TypeInCell(g2.DgvParams, 1, g2.ColParamWarningValue.Index, "12")
                 g2.DgvParams.CurrentCell = g2.DgvParams.Rows(0).Cells(g2.ColParamWarningValue.Index)
                 op.Page.BtnSave_Click(op.Page.BtnSave, EventArgs.Empty)
@@ -387,6 +390,7 @@ Public Class PageConfigSAWTests
                 Assert.Equal("Main bus A", g1.TxtGroupName.Text)
                 Assert.Equal(92.5, CDbl(g1.DgvParams.Rows(0).Cells(g1.ColParamWarningValue.Index).Value))
                 Assert.Equal(12.0, CDbl(g2.DgvParams.Rows(1).Cells(g2.ColParamWarningValue.Index).Value))
+                Assert.Equal({True, False}, g2.DgvParams.Rows.Cast(Of DataGridViewRow).Select(Function(r) CBool(r.Cells(g2.ColParamEnabled.Index).Value)))
                 Assert.Equal("Busbar L2", SAWRow(op.Htr, 2).SAWName)
                 Assert.True(GroupRow(op.Htr, 3).Configured)
                 Assert.Equal("T1414V", SAWRow(op.Htr, 7).SN_SAW)

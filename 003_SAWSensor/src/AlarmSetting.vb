@@ -3,7 +3,8 @@ Imports System.Web.Script.Serialization
 Imports DB_GUI_SWG
 
 ''' <summary>
-''' One alarm of a SAW group or of a PDD probe: warning and alert levels, duration, enabled flag.
+''' One alarm of a SAW group or of a PDD probe: warning and alert levels, duration, enabled and
+''' relay flags.
 ''' Its values live in a GROUP_PARAM row, which the constructor without parameter creates
 ''' detached; AddToTable puts it in the table. With no row, getters return 0 or False and
 ''' setters drop the value.
@@ -46,7 +47,7 @@ Public Class AlarmSetting
     End Sub
 
     ''' <summary>
-    ''' Copy the levels, the duration and the enabled flag of another alarm into this one. ID and
+    ''' Copy the levels, the duration and the enabled and relay flags of another alarm into this one. ID and
     ''' TypeID stay.
     ''' </summary>
     Public Sub Clone(ByVal alarm_ As AlarmSetting)
@@ -55,6 +56,7 @@ Public Class AlarmSetting
         Alert = alarm_.Alert
         Dur = alarm_.Dur
         Enabled = alarm_.Enabled
+        RelayEnabled = alarm_.RelayEnabled
     End Sub
 
     <Description("Get the identifier of the alarm's parameter row.")>
@@ -148,6 +150,23 @@ Public Class AlarmSetting
         Set(ByVal value As Boolean)
             Try
                 dtrParam.Enabled = value
+            Catch
+            End Try
+        End Set
+    End Property
+
+    <Description("Get or set a value indicating if the alarm activates the relay.")>
+    Public Property RelayEnabled As Boolean
+        Get
+            Try
+                Return dtrParam.RelayEnabled
+            Catch
+            End Try
+            Return False
+        End Get
+        Set(ByVal value As Boolean)
+            Try
+                dtrParam.RelayEnabled = value
             Catch
             End Try
         End Set

@@ -139,8 +139,8 @@ Public Class StandInReader
             Dim cfg As Boolean = demo AndAlso g <= 2
             dicGroups(g) = Obj("ID", g, "Configured", cfg, "Type", GROUP_TYPES(g - 1), "AntPair", (g - 1) \ 2 + 1,
                                "Name", If(cfg, "Group " & g, ""),
-                               "Over", Obj("ID", g, "TypeID", 0, "Enabled", cfg, "Warn", 90, "Alert", 105, "Dur", 5),
-                               "Dev", Obj("ID", g, "TypeID", 1, "Enabled", cfg, "Warn", 10, "Alert", 15, "Dur", 5))
+                               "Over", Obj("ID", g, "TypeID", 0, "Enabled", cfg, "RelayEnabled", False, "Warn", 90, "Alert", 105, "Dur", 5),
+                               "Dev", Obj("ID", g, "TypeID", 1, "Enabled", cfg, "RelayEnabled", False, "Warn", 10, "Alert", 15, "Dur", 5))
         Next
         For s As Integer = 1 To NB_SAW
             Dim cfg As Boolean = demo AndAlso s <= 6
@@ -152,8 +152,8 @@ Public Class StandInReader
         For p As Integer = 1 To NB_PROBES
             Dim cfg As Boolean = demo AndAlso p = 1
             dicProbes(p) = Obj("ID", p, "Configured", cfg, "Enabled", cfg, "AntPair", p,
-                               "AlarmRatio", Obj("ID", p, "Enabled", cfg, "Warn", 3, "Alert", 10, "Dur", 0),
-                               "AlarmEPPC", Obj("ID", p, "Enabled", cfg, "Warn", 15, "Alert", 25, "Dur", 0))
+                               "AlarmRatio", Obj("ID", p, "Enabled", cfg, "RelayEnabled", False, "Warn", 3, "Alert", 10, "Dur", 0),
+                               "AlarmEPPC", Obj("ID", p, "Enabled", cfg, "RelayEnabled", False, "Warn", 15, "Alert", 25, "Dur", 0))
             dicCommPdd(p) = New PddCalibration
         Next
     End Sub
