@@ -380,6 +380,11 @@ Public Class CommFireFlyStandInTests
             Dim db As Byte() = File.ReadAllBytes(strFile)
             Assert.Equal(16384, db.Length)
             Assert.Equal(5706, CInt(BitConverter.ToUInt16(db, 3661)))
+            ' Read as the configuration record: the reader's name and ports, and its 4001 bytes back.
+            Dim rec As NativeDataModel.NativesStructures.Sys_config_database_t = NativeDataModel.NativesStructures.FromBytes(db)
+            Assert.Equal(reader.Name, rec.tranceiver_name)
+            Assert.Equal({CUShort(reader.DiscoveryPort), 5707US, 5706US}, {rec.firefly_discover_port, rec.firefly_publish_port, rec.firefly_dialog_port})
+            Assert.Equal(db.Take(4001), NativeDataModel.NativesStructures.GetBytes(rec))
             ' An image changed, uploaded in SuperDebug mode as Reader.UploadDB does, comes back.
             db(100) = CByte(db(100) Xor &HFF)
             File.WriteAllBytes(strFile, db)

@@ -82,7 +82,7 @@ Public NotInheritable Class NativesStructures
         APP_MAIN_MODE_DEMO_PDD
         APP_MAIN_MODE_MAX
     End Enum
-    <Serializable> Public Structure Drv_analog_in_config_t
+    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Sequential, Pack:=1), Serializable> Public Structure Drv_analog_in_config_t
         Dim mode As Drv_analog_in_mode_t
         Dim val_at_4_ma_f As Single
         Dim val_at_20_ma_f As Single
@@ -105,7 +105,7 @@ Public NotInheritable Class NativesStructures
     ''' <summary>
     ''' The fields map offsets 0 to 3 and 6. Bytes 4 and 5 are not covered by any field.
     ''' </summary>
-    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Explicit), Serializable> Public Structure Drv_analog_out_config_t
+    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Explicit, Pack:=1), Serializable> Public Structure Drv_analog_out_config_t
         <Runtime.InteropServices.FieldOffset(0)> Dim mode As Drv_analog_out_mode_t
         <Runtime.InteropServices.FieldOffset(1)> Dim activity As Drv_analog_out_activity_t
         <Runtime.InteropServices.FieldOffset(2)> Dim mode_param_a As UInt16
@@ -141,7 +141,7 @@ Public NotInheritable Class NativesStructures
     ''' Packed to 14 bytes with no padding. The Singles at offsets 2 and 6 and the UInt32 at 10 are
     ''' unaligned, which explicit layout permits.
     ''' </summary>
-    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Explicit), Serializable> Public Structure Svc_group_alarm_config_t
+    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Explicit, Pack:=1), Serializable> Public Structure Svc_group_alarm_config_t
         <Runtime.InteropServices.FieldOffset(0)> Dim is_enabled As Byte
         <Runtime.InteropServices.FieldOffset(1)> Dim relay_enabled As Byte
         <Runtime.InteropServices.FieldOffset(2)> Dim warning_lvl_f As Single
@@ -179,9 +179,9 @@ Public NotInheritable Class NativesStructures
         SVC_GROUP_TYPE_CABLE_COMPARTMENT_LOWER_LANDING
         SVC_GROUP_TYPE_MAX
     End Enum
-    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Explicit), Serializable> Public Structure Svc_pdd_alarm_conf_t
-        <Runtime.InteropServices.FieldOffset(0)> Dim is_enabled As Boolean
-        <Runtime.InteropServices.FieldOffset(1)> Dim relay_enabled As Boolean
+    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Explicit, Pack:=1), Serializable> Public Structure Svc_pdd_alarm_conf_t
+        <Runtime.InteropServices.FieldOffset(0)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.I1)> Dim is_enabled As Boolean
+        <Runtime.InteropServices.FieldOffset(1)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.I1)> Dim relay_enabled As Boolean
         <Runtime.InteropServices.FieldOffset(2)> Dim warning_lvl_f As Single
         <Runtime.InteropServices.FieldOffset(6)> Dim alert_lvl_f As Single
         <Runtime.InteropServices.FieldOffset(10)> Dim duration_minutes As UInt32
@@ -195,9 +195,9 @@ Public NotInheritable Class NativesStructures
         <Runtime.InteropServices.FieldOffset(8)> Dim base_level_f As Single
         <Runtime.InteropServices.FieldOffset(12)> Dim ref_level_f As Single
     End Structure
-    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Explicit), Serializable> Public Structure Svc_pdd_probe_ant_conf_t
-        <Runtime.InteropServices.FieldOffset(0)> Dim is_configured As Boolean
-        <Runtime.InteropServices.FieldOffset(1)> Dim is_enabled As Boolean
+    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Explicit, Pack:=1), Serializable> Public Structure Svc_pdd_probe_ant_conf_t
+        <Runtime.InteropServices.FieldOffset(0)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.I1)> Dim is_configured As Boolean
+        <Runtime.InteropServices.FieldOffset(1)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.I1)> Dim is_enabled As Boolean
         <Runtime.InteropServices.FieldOffset(2)> Dim ant_pair As Drv_rf_path_top_ant_pair_t
         ''' <summary>
         ''' The two alarm blocks are 14 bytes apart (3 and 3 + 14 = 17), the same stride as
@@ -241,7 +241,7 @@ Public NotInheritable Class NativesStructures
         <Runtime.InteropServices.FieldOffset(2)> Dim product_id As Svc_saw_data_product_id_t
         <Runtime.InteropServices.FieldOffset(4)> Dim antenna_pair As Drv_rf_path_top_ant_pair_t
         <Runtime.InteropServices.FieldOffset(5)> Dim phase As Byte
-        <Runtime.InteropServices.FieldOffset(6)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=2)> Dim coef() As Svc_saw_data_coef_t
+        <Runtime.InteropServices.FieldOffset(6)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=1)> Dim coef() As Svc_saw_data_coef_t
         <Runtime.InteropServices.FieldOffset(38)> Dim resonator_count As Byte
         <Runtime.InteropServices.FieldOffset(39)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=30)> Dim unique_serial_id As String
         <Runtime.InteropServices.FieldOffset(69)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=31)> Dim user_name_s As String
@@ -326,12 +326,12 @@ Public NotInheritable Class NativesStructures
         ''' Starts right after group_config6: 12 + 6 × 61 = 378.
         ''' </summary>
         <Runtime.InteropServices.FieldOffset(378)> Dim sensor_average_time As Byte
-        <Runtime.InteropServices.FieldOffset(379)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=1836)> Dim saw_config() As Svc_saw_data_config_t
+        <Runtime.InteropServices.FieldOffset(379)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=18)> Dim saw_config() As Svc_saw_data_config_t
         <Runtime.InteropServices.FieldOffset(2215)> Dim pdd_mains_freq_f As Single
-        <Runtime.InteropServices.FieldOffset(2219)> Dim pdd_is_freq_filter_enabled As Boolean
-        <Runtime.InteropServices.FieldOffset(2220)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=123)> Dim pdd_probe_ant_config() As Svc_pdd_probe_ant_conf_t
+        <Runtime.InteropServices.FieldOffset(2219)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.I1)> Dim pdd_is_freq_filter_enabled As Boolean
+        <Runtime.InteropServices.FieldOffset(2220)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=3)> Dim pdd_probe_ant_config() As Svc_pdd_probe_ant_conf_t
         <Runtime.InteropServices.FieldOffset(2313)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=3)> Dim pdd_install_status_mask() As Byte
-        <Runtime.InteropServices.FieldOffset(2316)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=144, ArraySubType:=Runtime.InteropServices.UnmanagedType.ByValArray)> Dim pdd_calib_data()() As Svc_pdd_cal_data_t
+        <Runtime.InteropServices.FieldOffset(2316)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=9)> Dim pdd_calib_data() As Svc_pdd_cal_data_t
         ''' <summary>
         ''' 30 ANSI bytes, ending at 2490, where analog_in_user_name starts.
         ''' </summary>
@@ -362,9 +362,9 @@ Public NotInheritable Class NativesStructures
         <Runtime.InteropServices.FieldOffset(3659)> Dim firefly_publish_port As UInt16
         <Runtime.InteropServices.FieldOffset(3661)> Dim firefly_dialog_port As UInt16
         <Runtime.InteropServices.FieldOffset(3663)> Dim tcp_server_modbus_port As UInt16
-        <Runtime.InteropServices.FieldOffset(3665)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=133)> Dim analog_out_config() As Drv_analog_out_config_t
+        <Runtime.InteropServices.FieldOffset(3665)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=19)> Dim analog_out_config() As Drv_analog_out_config_t
         <Runtime.InteropServices.FieldOffset(3798)> Dim analog_in_average_time As Byte
-        <Runtime.InteropServices.FieldOffset(3799)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=171)> Dim analog_in_config() As Drv_analog_in_config_t
+        <Runtime.InteropServices.FieldOffset(3799)> <System.Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=19)> Dim analog_in_config() As Drv_analog_in_config_t
         <Runtime.InteropServices.FieldOffset(3970)> Dim power_tx_max_f As Single
         <Runtime.InteropServices.FieldOffset(3974)> Dim pdd_an_in_2_probe_mode As Svc_pdd_probe_mode_t
         <Runtime.InteropServices.FieldOffset(3975)> Dim pdd_an_in_1_probe_mode As Svc_pdd_probe_mode_t
