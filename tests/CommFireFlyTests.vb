@@ -396,6 +396,13 @@ Public Class CommFireFlyStandInTests
             link.FF.DownloadDB(strFile, Sub(s, e) downloaded = True)
             Assert.True(link.Until(Function() downloaded, 30))
             Assert.Equal(db, File.ReadAllBytes(strFile))
+            ' A download whose file cannot be written fails, and a firmware update may follow.
+            Dim failed As Boolean
+            downloaded = False
+            link.FF.DownloadDB(Path.Combine(strFile, "db.bin"), Sub(s, e) downloaded = True, Sub(s, e) failed = True)
+            Assert.True(link.Until(Function() downloaded OrElse failed, 30))
+            Assert.False(downloaded)
+            Assert.Equal(3, link.FF.UpdateFW(FireFlyLink.FirmwareFile(True, 3, "4.5.6"), Nothing, Nothing, True, Function(v) True, False))
         End Using
     End Sub
 

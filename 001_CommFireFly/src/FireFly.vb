@@ -1459,7 +1459,7 @@ Public Class FireFly
             ptfDBDownloadFail = ptfCallbackFail_
             ' Starts with block 1; each done callback then requests the block after the highest ID
             ' received.
-            GetDataBaseBlock(1S, AddressOf CallbackDoneGetDataBaseBlock, ptfDBDownloadFail)
+            GetDataBaseBlock(1S, AddressOf CallbackDoneGetDataBaseBlock, AddressOf CallbackFailGetDataBaseBlock)
         Catch ex As Exception
             ProcessError(ex, "")
         End Try
@@ -1496,6 +1496,11 @@ Public Class FireFly
                 ' download.
                 If BlockHexaString(jsnBlock.Data, bytTabDB, iStartBlock) OrElse iBlock >= NB_BLOCKS_DB Then
                     EndDownloadDB()
+                    ' The type is still set only if writing the file failed.
+                    If enmTypeDataSend <> BlockType.NONE Then
+                        CallbackFailGetDataBaseBlock(sender, e)
+                        Return
+                    End If
                     'Trigger DB download done event
                     If ptfDBDownloadDone IsNot Nothing Then ptfDBDownloadDone(sender, e)
                     Return
@@ -1503,10 +1508,15 @@ Public Class FireFly
             Next
             ' A reply may carry several blocks; the next request is for the last ID plus one. A
             ' reply with no blocks leaves iBlock at 0, so block 1 is requested again.
-            GetDataBaseBlock(iBlock + 1S, AddressOf CallbackDoneGetDataBaseBlock, ptfDBDownloadFail)
+            GetDataBaseBlock(iBlock + 1S, AddressOf CallbackDoneGetDataBaseBlock, AddressOf CallbackFailGetDataBaseBlock)
         Catch ex As Exception
             ProcessError(ex, "")
         End Try
+    End Sub
+
+    Private Sub CallbackFailGetDataBaseBlock(sender As Object, e As System.EventArgs)
+        enmTypeDataSend = BlockType.NONE
+        If ptfDBDownloadFail IsNot Nothing Then ptfDBDownloadFail(sender, e)
     End Sub
 
     Protected Sub EndDownloadDB()
@@ -1567,8 +1577,9 @@ Public Class FireFly
         If ptfDBUploadDone IsNot Nothing Then ptfDBUploadDone(sender, e)
         ' Upload completion is reported before the reset is sent. The reset reuses the
         ' post-firmware restart path: the dialog is stopped and restarted.
-        ' CallbackDoneSendLastBlockUpdateFW then clears the type and calls ptfFWUpdateDone if one
-        ' is set.
+        ' CallbackDoneSendLastBlockUpdateFW then clears the type; ptfFWUpdateDone is cleared
+        ' first, so it is not called from there.
+        ptfFWUpdateDone = Nothing
         Reset(AddressOf CallbackDoneResetAfterUpdateFWMain, AddressOf CallbackFailSendBlockUpdateFW)
     End Sub
 
