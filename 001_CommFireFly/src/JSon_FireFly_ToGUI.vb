@@ -260,8 +260,8 @@ Public Class MsgHTRToGUI__Pub
          ' assignment.
          objState = New PubState
          ' A blank or whitespace state leaves strState empty and keeps whatever type was already
-         ' set. With the default PUB_STATE, Valid then still reports True, because only objState
-         ' is checked.
+         ' set. With the default PUB_STATE, Valid then reports False, because strState is also
+         ' checked.
          If String.IsNullOrWhiteSpace(value) Then
             strState = String.Empty
          Else
@@ -551,8 +551,8 @@ Public Class MsgHTRToGUI__Pub
                Return objPDDmeasure IsNot Nothing
 
             Case TypePubHTR.PUB_STATE
-               ' Checks objState, not strState, so a blank state text can still pass.
-               Return objState IsNot Nothing
+               ' Checks both objState and strState, so a blank state text does not pass.
+               Return objState IsNot Nothing AndAlso Not String.IsNullOrEmpty(strState)
 
             Case TypePubHTR.PUB_VALUE
                ' AndAlso stops at the first missing level. For example, a PUB_VALUE with HTR and
