@@ -253,6 +253,14 @@ Public Class CommFireFlyTests
             Dim row As DS_GUI_SWG.ENV_MEASURESRow = tbl(tbl.Count - 1)
             Assert.Equal({23.5F, 45.0F, 11.2F}, {row.Temp, row.Hum, row.Dew})
         End Using
+        ' A SAW measure's date is the reader's month/day/year, also on a day-first computer.
+        Dim culture As Globalization.CultureInfo = Thread.CurrentThread.CurrentCulture
+        Try
+            Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+            Assert.Equal("03/04/26 10:11:12", New PubSAWMeasure With {.Date_Time = "03/04/26 10:11:12"}.Date_Time)
+        Finally
+            Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     <Fact>

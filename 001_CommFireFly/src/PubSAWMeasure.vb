@@ -188,9 +188,9 @@ Imports Core
       Dim dteRes As DateTime = Nothing
 
       Try
-        ' Culture-dependent parsing is tried first, with the reader format as fallback. Text that
+        ' The reader format is tried first, with culture-dependent parsing as fallback. Text that
         ' neither accepts makes the date DBNull, and the getter then returns an empty string.
-        If DateTime.TryParse(strDateTime_, dteRes) OrElse FireFlyTools.DateTimeParseFirefly(strDateTime_, dteRes) Then
+        If FireFlyTools.DateTimeParseFirefly(strDateTime_, dteRes) OrElse DateTime.TryParse(strDateTime_, dteRes) Then
           dtrMeaSAW.Date_Time = dteRes
 
         Else
