@@ -59,14 +59,21 @@ Imports System.Web.Script.Serialization
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub AddToTable()
-        ' The key is SN_HTR, ID and ChannelID. If a row with that key already exists, this
-        ' instance's row is not added but is still bound. For example, a second message for
-        ' the same probe and channel leaves its values in a detached row.
+        ' The key is SN_HTR, ID and ChannelID. If a row with that key already exists, its
+        ' calibration values are updated from this instance and this instance uses that row.
         Try
             'Check that such PDD calibration does not exists
-            If DB_GUI_SWG.DSController.DtsGUI.PDD_INSTALL.FindBySN_HTRIDChannelID(Me.SN_HTR, Me.ID, Me.ChannelID) Is Nothing Then
+            Dim dtrExisting As DB_GUI_SWG.DS_GUI_SWG.PDD_INSTALLRow = DB_GUI_SWG.DSController.DtsGUI.PDD_INSTALL.FindBySN_HTRIDChannelID(Me.SN_HTR, Me.ID, Me.ChannelID)
+            If dtrExisting Is Nothing Then
                 'Add to the table
                 DB_GUI_SWG.DSController.DtsGUI.PDD_INSTALL.AddPDD_INSTALLRow(Me.dtrPddCalib)
+            Else
+                'Update the stored calibration and use it
+                dtrExisting.Frequency = Me.dtrPddCalib.Frequency
+                dtrExisting.Offset = Me.dtrPddCalib.Offset
+                dtrExisting.BaseLevel = Me.dtrPddCalib.BaseLevel
+                dtrExisting.RefLevel = Me.dtrPddCalib.RefLevel
+                Me.dtrPddCalib = dtrExisting
             End If
 
             'Link to this instance
