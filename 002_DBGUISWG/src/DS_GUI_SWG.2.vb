@@ -54,8 +54,8 @@ Partial Class DS_GUI_SWG
                 ' first (-1, -2, ...).
                 rows = CType(Me.Select("MeaID < 0", "MeaID desc"), HTR_PDD_MEASURESRow())
 
-                ' Keeps indices 0 to 50, so the 51 oldest rows are removed.
-                ReDim Preserve rows(50)
+                ' Keeps indices 0 to 50, so the 51 oldest rows are removed, never the newest row.
+                ReDim Preserve rows(Math.Max(Math.Min(50, rows.Length - 2), -1))
 
                 For Each dr In rows
                     Me.RemoveHTR_PDD_MEASURESRow(dr)
