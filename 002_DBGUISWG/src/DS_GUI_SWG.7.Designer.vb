@@ -307,7 +307,7 @@ Partial Public Class DS_GUI_SWG
             Try
                 Dim filter As String = DS_GUI_SWG.FilterOnHTRSAW(snHTR_, idSAW_)
                 nbTested_ = CInt(Me.Compute(FML_NB_PUBS, filter))
-                filter &= " AND Result = 'FOUND'"
+                filter &= " AND ResultName = 'FOUND'"
                 nbFound_ = CInt(Me.Compute(FML_NB_PUBS, filter))
                 Return True
             Catch ex As Exception
