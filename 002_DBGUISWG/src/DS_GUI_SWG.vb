@@ -195,9 +195,9 @@ Partial Public Class DS_GUI_SWG
         ' Unlike PhaseChosen, PhaseOffset and PhaseCommit are ignored here. Only an override below
         ' 8 replaces PhaseCode.
         Me.HTR_SAW.PhaseToSetColumn.Expression = "IIf(ISNULL(PhaseOverride, 8) >= 8, PhaseCode, PhaseOverride)"
-        ' ID 0 maps to group 0 without going through the division. Other IDs go through a Byte
-        ' conversion of (ID - 1) / 3 + 1, so ID 1 gives group 1.
-        Me.HTR_SAW.GroupIDColumn.Expression = "IIf(ID = 0, 0, CONVERT((ID - 1.0) / 3.0 + 1.0, System.Byte))"
+        ' ID 0 maps to group 0 without going through the division. Other IDs drop the remainder
+        ' of (ID - 1) / 3 before the Byte conversion, which rounds, so IDs 1 to 3 give group 1.
+        Me.HTR_SAW.GroupIDColumn.Expression = "IIf(ID = 0, 0, CONVERT((ID - 1.0 - (ID - 1) % 3) / 3.0 + 1.0, System.Byte))"
         ' ID 7 gives Modbus address 30007, and a null ID gives 0 through ISNULL.
         Me.HTR_SAW.ModbusAddressColumn.Expression = "ISNULL(30000 + CONVERT(ID, System.Int16), 0)"
         ' ResultName is a computed column, so it is also written by the CSV export of
