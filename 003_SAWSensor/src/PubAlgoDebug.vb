@@ -130,9 +130,9 @@ Public Class PubAlgoDebug
             Return Me.ResultEnm.ToString()
         End Get
         Set(value As String)
-            ' When parsing fails, TryParse resets its output and VB writes it back, so
-            ' ResultEnm becomes FOUND, not NOT_FOUND.
-            [Enum].TryParse([value], Me.ResultEnm)
+            ' When parsing fails, ResultEnm becomes NOT_FOUND.
+            Dim parsed As SVC_FAST_ALGO_RES_RESULT
+            If [Enum].TryParse([value], parsed) Then Me.ResultEnm = parsed Else Me.ResultEnm = SVC_FAST_ALGO_RES_RESULT.NOT_FOUND
         End Set
     End Property
 
