@@ -69,6 +69,8 @@ Public Class SAWPhases
                 Next
             Next
 
+            If intMaxNbPoints = 0 Then Return True
+
             With DB_GUI_SWG.DSController.DtsGUI.SAW_PHASES
                 Dim row As DB_GUI_SWG.DS_GUI_SWG.SAW_PHASESRow
                 For idx As UShort = 0 To CUShort(intMaxNbPoints - 1)
