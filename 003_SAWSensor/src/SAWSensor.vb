@@ -164,10 +164,12 @@ Public Class SAWSensor
                     SAWSensorIndex_ = .SAWSensorIndex_
                     SAWSensorID_ = .SAWSensorID_
                     dteLastPub = .dteLastPub
-                    ' strSN is a field; the SN property reads the row's SN_SAW, so copying it
-                    ' does not change what SN returns.
+                    ' strSN and strName are fields, while SN and Name read the row, so both are
+                    ' copied.
                     strSN = .strSN
                     strName = .strName
+                    SN = .SN
+                    Name = .Name
                     XMLFilePath = .XMLFilePath
                     ' Images are reference types, so both sensors share the same Image objects
                     ' after the copy.
