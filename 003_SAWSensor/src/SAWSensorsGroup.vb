@@ -456,7 +456,9 @@ Imports Core
         Set(value As String)
 
             'In string form for JSon serialization
-            If System.Enum.TryParse(Of SAWSensorsGroupType)(value, Me.GroupTypeEnm) Then
+            Dim enmValue As SAWSensorsGroupType
+            If System.Enum.TryParse(Of SAWSensorsGroupType)(value, enmValue) Then
+                Me.GroupTypeEnm = enmValue
             End If
 
         End Set
