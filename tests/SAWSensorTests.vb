@@ -148,6 +148,10 @@ Public Class SAWSensorTests
             Assert.Equal("-3.5E-05", rsn.CTF1)
             rsn.CTF2 = "none"
             Assert.Equal(0.0, rsn.DblCTF2)
+            ' Where the dot groups thousands, a sensor file's "433.92" is still 433.92.
+            Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
+            rsn.f0 = "433.92"
+            Assert.Equal(433.92, rsn.DblF0)
         Finally
             Thread.CurrentThread.CurrentCulture = culture
         End Try

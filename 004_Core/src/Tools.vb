@@ -163,10 +163,11 @@ Public NotInheritable Class Tools
         If String.IsNullOrWhiteSpace(fileName_) OrElse Not File.Exists(fileName_) Then Return FunctionStatusOfGettingBytesFromHexadecimalFile.ERROR_FILE_NAME
 
         Try
-            Dim FileStream As New IO.FileStream(fileName_, IO.FileMode.Open, IO.FileAccess.Read)
-            ReDim readValues_(CInt(FileStream.Length - 1))
-            FileStream.Read(readValues_, 0, Convert.ToInt32(FileStream.Length))
-            FileStream.Close()
+            Using FileStream As New IO.FileStream(fileName_, IO.FileMode.Open, IO.FileAccess.Read)
+                ReDim readValues_(CInt(FileStream.Length - 1))
+                FileStream.Read(readValues_, 0, Convert.ToInt32(FileStream.Length))
+                FileStream.Close()
+            End Using
         Catch
             Return FunctionStatusOfGettingBytesFromHexadecimalFile.ERROR_UNDEFINED
         End Try
@@ -232,14 +233,15 @@ Public NotInheritable Class Tools
         Dim tmpByt() As Byte
         Dim readNB As Integer
         Try
-            Dim FS As FileStream = File.OpenRead(fileName_)
-            Do
-                ReDim tmpByt(-1)
-                ReDim tmpByt(blockSize_ - 1)
-                readNB = FS.Read(tmpByt, 0, blockSize_)
-                If readNB > 0 Then cutFile.Add(tmpByt)
-            Loop While readNB = blockSize_
-            FS.Close()
+            Using FS As FileStream = File.OpenRead(fileName_)
+                Do
+                    ReDim tmpByt(-1)
+                    ReDim tmpByt(blockSize_ - 1)
+                    readNB = FS.Read(tmpByt, 0, blockSize_)
+                    If readNB > 0 Then cutFile.Add(tmpByt)
+                Loop While readNB = blockSize_
+                FS.Close()
+            End Using
         Catch ex As Exception
             ErrorManager.ProcessError(ex, "")
         End Try
@@ -409,9 +411,9 @@ Public NotInheritable Class Tools
 
     Public Shared Function StrToDouble(strNb_ As String, ByRef dblNb_ As Double) As Boolean
         Try
-            ' The second try handles comma-decimal cultures: "3.5" becomes "3,5". Nothing input
+            ' The last try handles comma-decimal cultures: "3.5" becomes "3,5". Nothing input
             ' ends in the catch and returns False.
-            Return (Double.TryParse(strNb_, dblNb_) OrElse Double.TryParse(strNb_.Replace(".", ","), dblNb_))
+            Return (Double.TryParse(strNb_, System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture, dblNb_) OrElse Double.TryParse(strNb_, dblNb_) OrElse Double.TryParse(strNb_.Replace(".", ","), dblNb_))
         Catch ex As Exception
             ErrorManager.ProcessError(ex, "")
         End Try
@@ -446,11 +448,14 @@ Public NotInheritable Class Tools
 
     End Sub
 
+    Private Shared ReadOnly randNb As New Random
+
     Public Shared Sub GenerateRandomAlphabeticCapitalLetter(ByRef char_ As Char)
-        Dim randNb As New Random
         Dim chars() As Char = "ABCDEFGHIJKLMNOPQRSTUVWXYZ".ToCharArray
         ' The upper bound of Next is exclusive, so Z can still be picked.
-        char_ = chars(randNb.Next(0, chars.Length))
+        SyncLock randNb
+            char_ = chars(randNb.Next(0, chars.Length))
+        End SyncLock
     End Sub
 
     Public Shared Function GetGridRowAtPoint(dgv_ As DataGridView, X_ As Integer, Y_ As Integer, ByRef dgrPoint_ As DataGridViewRow, Optional fromDrag_ As Boolean = True) As Boolean
@@ -526,7 +531,7 @@ Public NotInheritable Class Tools
     ''' nBit_ is a zero-based bit index.
     ''' </summary>
     Public Shared Function BitActive(bitField_ As Integer, nBit_ As Byte) As Boolean
-        Return (bitField_ And (1 << nBit_)) > 0
+        Return (bitField_ And (1 << nBit_)) <> 0
     End Function
 
     Public Shared Sub ActiveBit(ByRef bitField_ As Integer, nBit_ As Byte, active_ As Boolean)
