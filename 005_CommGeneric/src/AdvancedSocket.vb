@@ -32,12 +32,13 @@ Public Class AdvancedSocket
     Protected sckClient As Socket
     Protected serverIPv4Address As IPEndPoint
     Protected intBufferSize As Integer = DEFAULT_BUFFER_SIZE
+    Protected intPort As Integer
 
     Public Sub New()
         MyBase.New()
         EncodingUsed = Encoding.UTF8
-        ' Set Port before IPAddress. The endpoint takes Port only when it is first created,
-        ' and later Port changes do not reach it.
+        ' Set Port before IPAddress. The endpoint takes Port when it is first created,
+        ' and later Port changes are copied to it.
         Port = 0
         BufferSize = DEFAULT_BUFFER_SIZE
     End Sub
@@ -263,6 +264,14 @@ Public Class AdvancedSocket
     ''' </summary>
     <Description("Get or set the port of communication.")>
     Public Property Port As Integer
+        Get
+            Return intPort
+        End Get
+        Set(value As Integer)
+            intPort = value
+            If Not Me.serverIPv4Address Is Nothing Then Me.serverIPv4Address.Port = value
+        End Set
+    End Property
     ''' <summary>
     ''' Get or set the size of the socket's buffers (for sending and receiving).
     ''' </summary>
