@@ -17,7 +17,7 @@ Public Class SynchroComm
     ''' Index of the communicator which is going to connect if SequentialConnection = True.
     ''' </summary>
     Protected intSequentialConnectingIndex As Integer = -1
-    Protected intNbReconnect As Integer = 0
+    Private dicNbReconnect As New Dictionary(Of Integer, Integer)
 
 
     ''' <summary>
@@ -173,7 +173,7 @@ Public Class SynchroComm
                 Select Case eCommItem.ConnectionStatus
                     Case AdvancedComm.CommConnectionStatus.NOTIFY_CONNECTION
                         '1rst connection after a disconnection
-                        intNbReconnect = 0
+                        dicNbReconnect(i) = 0
                         ' In sequential mode the next communicator starts only when the one
                         ' just started connects for the first time. Reconnections of an
                         ' already connected communicator do not advance the chain.
@@ -183,22 +183,25 @@ Public Class SynchroComm
                         eCommItem.ConnectionStatus = AdvancedComm.CommConnectionStatus.CONNECTED
                         OnConnected(i)
                     Case AdvancedComm.CommConnectionStatus.NOTIFY_DISCONNECTION
-                        ' intNbReconnect is shared by all communicators. Only the first
+                        ' The failure count is kept per communicator. Only the first
                         ' failure of a streak raises EvtConnectionLost. After 100
                         ' NOTIFY_DISCONNECTION ticks without a connection, EvtDisconnected is
                         ' raised and the count starts again.
-                        If intNbReconnect = 0 Then OnConnectionLost(i)
+                        Dim nbReconnect As Integer = 0
+                        dicNbReconnect.TryGetValue(i, nbReconnect)
+                        If nbReconnect = 0 Then OnConnectionLost(i)
                         eCommItem.ConnectionStatus = AdvancedComm.CommConnectionStatus.CONNECTING
-                        intNbReconnect += 1
-                        If intNbReconnect >= NB_MAX_RECONNECT Then
-                            intNbReconnect = 0
+                        nbReconnect += 1
+                        If nbReconnect >= NB_MAX_RECONNECT Then
+                            nbReconnect = 0
                             OnDisconnected(i)
                         End If
+                        dicNbReconnect(i) = nbReconnect
                     ' CONNECTING keeps the failure count; every other status except the two
                     ' above resets it.
                     Case AdvancedComm.CommConnectionStatus.CONNECTING
                     Case Else
-                        intNbReconnect = 0
+                        dicNbReconnect(i) = 0
                 End Select
 
                 ' While a communicator is in a dialog, no notification is polled on this tick.
