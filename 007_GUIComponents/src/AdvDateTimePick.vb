@@ -24,6 +24,12 @@ Public Class AdvDateTimePick
 
     Protected Overrides Sub OnHandleCreated(ByVal e As System.EventArgs)
         MyBase.OnHandleCreated(e)
+
+        If Me.isTodayButtonVisible = False Then
+            Dim styles As Int32 = CType(SendMessage(Me.Handle, DTM_GET_MC_STYLE, IntPtr.Zero, IntPtr.Zero), Int32)
+            styles = styles Or MCS_NO_TODAY Or MCS_NO_TODAY_CIRCLE
+            SendMessage(Me.Handle, DTM_SET_MC_STYLE, IntPtr.Zero, CType(styles, IntPtr))
+        End If
     End Sub
 
     <System.ComponentModel.Category("Option"), System.ComponentModel.Description("Get or set today button visibility.")>
@@ -44,6 +50,10 @@ Public Class AdvDateTimePick
                 ' The flags are OR'd into the style read back above, so other month-calendar style
                 ' bits stay as they were.
                 styles = styles Or MCS_NO_TODAY Or MCS_NO_TODAY_CIRCLE
+                SendMessage(Me.Handle, DTM_SET_MC_STYLE, IntPtr.Zero, CType(styles, IntPtr))
+            Else
+                Dim styles As Int32 = CType(SendMessage(Me.Handle, DTM_GET_MC_STYLE, IntPtr.Zero, IntPtr.Zero), Int32)
+                styles = styles And Not (MCS_NO_TODAY Or MCS_NO_TODAY_CIRCLE)
                 SendMessage(Me.Handle, DTM_SET_MC_STYLE, IntPtr.Zero, CType(styles, IntPtr))
             End If
         End Set
