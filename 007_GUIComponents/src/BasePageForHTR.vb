@@ -127,11 +127,11 @@ Partial Public Class BasePageForHTR
                                                    , Optional enmType_ As StatusType = StatusType.INFO)
 
         Try
-            ' When Container is a BasePageForHTR, the status is forwarded upward, so only the
+            ' When Parent is a BasePageForHTR, the status is forwarded upward, so only the
             ' outermost page raises EvtStatusChange.
-            If (Tools.CompareType(Me.Container, GetType(BasePageForHTR))) Then
-                ' If container is BasePageForHTR.
-                CType(Me.Container, BasePageForHTR).SetCommStatus(strStatus_, foreColor_, icon_, progress_, enmType_)
+            If (Tools.CompareType(Me.Parent, GetType(BasePageForHTR))) Then
+                ' If parent is BasePageForHTR.
+                CType(Me.Parent, BasePageForHTR).SetCommStatus(strStatus_, foreColor_, icon_, progress_, enmType_)
             Else
                 Dim e As New BasePageForHTR.StatusChangeEvtArgs With {
                                                         .Text = strStatus_ _
