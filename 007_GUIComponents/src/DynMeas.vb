@@ -38,8 +38,12 @@ Partial Public Class DynMeas
             .DrawArc(fillPen, ellipseArea, angleRotationStartValue - 90 + sweepAnglePercent, sweepAngleLeft) ' Draw fill
             ' The status disc is inset 2 * Thickness on every side, leaving a gap inside the ring;
             ' with thickness 3 and a 48 px area it is 36 px wide at offset 6.
-            .FillEllipse(New SolidBrush(StatusColor), ellipseArea.X + (2 * Thickness), ellipseArea.Y + (2 * Thickness), ellipseArea.Width - (4 * Thickness), ellipseArea.Height - (4 * Thickness)) ' Draw status color (background color)
+            Using statusBrush As New SolidBrush(StatusColor)
+                .FillEllipse(statusBrush, ellipseArea.X + (2 * Thickness), ellipseArea.Y + (2 * Thickness), ellipseArea.Width - (4 * Thickness), ellipseArea.Height - (4 * Thickness)) ' Draw status color (background color)
+            End Using
         End With
+        progressPen.Dispose()
+        fillPen.Dispose()
     End Sub
 
     ''' <summary>
@@ -89,8 +93,8 @@ Partial Public Class DynMeas
 
                 LblParamValue.Text = "---"
             Else
-                ' Commas from the culture's "N" format are turned into periods.
-                LblParamValue.Text = Replace(Format(currentValue, "N" + CStr(Me.DecimalPlaces)), ",", ".")
+                ' Commas from the culture's "F" format are turned into periods.
+                LblParamValue.Text = Replace(Format(currentValue, "F" + CStr(Me.DecimalPlaces)), ",", ".")
             End If
             ' The text is set first; the ring and its colour are recomputed afterwards.
             ComputePercentValue()
