@@ -1193,7 +1193,7 @@ Partial Public Class HTRQuickViewSAW
         'LblColorSensor16
         '
         Me.LblColorSensor16.AutoSize = True
-        Me.LblColorSensor16.BackColor = System.Drawing.Color.FromArgb(CType(CType(252, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.LblColorSensor16.BackColor = System.Drawing.Color.FromArgb(CType(CType(252, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.LblColorSensor16.Cursor = System.Windows.Forms.Cursors.Hand
         Me.LblColorSensor16.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblColorSensor16.ForeColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
@@ -1289,7 +1289,7 @@ Partial Public Class HTRQuickViewSAW
         'LblColorSensor8
         '
         Me.LblColorSensor8.AutoSize = True
-        Me.LblColorSensor8.BackColor = System.Drawing.Color.FromArgb(CType(CType(136, Byte), Integer), CType(CType(108, Byte), Integer), CType(CType(226, Byte), Integer))
+        Me.LblColorSensor8.BackColor = System.Drawing.Color.FromArgb(CType(CType(136, Byte), Integer), CType(CType(108, Byte), Integer), CType(CType(228, Byte), Integer))
         Me.LblColorSensor8.Cursor = System.Windows.Forms.Cursors.Hand
         Me.LblColorSensor8.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblColorSensor8.ForeColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
