@@ -87,6 +87,7 @@ Partial Public Class HTRQuickViewSAW
 
         ' The chart and gauges are reset before the null check, so the page is blanked even when
         ' no reader is given.
+        booInit = False
         ResetChart()
         ResetDmt()
 
