@@ -450,13 +450,13 @@ Partial Class HTRSynt
         Me.ColSAWSN.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
         Me.ColSAWSN.DataPropertyName = "SN_SAW"
         Me.ColSAWSN.HeaderText = "Serial number"
-        Me.ColSAWSN.MinimumWidth = 300
+        Me.ColSAWSN.MinimumWidth = 190
         Me.ColSAWSN.Name = "ColSAWSN"
         Me.ColSAWSN.ReadOnly = True
         Me.ColSAWSN.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.ColSAWSN.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.ColSAWSN.ToolTipText = "Sensor serial number"
-        Me.ColSAWSN.Width = 300
+        Me.ColSAWSN.Width = 190
         '
         'ColSAWGroup
         '
