@@ -216,6 +216,7 @@ Partial Public Class HTRSynt
             ' The cursor is only reset here when the switch fails; after a successful switch the
             ' wait cursor stays until Activation sets it back to Default.
             Cursor = Cursors.Default
+            ChkMeasurementMode.Checked = Not ChkMeasurementMode.Checked
             ErrorManager.ProcessError(ex, "")
         End Try
         ' This runs after the Try block, so events are re-enabled even when the switch throws.
