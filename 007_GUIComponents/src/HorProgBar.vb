@@ -49,6 +49,7 @@ Partial Public Class HorProgBar
 
             .FillRectangle(brsh, rect)
         End With
+        brsh.Dispose()
 
     End Sub
 
