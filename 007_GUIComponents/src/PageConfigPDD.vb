@@ -45,11 +45,13 @@ Public Class PageConfigPDD : Inherits PageConfigBase
     Protected Sub SavePDD()
         Try
             UseWaitCursor = True
-            ' The save runs asynchronously. The wait cursor and status are only reset in
-            ' ObjHTR_EvtPDDConfigSaved.
+            ' The save runs asynchronously. The wait cursor and status are reset in
+            ' ObjHTR_EvtPDDConfigSaved, or here if the save cannot be started.
             SetCommStatus(CMP_CPDD_STS_CONFIG_SAVING, My.Settings.FormForeColor, My.Resources.Processing16)
             ObjHTR.BeginSavePDDConfig()
         Catch ex As Exception
+            UseWaitCursor = False
+            SetCommStatus(CMP_CPDD_STS_CONFIG_SAVE_FAIL, My.Settings.ErrorCol, My.Resources.Error16)
             ErrorManager.ProcessError(ex, "")
         End Try
     End Sub
@@ -195,10 +197,10 @@ Public Class PageConfigPDD : Inherits PageConfigBase
         End Try
     End Sub
     ''' <summary>
-    ''' Only the 50 Hz button has a handler. Checking 60 Hz unchecks 50 Hz, which raises this event
-    ''' and takes the Else branch.
+    ''' Both buttons raise this handler. The value follows the 50 Hz button, so a checked 60 Hz
+    ''' button takes the Else branch.
     ''' </summary>
-    Private Sub Rdb50Hz_CheckedChanged(sender As Object, e As EventArgs) Handles Rdb50Hz.CheckedChanged
+    Private Sub Rdb50Hz_CheckedChanged(sender As Object, e As EventArgs) Handles Rdb50Hz.CheckedChanged, Rdb60Hz.CheckedChanged
         If booAntiKickBack = True Then Return
         If ObjHTR Is Nothing Then Return
         Try
