@@ -262,10 +262,10 @@ Public Class PageConfigSAW
 
                 Dim statusLoadSAW As ResultLoadGridSAW
                 ' The open dialog also offers .txt files, but only .xml files are copied. The
-                ' comparison is case-sensitive, so a file ending in ".XML" is skipped.
+                ' comparison ignores case, so a file ending in ".XML" is also copied.
                 For Each strFileName In files
                     ' Only import xml file
-                    If Path.GetExtension(strFileName) <> ".xml" Then Continue For
+                    If Not String.Equals(Path.GetExtension(strFileName), ".xml", StringComparison.OrdinalIgnoreCase) Then Continue For
 
                     Try
                         ' Overwrite is enabled, so importing a file whose name already exists in
