@@ -27,6 +27,10 @@ Public Class VerLabel
         e.Graphics.RotateTransform(270)
 
         e.Graphics.DrawString(Me.labelText, Me.Font, foreImage, 0, 0)
+
+        rect.Dispose()
+        backImage.Dispose()
+        foreImage.Dispose()
     End Sub
 
     Private Sub VTextBox_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
