@@ -295,11 +295,12 @@ Public Class WorkPtsCharts
     ''' <remarks></remarks>
     Public Function EditChart(ByVal imgPath_ As String, ByVal SAW_ As SAWSensor.SAWSensor) As Boolean
         Try
-            Dim imgFinal As Bitmap = Me.ChtImage
-            ' Returns False when the capture failed or no sensor is given.
-            If (imgFinal IsNot Nothing AndAlso SAW_ IsNot Nothing) Then
-                Return DataSaveInFile.PDFImageSAWDiag(imgPath_, imgFinal, SAW_.Tuple)
-            End If
+            Using imgFinal As Bitmap = Me.ChtImage
+                ' Returns False when the capture failed or no sensor is given.
+                If (imgFinal IsNot Nothing AndAlso SAW_ IsNot Nothing) Then
+                    Return DataSaveInFile.PDFImageSAWDiag(imgPath_, imgFinal, SAW_.Tuple)
+                End If
+            End Using
         Catch ex As Exception
             ErrorManager.ProcessError(ex)
         End Try
