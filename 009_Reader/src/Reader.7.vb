@@ -60,7 +60,7 @@ Partial Public Class Reader
         End Get
         Set(value As String)
             ' An unparseable string is ignored, so the status keeps its previous value.
-            [Enum].TryParse(value, PDDStatusEnm)
+            TryParseEnumKeep(value, PDDStatusEnm)
         End Set
     End Property
     <Description("Get or set PDD status in string form.")>
@@ -69,7 +69,7 @@ Partial Public Class Reader
             Return PDDStatusEnm.ToString
         End Get
         Set(value As String)
-            [Enum].TryParse(value, PDDStatusEnm)
+            TryParseEnumKeep(value, PDDStatusEnm)
         End Set
     End Property
     <Description("Get or set serial number of PDD board (old format with 9 digits).")>
@@ -165,7 +165,7 @@ Partial Public Class Reader
         End Get
         Set(value As String)
             ' The row is written only when the string parses as a status name.
-            If [Enum].TryParse(value, Me.objSDCard.Status) Then
+            If TryParseEnumKeep(value, Me.objSDCard.Status) Then
                 Try
                     dtrHTR.SDCardStatus = value
                 Catch
@@ -511,11 +511,10 @@ Partial Public Class Reader
     Public ReadOnly Property BatteryPercent As Byte Implements SAWSensor.ITransceiver.BatteryPercent
         Get
             Try
-                ' The level is taken above ACCU_VOLT_MIN, clamped to between 0 and ACCU_VOLT_MAX,
-                ' divided by ACCU_VOLT_MIN, scaled by 100 and truncated. For example, a level
-                ' exactly at ACCU_VOLT_MIN gives 0. A result above 255 makes CByte throw; that is
-                ' reported and 0 is returned.
-                Return CByte(Int(Math.Max(0, Math.Min(BatteryLevel - ACCU_VOLT_MIN, ACCU_VOLT_MAX)) / ACCU_VOLT_MIN * 100))
+                ' The level is taken above ACCU_VOLT_MIN, clamped to between 0 and the voltage range,
+                ' divided by that range, scaled by 100 and truncated. For example, a level
+                ' exactly at ACCU_VOLT_MIN gives 0. Any exception is reported and 0 is returned.
+                Return CByte(Int(Math.Max(0, Math.Min(BatteryLevel - ACCU_VOLT_MIN, ACCU_VOLT_MAX - ACCU_VOLT_MIN)) / (ACCU_VOLT_MAX - ACCU_VOLT_MIN) * 100))
             Catch ex As Exception
                 ErrorManager.ProcessError(ex, "")
             End Try
@@ -781,5 +780,14 @@ Partial Public Class Reader
     End Property
 
 #End Region
+
+    Private Shared Function TryParseEnumKeep(Of T As Structure)(value As String, ByRef target As T) As Boolean
+        Dim tmp As T
+        If [Enum].TryParse(value, tmp) Then
+            target = tmp
+            Return True
+        End If
+        Return False
+    End Function
 
 End Class
