@@ -43,17 +43,17 @@ Public Class ReaderTests
     ''' The stand-in as a scan makes it known: an HTR02 with its serial number and address, a row
     ''' of the HTR table.
     ''' </summary>
-    Private Shared Function KnownReader() As HTR02
+    Private Shared Function KnownReader(Optional address_ As String = StandIn7.ADDRESS, Optional serial_ As String = StandIn7.SERIAL) As HTR02
         DSController.DtsGUI.PurgeAllHTRData()
-        Dim htr As New HTR02 With {.SNMain10Chars = StandIn7.SERIAL, .SNMain = 0, .IPAddress = StandIn7.ADDRESS,
+        Dim htr As New HTR02 With {.SNMain10Chars = serial_, .SNMain = 0, .IPAddress = address_,
                                    .SocketClientConnectState = "DISCONNECTED"}
         htr.AddToTable()
         Return htr
     End Function
 
     ''' <summary>The reader opened as a page opens it: connected, its SAW configuration loaded.</summary>
-    Private Shared Function OpenReader() As HTR02
-        Dim htr As HTR02 = KnownReader()
+    Private Shared Function OpenReader(Optional address_ As String = StandIn7.ADDRESS, Optional serial_ As String = StandIn7.SERIAL) As HTR02
+        Dim htr As HTR02 = KnownReader(address_, serial_)
         Dim loaded As Boolean
         AddHandler htr.EvtSAWsLoaded, Sub(s, e) loaded = True
         Dim before As FireFly() = SyncManager.lstSync.OfType(Of FireFly).ToArray()
@@ -191,6 +191,30 @@ Public Class ReaderTests
             Assert.Equal({1, 1}, {connected, pddLoaded})
         Finally
             CloseReader(htr)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AReaderClosedAfterItsLinkWasLostLoadsItsSensorsWhenOpenedAgain()
+        Dim bay8 As New StandInProcess("127.0.9.8", "1000009813", "Bay 8")
+        Dim htr As HTR02 = OpenReader(bay8.Address, bay8.Serial)
+        Dim lost As Boolean
+        AddHandler Links(htr).EvtConnectionLost, Sub(s, e) lost = True
+        ' The reader goes off, and is closed before it comes back.
+        bay8.Dispose()
+        Assert.True(Until(Function() lost))
+        CloseReader(htr)
+        bay8 = New StandInProcess(bay8.Address, bay8.Serial, bay8.Name)
+        Try
+            Dim loaded As Boolean
+            AddHandler htr.EvtSAWsLoaded, Sub(s, e) loaded = True
+            Dim before As FireFly() = SyncManager.lstSync.OfType(Of FireFly).ToArray()
+            Assert.True(htr.ConnectToEthernetSocket())
+            Links(htr) = SyncManager.lstSync.OfType(Of FireFly).Except(before).Single()
+            Assert.True(Until(Function() loaded), "SAWs not loaded")
+            CloseReader(htr)
+        Finally
+            bay8.Dispose()
         End Try
     End Sub
 

@@ -750,6 +750,8 @@ Partial Public Class Reader
 
                 End If
 
+                CommFirefly.StopDialog()
+
             End If
 
 
@@ -802,6 +804,7 @@ Partial Public Class Reader
 
             ' Reset flags
             booSAWLoaded = False
+            booCnxLost = False
 
             ' Clearing the WithEvents field also unhooks its handlers. Events raised by the
             ' stopped instance after this point no longer reach this reader.
@@ -826,9 +829,8 @@ Partial Public Class Reader
         ' logged.
         ErrorManager.TraceAction(e.Notif)
 
-        ' booCnxLost is set only by CommFirefly_EvtConnectionLost. Only an index-0 connection
-        ' clears it, and CloseConnection leaves it untouched, so it survives until that channel
-        ' comes back.
+        ' booCnxLost is set only by CommFirefly_EvtConnectionLost. It is cleared by an index-0
+        ' connection or by CloseConnection.
         If booCnxLost Then
             'La connexion du firefly est perdue pendant un DiagImmediate ou Sensible mais les sockets
             'client sont toujours connectés, la connexion se fait automatiquement
