@@ -286,8 +286,9 @@ Public Class Program
 
             If firstLabel IsNot Nothing Then
                 ' The selected card is the first Ethernet card added, not the last label; if
-                ' only wireless or loopback cards qualified, eth1Label stays Nothing and the
-                ' handler below returns at once without setting a gateway.
+                ' only wireless or loopback cards qualified, the last label added is selected
+                ' instead.
+                If eth1Label Is Nothing Then eth1Label = firstLabel
                 Me.RbcNetworkCards.SelectedItem = eth1Label
                 ' The click handler is called directly so the gateway object and the broadcast
                 ' address label follow the automatic selection.
