@@ -502,8 +502,8 @@ Partial Public Class Reader
       Set(value As String)
          Try
             ' The row is updated only when "B" plus the text names a BaudRate member. Otherwise
-            ' the row keeps its previous value.
-            If [Enum].TryParse(Of BaudRate)("B" & value, Me.setRS.baudRate) = True Then
+            ' the row and setRS keep their previous values.
+            If TryParseEnumKeep(Of BaudRate)("B" & value, Me.setRS.baudRate) = True Then
                ' --> Ok
                Me.dtrHTR.ModbusNetworkBaudrate = value
             End If
@@ -530,7 +530,7 @@ Partial Public Class Reader
       Set(value As String)
          Try
             ' The row is updated only when the text names a Parity member.
-            If [Enum].TryParse(Of Parity)(value, Me.setRS.parity) = True Then
+            If TryParseEnumKeep(Of Parity)(value, Me.setRS.parity) = True Then
                ' --> Ok
                Me.dtrHTR.ModbusNetworkParity = value
             End If
