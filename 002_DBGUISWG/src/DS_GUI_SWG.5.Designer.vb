@@ -357,7 +357,7 @@ Partial Public Class DS_GUI_SWG
                 If ((rows Is Nothing)  _
                             OrElse (rows.Length < NB_MAX_MEASURES_STORED)) Then
                 End If
-                ReDim Preserve rows(50)
+                ReDim Preserve rows(Math.Max(Math.Min(50, rows.Length - 2), -1))
                 Dim i As Integer
                 Dim myrows() As HTR_SAW_MEASURESRow = rows 
                 For i = 0 To myrows.Length - 1 
