@@ -177,7 +177,7 @@ Friend Class FireFlyPeer
 End Class
 
 ''' <summary>
-''' FireFly's jobs that need no reader's answer (issue 5): the request texts, a publication stored
+''' FireFly's jobs that need no reader's answer: the request texts, a publication stored
 ''' in its table, the firmware file checks and the database put together from its blocks. A
 ''' loopback peer stands in the reader's sockets.
 ''' </summary>
@@ -323,7 +323,7 @@ Public Class FireFlyStandIn
 End Class
 
 ''' <summary>
-''' FireFly's request and answer jobs (issue 6) against the reader stand-in: the name, a mode, a
+''' FireFly's request and answer jobs against the reader stand-in: the name, a mode, a
 ''' firmware update and the database's round trip. In the DtsGUI collection as the reader tests
 ''' are, for those find their FireFly in SyncManager's list, which every FireFly joins when made.
 ''' </summary>

@@ -76,7 +76,7 @@ Public Class HTRInstPDDTests
     End Function
 
     <Fact>
-    Public Sub G1_OpeningThePageShowsEachProbeAndItsChannels()
+    Public Sub OpeningThePageShowsEachProbeAndItsChannels()
         Using w As New Window("127.0.9.170")
             Dim p As HTRInstPDD = w.Page
             ' The stand-in has probe 1 configured and never commissioned, probes 2 and 3 off.
@@ -95,7 +95,7 @@ Public Class HTRInstPDDTests
     End Sub
 
     <Fact>
-    Public Sub G2_TheBaseLevelLinkStartsTheProcedureOnTheReader()
+    Public Sub TheBaseLevelLinkStartsTheProcedureOnTheReader()
         Using w As New Window("127.0.9.171")
             Dim p As HTRInstPDD = w.Page
             Window.Click(p.LklProbeAnt1BaseLvl)
@@ -108,7 +108,7 @@ Public Class HTRInstPDDTests
     End Sub
 
     <Fact>
-    Public Sub G3_TheReferenceLevelFollowsTheBaseLevelAndCalibratesTheProbe()
+    Public Sub TheReferenceLevelFollowsTheBaseLevelAndCalibratesTheProbe()
         Using w As New Window("127.0.9.172")
             Dim p As HTRInstPDD = w.Page
             Window.Click(p.LklProbeAnt1BaseLvl)
@@ -130,7 +130,7 @@ Public Class HTRInstPDDTests
     End Sub
 
     <Fact>
-    Public Sub G4_TheProgressIsFollowedToTheEndWhetherTheProbeIsFoundOrNot()
+    Public Sub TheProgressIsFollowedToTheEndWhetherTheProbeIsFoundOrNot()
         ' Success: progress 0 to 90, then the end; the page reloads what the reader measured.
         Using w As New Window("127.0.9.173")
             Dim p As HTRInstPDD = w.Page

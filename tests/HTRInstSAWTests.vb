@@ -11,7 +11,7 @@ Imports SAWSensor
 ''' <summary>
 ''' Tests of the SAW commissioning page (007 HTRInstSAW, WorkPtsCharts, WorkPtsMeasHist) against
 ''' the reader stand-in: each test opens the page on the reader as COMMISSIONING › SAW does, then
-''' runs one job (F1-F10) through the page's own controls. Each test works on its own sensor.
+''' runs one job through the page's own controls. Each test works on its own sensor.
 ''' </summary>
 <Collection("DtsGUI")>
 Public Class HTRInstSAWTests
@@ -37,7 +37,7 @@ Public Class HTRInstSAWTests
     Private ReadOnly syncBefore As Object()
 
     ''' <summary>
-    ''' F1's chain, which every job starts from: the reader as the scan lists it is picked in the
+    ''' The chain which every job starts from: the reader as the scan lists it is picked in the
     ''' list of readers and READER › COMMISSIONING › SAW chosen; the main window reads the reader's
     ''' local temperature once it is connected.
     ''' </summary>
@@ -96,7 +96,7 @@ Public Class HTRInstSAWTests
     End Function
 
     ''' <summary>
-    ''' F3 as a user does it: a double click on the sensor's row opens its diagnostic, and the
+    ''' The diagnostic opened as a user opens it: a double click on the sensor's row opens its diagnostic, and the
     ''' reader is focused on the sensor. The click comes just after a round of the reader's scan,
     ''' so that no publication of the scan crosses the focus.
     ''' </summary>
@@ -163,7 +163,7 @@ Public Class HTRInstSAWTests
     End Class
 
     <Fact>
-    Public Sub F1_OpeningThePageListsTheActiveSensorsWithTheReaderInInstallMode()
+    Public Sub OpeningThePageListsTheActiveSensorsWithTheReaderInInstallMode()
         Assert.Equal(AlgoMode.Install, htr.CurrentAlgoMode)
         Assert.Equal("Install", htr.HTRMode)
         Assert.Same(page.TbpSAW, page.TbcInstallSAW.SelectedTab)
@@ -175,7 +175,7 @@ Public Class HTRInstSAWTests
     End Sub
 
     <Fact>
-    Public Sub F2_TheLocalTemperatureIsSentAndBothBoxesFollowTheReader()
+    Public Sub TheLocalTemperatureIsSentAndBothBoxesFollowTheReader()
         Dim status As New List(Of String)
         AddHandler page.EvtStatusChange, Sub(s, e) status.Add(e.Text)
         page.NudLocTemp.Value = 22
@@ -190,7 +190,7 @@ Public Class HTRInstSAWTests
     End Sub
 
     <Fact>
-    Public Sub F3_ADoubleClickOnASensorOpensItsDiagnosticWithNoPhaseChosen()
+    Public Sub ADoubleClickOnASensorOpensItsDiagnosticWithNoPhaseChosen()
         Dim saw As SAWSensor.SAWSensor = OpenDiagnostic(2)
         Assert.Equal(String.Format(Texts.CMP_ISAW_LBLSAWSENSOR, saw.ProductString, saw.SN), page.LblSSensorComm.Text)
         Assert.Equal(CByte(2), page.SAWDiag.SelectedSAWID)
@@ -202,7 +202,7 @@ Public Class HTRInstSAWTests
     End Sub
 
     <Fact>
-    Public Sub F4_PlayRunsADiagnosticLoopUntilItEndsAndStopFreezesTheHistory()
+    Public Sub PlayRunsADiagnosticLoopUntilItEndsAndStopFreezesTheHistory()
         OpenDiagnostic(4)
         Dim loopsDone As Integer, waited As Boolean
         AddHandler htr.EvtSAWDiagLoopDone, Sub(s, e) loopsDone += 1
@@ -227,7 +227,7 @@ Public Class HTRInstSAWTests
     End Sub
 
     <Fact>
-    Public Sub F5_LiveDiagnosticsDrawTheSpectraAndTheRecommendedWorkingPoint()
+    Public Sub LiveDiagnosticsDrawTheSpectraAndTheRecommendedWorkingPoint()
         Dim saw As SAWSensor.SAWSensor = OpenDiagnostic(1)
         Assert.True(Diagnostics(1))
         Dim diag As DS_GUI_SWG.SAW_DIAGNOSTICRow = page.SAWDiag.CurrentDiag
@@ -247,7 +247,7 @@ Public Class HTRInstSAWTests
     End Sub
 
     <Fact>
-    Public Sub F6_TheHistoryIsShownFilteredAndItsSelectedRowDrivesTheCharts()
+    Public Sub TheHistoryIsShownFilteredAndItsSelectedRowDrivesTheCharts()
         OpenDiagnostic(5)
         Assert.True(Diagnostics(2))
         page.ChkShowHist.Checked = True
@@ -282,7 +282,7 @@ Public Class HTRInstSAWTests
     End Sub
 
     <Fact>
-    Public Sub F7_ASensorIsCommittedAtAPhaseItFoundAndNotAtAnother()
+    Public Sub ASensorIsCommittedAtAPhaseItFoundAndNotAtAnother()
         Dim saw As SAWSensor.SAWSensor = OpenDiagnostic(3)
         Assert.True(Diagnostics(1))
         ' SAW 3 resonates at B: its diagnostic finds A, B and C.
@@ -310,7 +310,7 @@ Public Class HTRInstSAWTests
     End Sub
 
     <Fact>
-    Public Sub F8_TheDiagnosticLogIsSavedAsCsv()
+    Public Sub TheDiagnosticLogIsSavedAsCsv()
         OpenDiagnostic(6)
         Assert.True(Diagnostics(2))
         Dim csv As String = Path.Combine(Path.GetTempPath(), "instsaw-" & Guid.NewGuid().ToString("N") & ".csv")
@@ -338,7 +338,7 @@ Public Class HTRInstSAWTests
     End Sub
 
     <Fact>
-    Public Sub F9_TheDiagnosticReportIsExportedAsPdfWithTheCharts()
+    Public Sub TheDiagnosticReportIsExportedAsPdfWithTheCharts()
         OpenDiagnostic(6)
         Assert.True(Diagnostics(1))
         ' The image holds the charts: the selected phase's curve colour shows on it.
@@ -362,7 +362,7 @@ Public Class HTRInstSAWTests
     End Sub
 
     <Fact>
-    Public Sub F10_BackToTheListClearsTheFocusAndTheReaderScansEverySensor()
+    Public Sub BackToTheListClearsTheFocusAndTheReaderScansEverySensor()
         OpenDiagnostic(2)
         Dim others As Integer
         ClickLink(page.LklBackSensorsList)

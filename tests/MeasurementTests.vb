@@ -92,7 +92,7 @@ Public Class MeasurementTests
     End Sub
 
     <Fact>
-    Public Sub H1_TheSynthesisShowsTheReadersCommissioning()
+    Public Sub TheSynthesisShowsTheReadersCommissioning()
         Using w As New Window("127.0.9.180", "1000001801")
             Dim p As HTRSynt = w.Open(Of HTRSynt)(w.RbbSYNInstallation)
             Assert.True(Until(Function() p.DgvSAW.Rows.Count > 0 AndAlso p.DgvPDD.Rows.Count > 0))
@@ -110,7 +110,7 @@ Public Class MeasurementTests
     End Sub
 
     <Fact>
-    Public Sub H2_TheCommissioningReportIsSavedAsAPdfFile()
+    Public Sub TheCommissioningReportIsSavedAsAPdfFile()
         Dim folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Dim before As String = Environment.CurrentDirectory
@@ -145,7 +145,7 @@ Public Class MeasurementTests
     End Sub
 
     <Fact>
-    Public Sub H3_A9_TheMeasurementModeIsStartedAndStoppedOnceConfirmed()
+    Public Sub TheMeasurementModeIsStartedAndStoppedOnceConfirmed()
         Using w As New Window("127.0.9.182", "1000001821")
             Dim p As HTRSynt = w.Open(Of HTRSynt)(w.RbbSYNInstallation)
             ' No: the reader stays as it is.
@@ -175,7 +175,7 @@ Public Class MeasurementTests
     End Sub
 
     <Fact>
-    Public Sub I1_TheSAWQuickViewShowsTheLiveTemperatures()
+    Public Sub TheSAWQuickViewShowsTheLiveTemperatures()
         Using w As New Window("127.0.9.183", "1000001831")
             Dim p As HTRQuickViewSAW = w.Open(Of HTRQuickViewSAW)(w.RbbQuickViewSAW)
             Assert.True(Until(Function() p.Activated))
@@ -198,7 +198,7 @@ Public Class MeasurementTests
     End Sub
 
     <Fact>
-    Public Sub I2_ASensorsColourShowsOrHidesItsCurve()
+    Public Sub ASensorsColourShowsOrHidesItsCurve()
         Using w As New Window("127.0.9.184", "1000001841")
             Dim p As HTRQuickViewSAW = w.Open(Of HTRQuickViewSAW)(w.RbbQuickViewSAW)
             Assert.True(Until(Function() p.Activated))
@@ -213,7 +213,7 @@ Public Class MeasurementTests
     End Sub
 
     <Fact>
-    Public Sub I3_AfterTheSAWQuickViewAMessageBoxLeavesTheWindowUsable()
+    Public Sub AfterTheSAWQuickViewAMessageBoxLeavesTheWindowUsable()
         Using w As New Window("127.0.9.188", "1000001881")
             Assert.True(Until(Function() w.Open(Of HTRQuickViewSAW)(w.RbbQuickViewSAW).Activated))
             Dim p As HTRSynt = w.Open(Of HTRSynt)(w.RbbSYNInstallation)
@@ -228,7 +228,7 @@ Public Class MeasurementTests
     End Sub
 
     <Fact>
-    Public Sub I4_AfterTheSAWQuickViewAndHomeAReopenedReaderListsItsSAWSensors()
+    Public Sub AfterTheSAWQuickViewAndHomeAReopenedReaderListsItsSAWSensors()
         Using w As New Window("127.0.9.189", "1000001891")
             Assert.True(Until(Function() w.Open(Of HTRQuickViewSAW)(w.RbbQuickViewSAW).Activated))
             w.Pick()
@@ -253,7 +253,7 @@ Public Class MeasurementTests
     End Sub
 
     <Fact>
-    Public Sub J1_ThePDDQuickViewShowsTheLiveDischargeOfTheCalibratedPairs()
+    Public Sub ThePDDQuickViewShowsTheLiveDischargeOfTheCalibratedPairs()
         Using w As New Window("127.0.9.185", "1000001851")
             CalibrateProbe1(w)
             Dim p As HTRQuickViewPDD = w.Open(Of HTRQuickViewPDD)(w.RbbQuickViewPDD)
@@ -274,7 +274,7 @@ Public Class MeasurementTests
     End Sub
 
     <Fact>
-    Public Sub J2_AChannelsColourShowsOrHidesItsCurves()
+    Public Sub AChannelsColourShowsOrHidesItsCurves()
         Using w As New Window("127.0.9.186", "1000001861")
             CalibrateProbe1(w)
             Dim p As HTRQuickViewPDD = w.Open(Of HTRQuickViewPDD)(w.RbbQuickViewPDD)
@@ -290,7 +290,7 @@ Public Class MeasurementTests
     End Sub
 
     <Fact>
-    Public Sub A10_TheWindowIsLockedWhileTheFirmwareIsUpdated()
+    Public Sub TheWindowIsLockedWhileTheFirmwareIsUpdated()
         Dim enabled As Func(Of Window, Boolean()) = Function(w) {w.RbnMain.Enabled, w.UscHtrFeatures.Enabled, w.RbtHome.Enabled, w.RbtTransceiver.Enabled, w.RbtOptions.Enabled}
         Dim good As String = PageConfigHTRTests.FirmwareFile(256, "1.4.8", FireFly.CHKSUM_START_INDEX_PDD, FireFly.CHKSUM_TO_SEND_START_INDEX_PDD)
         ' The same firmware, with the checksum sent to the reader spoilt.

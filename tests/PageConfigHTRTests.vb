@@ -159,7 +159,7 @@ Public Class PageConfigHTRTests
     End Function
 
     <Fact>
-    Public Sub C1_ThePageShowsTheReaderAsTheScanFoundIt()
+    Public Sub ThePageShowsTheReaderAsTheScanFoundIt()
         Dim htr As HTR02 = Open()
         Dim row = DSController.DtsGUI.HTR.Single()
         Assert.Equal("HTR02-6AWS " & StandIn13.SERIAL, page.LblHTRProductAndSN.Text)
@@ -178,7 +178,7 @@ Public Class PageConfigHTRTests
     End Sub
 
     <Fact>
-    Public Sub C2_TheNameIsSentOnEnter()
+    Public Sub TheNameIsSentOnEnter()
         Dim htr As HTR02 = Open()
         page.Type("TxtHTRName", "Bay 13 renamed", Keys.D)
         Assert.False(Until(Function() htr.TransceiverName = "Bay 13 renamed", 1))
@@ -192,7 +192,7 @@ Public Class PageConfigHTRTests
     End Sub
 
     <Fact>
-    Public Sub C3_AReaderClockOnAnotherDayIsOfferedToBeSet()
+    Public Sub AReaderClockOnAnotherDayIsOfferedToBeSet()
         Dim htr As HTR02 = Open()
         ' The clock shown ticks from the reader's time.
         Assert.True(Until(Function() page.LblCurDateTimeValue.Text.StartsWith(Now.ToString("MM'/'dd'/'yy"))))
@@ -218,7 +218,7 @@ Public Class PageConfigHTRTests
     End Sub
 
     <Fact>
-    Public Sub C4_TheDateTimePickedIsSent()
+    Public Sub TheDateTimePickedIsSent()
         Dim htr As HTR02 = Open()
         Dim dte As Date = Today.AddSeconds(5)
         CType(page.Ctl("DateTimeToSet"), DateTimePicker).Value = dte
@@ -232,7 +232,7 @@ Public Class PageConfigHTRTests
     End Sub
 
     <Fact>
-    Public Sub C5_TheTemperatureUnitIsSwitchedOnceConfirmed()
+    Public Sub TheTemperatureUnitIsSwitchedOnceConfirmed()
         Dim htr As HTR02 = Open()
         Assert.True(page.Ctl("RbtCelsius").Enabled)
         Assert.True(CType(page.Ctl("RbtCelsius"), RadioButton).Checked)
@@ -255,7 +255,7 @@ Public Class PageConfigHTRTests
     End Sub
 
     <Fact>
-    Public Sub C6_TheSDCardUsageIsShown()
+    Public Sub TheSDCardUsageIsShown()
         Open()
         Assert.True(Until(Function() page.LblSDCardStatistics.Text.Contains("free")))
         Assert.Equal("µSD card: 11 GB free of 15 GB", page.LblSDCardStatistics.Text.Trim())
@@ -263,14 +263,14 @@ Public Class PageConfigHTRTests
     End Sub
 
     <Fact>
-    Public Sub C7_TheBatteryHealthIsShown()
+    Public Sub TheBatteryHealthIsShown()
         Open()
         Assert.Equal("Battery OK: 3.0 V / 3.2 V", page.LblBatteryStatistics.Text.Trim())
         Assert.Equal(CByte(87), page.PrbBatteryHealth.PercentValue)
     End Sub
 
     <Fact>
-    Public Sub C8_AModbusAddressIsSentThenTheReaderResets()
+    Public Sub AModbusAddressIsSentThenTheReaderResets()
         Dim htr As HTR02 = Open()
         Dim address As Byte = CByte(htr.ModbusNetworkAddress Mod 200 + 1)
         page.CboRS485AddressHTR.SelectedItem = address
@@ -280,7 +280,7 @@ Public Class PageConfigHTRTests
     End Sub
 
     <Fact>
-    Public Sub C9_RS485LineSettingsAreSentThenTheReaderResets()
+    Public Sub RS485LineSettingsAreSentThenTheReaderResets()
         Open()
         page.CboRS485BaudRateHTR.SelectedItem = If(page.CboRS485BaudRateHTR.Text = "9600", "38400", "9600")
         Dim baud As String = page.CboRS485BaudRateHTR.Text
@@ -297,7 +297,7 @@ Public Class PageConfigHTRTests
     End Sub
 
     <Fact>
-    Public Sub C10_EthernetSettingsAreCheckedThenSent()
+    Public Sub EthernetSettingsAreCheckedThenSent()
         Dim htr As HTR02 = Open()
         Dim address As String = htr.IPAddress
         ' Text that is no address, a gateway outside the subnet, a bad mask: refused, fields reloaded.
@@ -319,7 +319,7 @@ Public Class PageConfigHTRTests
     End Sub
 
     <Fact>
-    Public Sub C11_DefaultEthernetSettingsFillTheFields()
+    Public Sub DefaultEthernetSettingsFillTheFields()
         Open()
         page.Click("LklDefaultEthernetSettings")
         Assert.Equal({"10.200.13.13", "255.255.0.0", "10.200.0.1"}, {page.IPAddress, page.IPNetworkMask, page.IPGateway})
@@ -344,7 +344,7 @@ Public Class PageConfigHTRTests
     End Function
 
     <Fact>
-    Public Sub C12_TheMainFirmwareIsUpdatedWithOrWithoutTheDatabase()
+    Public Sub TheMainFirmwareIsUpdatedWithOrWithoutTheDatabase()
         Dim strFile As String = FirmwareFile(1024, "3.7.1", FireFly.CHKSUM_START_INDEX_MAIN, FireFly.CHKSUM_TO_SEND_START_INDEX_MAIN)
         ' A corrupt file is refused.
         Dim bytes As Byte() = File.ReadAllBytes(strFile)
@@ -370,7 +370,7 @@ Public Class PageConfigHTRTests
     End Sub
 
     <Fact>
-    Public Sub C13_ThePDDFirmwareIsUpdated()
+    Public Sub ThePDDFirmwareIsUpdated()
         Dim strFile As String = FirmwareFile(256, "1.4.2", FireFly.CHKSUM_START_INDEX_PDD, FireFly.CHKSUM_TO_SEND_START_INDEX_PDD)
         ' A reader without PDD board has none to update.
         Open("None")
@@ -395,7 +395,7 @@ Public Class PageConfigHTRTests
     End Function
 
     <Fact>
-    Public Sub C14_TheDatabaseIsDownloadedToAFile()
+    Public Sub TheDatabaseIsDownloadedToAFile()
         Dim strFile As String = Path.Combine(Path.GetTempPath(), "DB_" & StandIn13.SERIAL & "_c14.bin")
         File.Delete(strFile)
         Open()
@@ -403,7 +403,7 @@ Public Class PageConfigHTRTests
     End Sub
 
     <Fact>
-    Public Sub C15_ADatabaseFileIsUploaded()
+    Public Sub ADatabaseFileIsUploaded()
         Dim strFile As String = Path.Combine(Path.GetTempPath(), "DB_" & StandIn13.SERIAL & "_c15.bin")
         Open()
         Dim db As Byte() = Download(strFile)
@@ -419,7 +419,7 @@ Public Class PageConfigHTRTests
     End Sub
 
     <Fact>
-    Public Sub C16_TheReaderIsResetOnceConfirmed()
+    Public Sub TheReaderIsResetOnceConfirmed()
         Open()
         user.Answers(DialogResult.No)
         page.Click("LklReset")
@@ -431,7 +431,7 @@ Public Class PageConfigHTRTests
     End Sub
 
     <Fact>
-    Public Sub C17_TheReaderDatabaseIsErasedOnceConfirmed()
+    Public Sub TheReaderDatabaseIsErasedOnceConfirmed()
         Dim htr As HTR02 = Open()
         user.Answers(DialogResult.No)
         page.Click("LklEraseDB")

@@ -122,7 +122,7 @@ Public Class PageConfigPDDTests
     End Function
 
     <Fact>
-    Public Sub E1_ThePageShowsTheProbesFrequencyAndFilterOfTheReader()
+    Public Sub ThePageShowsTheProbesFrequencyAndFilterOfTheReader()
         ' The PDD buttons are off for the reader without a PDD board, on for the other.
         Scan()
         ClickRow(StandIns.SERIAL_NO_PDD)
@@ -144,7 +144,7 @@ Public Class PageConfigPDDTests
     End Sub
 
     <Fact>
-    Public Sub E2_AProbeIsSwitchedOnAndOff()
+    Public Sub AProbeIsSwitchedOnAndOff()
         OpenPDDPage()
         Dim probe2 As DS_GUI_SWG.PDD_PROBERow = DSController.DtsGUI.PDD_PROBE.Single(Function(r) r.ID = 2)
         Click(Page.ChbProbeAnt2)
@@ -156,7 +156,7 @@ Public Class PageConfigPDDTests
     End Sub
 
     <Fact>
-    Public Sub E3_AlarmThresholdsAreEditedInTheGrid()
+    Public Sub AlarmThresholdsAreEditedInTheGrid()
         OpenPDDPage()
         TypeIn(Page.DgvAnt1Alarms, 0, 1, "4.5")
         TypeIn(Page.DgvAnt1Alarms, 1, 3, "-5")
@@ -170,7 +170,7 @@ Public Class PageConfigPDDTests
     End Sub
 
     <Fact>
-    Public Sub E4_TheMainsFrequencyIsSentAtOnce()
+    Public Sub TheMainsFrequencyIsSentAtOnce()
         OpenPDDPage()
         Page.Rdb60Hz.PerformClick()
         ' A second change before the reader has confirmed the first is not sent.
@@ -183,7 +183,7 @@ Public Class PageConfigPDDTests
     End Sub
 
     <Fact>
-    Public Sub E5_FilteringIsSentAtEachToggle()
+    Public Sub FilteringIsSentAtEachToggle()
         OpenPDDPage()
         Click(Page.ChkFiltering)
         ComeBack()
@@ -201,7 +201,7 @@ Public Class PageConfigPDDTests
     End Sub
 
     <Fact>
-    Public Sub E6_SaveSendsEveryProbeToTheReader()
+    Public Sub SaveSendsEveryProbeToTheReader()
         OpenPDDPage()
         Click(Page.ChbProbeAnt3)
         ' The relay box ("R.") of its Ratio alarm ticked.
@@ -228,7 +228,7 @@ Public Class PageConfigPDDTests
     End Sub
 
     <Fact>
-    Public Sub E7_EditsAreDiscardedOnCancelOrOnLeaving()
+    Public Sub EditsAreDiscardedOnCancelOrOnLeaving()
         OpenPDDPage()
         For i As Integer = 1 To 2
             Click(Page.ChbProbeAnt2)

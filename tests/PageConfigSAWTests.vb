@@ -180,7 +180,7 @@ Public Class PageConfigSAWTests
     End Function
 
     ''' <summary>
-    ''' D1: the reader's groups fill the six panels (name, antenna pair, alarms, three places each);
+    ''' The reader's groups fill the six panels (name, antenna pair, alarms, three places each);
     ''' the available list leaves out the sensors the reader already holds.
     ''' </summary>
     <Fact>
@@ -203,7 +203,7 @@ Public Class PageConfigSAWTests
     End Sub
 
     ''' <summary>
-    ''' D2: files put in the sensor folder and the folder loaded, as the import does after its
+    ''' Files put in the sensor folder and the folder loaded, as the import does after its
     ''' dialog: a sensor file is listed; a file that is no sensor definition, or has no serial number,
     ''' is refused with a message.
     ''' </summary>
@@ -230,7 +230,7 @@ Public Class PageConfigSAWTests
     End Sub
 
     ''' <summary>
-    ''' D3: the Delete key or the DELETE SENSOR link asks first; No keeps the sensor, Yes deletes
+    ''' The Delete key or the DELETE SENSOR link asks first; No keeps the sensor, Yes deletes
     ''' its file and its row for good.
     ''' </summary>
     <Fact>
@@ -252,7 +252,7 @@ Public Class PageConfigSAWTests
     End Sub
 
     ''' <summary>
-    ''' D4: a sensor dropped on a group takes the place under the pointer, or the first free place;
+    ''' A sensor dropped on a group takes the place under the pointer, or the first free place;
     ''' the group becomes configured and the sensor leaves the available list. A full group takes no
     ''' more sensors.
     ''' </summary>
@@ -274,7 +274,7 @@ Public Class PageConfigSAWTests
     End Sub
 
     ''' <summary>
-    ''' D5: the Delete key on a group's sensor frees its place (the place stays) and the sensor
+    ''' The Delete key on a group's sensor frees its place (the place stays) and the sensor
     ''' is available again.
     ''' </summary>
     <Fact>
@@ -292,7 +292,7 @@ Public Class PageConfigSAWTests
         End Using
     End Sub
 
-    ''' <summary>D6: a sensor's name is typed in its group's grid.</summary>
+    ''' <summary>A sensor's name is typed in its group's grid.</summary>
     <Fact>
     Public Sub ASensorIsRenamedInItsGroup()
         Using op As New OpenedPage(StandIn)
@@ -305,7 +305,7 @@ Public Class PageConfigSAWTests
     End Sub
 
     ''' <summary>
-    ''' D7: a group's name is typed in its panel and kept when the panel is left; its antenna
+    ''' A group's name is typed in its panel and kept when the panel is left; its antenna
     ''' pair shows on the panel.
     ''' </summary>
     <Fact>
@@ -322,7 +322,7 @@ Public Class PageConfigSAWTests
     End Sub
 
     ''' <summary>
-    ''' D8: alarm thresholds typed in a group's grid; text that is no number is refused by the grid;
+    ''' Alarm thresholds typed in a group's grid; text that is no number is refused by the grid;
     ''' the relay box is kept as soon as it is ticked.
     ''' </summary>
     <Fact>
@@ -344,7 +344,7 @@ Public Class PageConfigSAWTests
     End Sub
 
     ''' <summary>
-    ''' D9: SAVE puts the reader in DIAG mode, sends the changed groups and sensors with progress in
+    ''' SAVE puts the reader in DIAG mode, sends the changed groups and sensors with progress in
     ''' the status bar, and the reader opened again gives the saved configuration. A save with nothing
     ''' changed is reported done.
     ''' </summary>
@@ -398,7 +398,7 @@ Public Class PageConfigSAWTests
         End Using
     End Sub
 
-    ''' <summary>D9: a second SAVE with nothing changed (the reader still in DIAG) gives the groups back; a later edit is sent.</summary>
+    ''' <summary>A second SAVE with nothing changed (the reader still in DIAG) gives the groups back; a later edit is sent.</summary>
     <Fact>
     Public Sub ASecondSaveWithNothingChangedLeavesTheGroupsEnabled()
         Using standIn_ As New StandInProcess("127.0.9.115", "1000011415", "SAW save twice")
@@ -426,7 +426,7 @@ Public Class PageConfigSAWTests
     End Sub
 
     ''' <summary>
-    ''' D10: CANCEL brings back the configuration read from the reader; leaving the page with edits
+    ''' CANCEL brings back the configuration read from the reader; leaving the page with edits
     ''' asks first: No stays on the page with the edits, Yes leaves it and drops them.
     ''' </summary>
     <Fact>
