@@ -3,7 +3,7 @@ Imports DB_GUI_SWG
 Imports DB_GUI_SWG.DS_GUI_SWG
 
 ''' <summary>
-''' Tests of the DataSet of 002_DBGUISWG, through DSController.DtsGUI as the program uses it. Each
+''' Tests of the DataSet of DB_GUI_SWG, through DSController.DtsGUI as the program uses it. Each
 ''' test works on its own reader serial number, so the tests do not see each other's rows; the
 ''' tests that empty whole tables work on a DataSet of their own.
 ''' </summary>

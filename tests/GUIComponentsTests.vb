@@ -8,7 +8,7 @@ Imports GUIComponents
 Imports Reader
 
 ''' <summary>
-''' Tests of the pages and reusable controls (007_GUIComponents), under Xvfb: the main content with
+''' Tests of the pages and reusable controls (GUIComponents), under Xvfb: the main content with
 ''' every page, shown with a reader in the DataSet, and the controls the pages use.
 ''' </summary>
 <Collection("DtsGUI")>

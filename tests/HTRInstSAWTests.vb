@@ -9,7 +9,7 @@ Imports Reader
 Imports SAWSensor
 
 ''' <summary>
-''' Tests of the SAW commissioning page (007 HTRInstSAW, WorkPtsCharts, WorkPtsMeasHist) against
+''' Tests of the SAW commissioning page (GUIComponents' HTRInstSAW, WorkPtsCharts, WorkPtsMeasHist) against
 ''' the reader stand-in: each test opens the page on the reader as COMMISSIONING › SAW does, then
 ''' runs one job through the page's own controls. Each test works on its own sensor.
 ''' </summary>

@@ -11,7 +11,7 @@ Imports OnLine
 Imports Reader
 
 ''' <summary>
-''' Tests of the main window (010_GarraVel) with its HOME tab and its pages (007 MainContent,
+''' Tests of the main window (GarraVel) with its HOME tab and its pages (GUIComponents' MainContent,
 ''' HTRDisc, HTRBasePage), used as a user uses them, under Xvfb: the window scans the loopback
 ''' network, where reader stand-ins answer, and opens them. Only the window's own timer steps the
 ''' communication.

@@ -8,7 +8,7 @@ Imports Reader
 Imports SAWSensor
 
 ''' <summary>
-''' Tests of the reader part (009_Reader) against the reader stand-in on loopback: the scan, the
+''' Tests of the reader part (Reader) against the reader stand-in on loopback: the scan, the
 ''' opening of a reader, its publications and requests. Timers are stepped through
 ''' SyncManager.TimerTickLoop, as the main form's timer steps them.
 ''' </summary>

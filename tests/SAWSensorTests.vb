@@ -6,7 +6,7 @@ Imports DB_GUI_SWG
 Imports SAWSensor
 
 ''' <summary>
-''' Tests of the SAW sensor model of 003_SAWSensor, on DSController.DtsGUI as the reader fills it.
+''' Tests of the SAW sensor model of SAWSensor, on DSController.DtsGUI as the reader fills it.
 ''' Each test works on its own reader serial number. The class shares the collection "DtsGUI"
 ''' with the other classes that change that DataSet, so that they don't run at the same time.
 ''' </summary>

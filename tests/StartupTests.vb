@@ -4,7 +4,7 @@ Imports GUIController
 Imports OnLine
 
 ''' <summary>
-''' Tests of the program's start (010_GarraVel): the main form built with the real parts, under
+''' Tests of the program's start (GarraVel): the main form built with the real parts, under
 ''' Xvfb, as the application framework builds it after the splash screen.
 ''' </summary>
 <Collection("DtsGUI")>
