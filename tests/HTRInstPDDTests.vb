@@ -121,6 +121,7 @@ Public Class HTRInstPDDTests
             Assert.Equal("Reference level procedure completed on probe antenna 1.", w.Statuses.Last().Item1)
             Assert.Equal("PROBE ANTENNA 1 CALIBRATED", p.BtnProbeAnt1.Text)
             Assert.Equal(GUIComponents.My.Settings.SelectCol, p.BtnProbeAnt1.ForeColor)
+            Assert.True(p.BtnProbeAnt1.Checked)
             ' Each channel keeps its own row through the reloads.
             Dim row = DSController.DtsGUI.PDD_INSTALL.Single(Function(r) r.ID = 1 AndAlso r.ChannelID = 0)
             Assert.Equal({"100", "300", "900"}, {p.TxtProbeAnt1LFBRFFreq.Text, p.TxtProbeAnt1MFBRFFreq.Text, p.TxtProbeAnt1HFBRFFreq.Text})

@@ -138,6 +138,7 @@ Partial Class HTRInstPDD
         Me.BtnProbeAnt1.Cursor = System.Windows.Forms.Cursors.Default
         Me.BtnProbeAnt1.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BscAnt1, "ProbeLabel", True))
         Me.BtnProbeAnt1.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Me.BscAnt1, "Enabled", True, System.Windows.Forms.DataSourceUpdateMode.Never))
+        Me.BtnProbeAnt1.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Me.BscAnt1, "Calibrated", True))
         Me.BtnProbeAnt1.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(100, Byte), Integer), CType(CType(100, Byte), Integer), CType(CType(100, Byte), Integer))
         Me.BtnProbeAnt1.FlatAppearance.CheckedBackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(38, Byte), Integer))
         Me.BtnProbeAnt1.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
