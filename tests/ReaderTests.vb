@@ -288,6 +288,24 @@ Public Class ReaderTests
     End Sub
 
     <Fact>
+    Public Sub AFocusMovedFromOneSAWToAnotherThenClearedGoesBackToInstall()
+        Dim htr As HTR02 = OpenReader()
+        Try
+            htr.InitScanForInstall()
+            Assert.True(Until(Function() htr.CurrentScanMode = SAWScanMode.INSTALL))
+            htr.CurrentIDSAWScanned = 1
+            Assert.True(Until(Function() htr.CurrentScanMode = SAWScanMode.SetSAWPassThrough))
+            htr.CurrentIDSAWScanned = 2
+            Assert.False(Until(Function() htr.CurrentScanMode <> SAWScanMode.SetSAWPassThrough, 2))
+            htr.CurrentIDSAWScanned = 0
+            Assert.True(Until(Function() htr.CurrentScanMode <> SAWScanMode.SetSAWPassThrough))
+            Assert.Equal(SAWScanMode.INSTALL, htr.CurrentScanMode)
+        Finally
+            CloseReader(htr)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EthernetSettingsReadFromTheReaderFillItsRow()
         Dim htr As HTR02 = OpenReader()
         Try

@@ -423,14 +423,14 @@ Partial Public Class Reader
         intIDSAWScannedHTR = intIDSAWScannedGUI
 
         ' Example: while scanning in INSTALL, focusing SAW 5 stores INSTALL as the pre-focus mode
-        ' and sets both copies to FOCUS. Focusing 0 afterwards restores INSTALL and clears the
-        ' stored mode.
+        ' and sets both copies to FOCUS; focusing another SAW keeps it. Focusing 0 afterwards
+        ' restores INSTALL and clears the stored mode.
         If intIDSAWScannedHTR <> 0 Then
 
             'just ask the HTR to remember which SAW is forced
             If enmSAWScanModeGUI <> SAWScanMode.SetSAWPassThrough Then
                 enmSAWScanModeBeforeFocusSAW = SAWScanMode.INSTALL
-            Else
+            ElseIf enmSAWScanModeBeforeFocusSAW = SAWScanMode.UNKNOWN Then
                 enmSAWScanModeBeforeFocusSAW = SAWScanMode.SetSAWPassThrough
             End If
             enmSAWScanModeGUI = SAWScanMode.SetSAWPassThrough
