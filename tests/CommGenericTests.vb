@@ -80,6 +80,17 @@ Public Class CommGenericTests
         End Function
     End Class
 
+    ''' <summary>Six publication types, of which the last alone takes a publication.</summary>
+    Public Class SixPubDialog
+        Inherits JsonDialog
+        Public Sub New()
+            TypesMsgPub = Enumerable.Repeat(GetType(Pub), 6).ToArray()
+        End Sub
+        Protected Overrides Function ASNTryCreatePub(ByRef strPub_ As String, iType_ As Integer, ByRef msgPub_ As MsgPub) As Boolean
+            Return iType_ = 5 AndAlso MyBase.ASNTryCreatePub(strPub_, iType_, msgPub_)
+        End Function
+    End Class
+
     ''' <summary>
     ''' Overrides ToString() as the program's SynchroComm does, which compiles only while
     ''' SynchroComm.ToString(Integer) is an overload.
@@ -105,8 +116,12 @@ Public Class CommGenericTests
         Public ReadOnly Receptions As New List(Of ReceptionEvtArgs)
 
         Public Sub New(ParamArray queued_() As MsgToSend)
+            Me.New(New JsonDialog, queued_)
+        End Sub
+
+        Public Sub New(protocol_ As Protocol, ParamArray queued_() As MsgToSend)
             Listener.Start()
-            Sync = New NamedSync(New AdvancedSocket() With {.Port = CType(Listener.LocalEndpoint, IPEndPoint).Port, .IPAddress = IPAddress.Loopback, .Protocol = New JsonDialog})
+            Sync = New NamedSync(New AdvancedSocket() With {.Port = CType(Listener.LocalEndpoint, IPEndPoint).Port, .IPAddress = IPAddress.Loopback, .Protocol = protocol_})
             ' Stepped here by hand rather than by SyncManager, whose list the other tests share.
             Core.SyncManager.lstSync.Remove(Sync)
             AddHandler Sync.EvtConnected, Sub(c, e) Events.Add(e.Notif)
@@ -191,6 +206,17 @@ Public Class CommGenericTests
             Assert.IsType(Of Pub)(link.Receptions(0).PubReceived(0)(0))
             link.Read(300)
             Assert.Single(link.Receptions)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub APublicationOfTheSixthTypeIsDeliveredOnce()
+        Using link As New Link(New SixPubDialog)
+            For n As Integer = 1 To 2
+                link.Write("{""PUB_HTR_MODE"":{""Mode"":""Idle""}}")
+                Assert.True(link.Pump(Function() link.Receptions.Count = n))
+                Assert.Single(link.Receptions(n - 1).PubReceived(5))
+            Next
         End Using
     End Sub
 

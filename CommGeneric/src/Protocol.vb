@@ -392,9 +392,9 @@ Public Class Protocol
                 ' text takes it.
                 If Me.ASNTryCreatePub(strMsg_, i, pub) Then
                     Me.lstTabPubReceived(i).Add(pub)
-                    ' Index 0 sets bit 8, index 1 sets bit 16, and so on, leaving 1, 2 and 4 to
-                    ' responses, results and the publication flag.
-                    recvFlags_ = recvFlags_ Or CByte(1US << (i + 2 + 1))
+                    ' Index 0 sets 8, index 1 sets 16, and so on, leaving 1, 2 and 4 to responses,
+                    ' results and the publication flag. What lies above a byte is dropped.
+                    recvFlags_ = recvFlags_ Or CByte((1US << (i + 2 + 1)) And &HFFUS)
                     Return True
                 End If
             Next
